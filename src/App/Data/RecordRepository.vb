@@ -1,0 +1,129 @@
+Namespace App.Data
+Class RecordRepository
+    Public Shared Function LoadTable(dtpStart, dtpEnd) As DataTable
+        Dim cnn As MySql.Data.MySqlClient.MySqlConnection
+        Dim dt As DataTable
+        Dim tblName As String
+        Dim sqlstr As String
+        cnn = Maintenance.SetupHelpers.SecondaryWorker.GetStoreValue()
+        Dim str(4) As String
+        str(0) = ResourceTable.ResourceStrings.jsj(19052)
+        str(1) = Format(CType(dtpStart, DateTimePicker).Value, ResourceTable.ResourceStrings.jsj(12484))
+        str(2) = ResourceTable.ResourceStrings.jsj(12730)
+        str(3) = Format(CType(dtpEnd, DateTimePicker).Value, ResourceTable.ResourceStrings.jsj(12484))
+        str(4) = ResourceTable.ResourceStrings.jsj(3920)
+        sqlstr = String.Concat(str)
+        tblName = ResourceTable.ResourceStrings.jsj(12748)
+        dt = FillTable(sqlstr, tblName, cnn)
+        Return dt
+    End Function
+    Public Shared Function FillTable(sql, dat, cnn) As DataTable
+        Dim ksda As New MySql.Data.MySqlClient.MySqlDataAdapter
+        Dim ds As New DataSet
+        Dim dt As New DataTable
+        Dim sqlstr As String = sql
+        Dim ksc As New MySql.Data.MySqlClient.MySqlCommand(sqlstr, cnn)
+        Try
+            ksda.SelectCommand = ksc
+            ksda.Fill(ds, CStr(dat))
+            dt = ds.Tables(CStr(dat))
+            Return dt
+        Catch ex As Exception
+            Return dt
+        End Try
+    End Function
+    Public Shared Function Exists(sql) As Boolean
+        Dim cnn As MySql.Data.MySqlClient.MySqlConnection
+        Dim sqlstr As String
+        Dim flg As Boolean
+        cnn = Maintenance.SetupHelpers.SecondaryWorker.GetStoreValue()
+        sqlstr = ResourceTable.ResourceStrings.jsj(19260) & CStr(sql) & ResourceTable.ResourceStrings.jsj(3920)
+        Dim ksc As MySql.Data.MySqlClient.MySqlCommand
+        ksc = New MySql.Data.MySqlClient.MySqlCommand(sqlstr, cnn)
+        Dim kdr As MySql.Data.MySqlClient.MySqlDataReader
+        kdr = ksc.ExecuteReader
+        If kdr.Read Then
+            flg = True
+        Else
+            flg = False
+        End If
+        kdr.Close()
+        Return flg
+    End Function
+    Public Shared Function LoadRecord(sql) As App.Records.Record
+        Dim cnn As MySql.Data.MySqlClient.MySqlConnection
+        Dim sqlstr As String
+        Dim kds As App.Records.Record
+        Dim ksc As MySql.Data.MySqlClient.MySqlCommand
+        Dim kdr As MySql.Data.MySqlClient.MySqlDataReader
+        kds = New App.Records.Record()
+        cnn = Maintenance.SetupHelpers.SecondaryWorker.GetStoreValue()
+        sqlstr = ResourceTable.ResourceStrings.jsj(19328) & CStr(sql) & ResourceTable.ResourceStrings.jsj(3920)
+        ksc = New MySql.Data.MySqlClient.MySqlCommand(sqlstr, cnn)
+        kdr = ksc.ExecuteReader
+        If kdr.Read Then
+            kds.Id = CLng(kdr.GetValue(0))
+            kds.CreatedAt = CDate(kdr.GetValue(1))
+            kds.Name = CStr(kdr.GetValue(2))
+            kds.Code = CStr(kdr.GetValue(3))
+            kds.Notes = CStr(kdr.GetValue(4))
+            kds.Weight = CDbl(kdr.GetValue(5))
+            kds.Price = CDbl(kdr.GetValue(6))
+            kds.Discount = CDbl(kdr.GetValue(7))
+            kds.Tax = CDbl(kdr.GetValue(8))
+            kds.Comment = CStr(kdr.GetValue(9))
+            kds.Remarks = CStr(kdr.GetValue(10))
+            kds.Description = CStr(kdr.GetValue(11))
+            kds.Reference = CStr(kdr.GetValue(12))
+            kds.Status = CStr(kdr.GetValue(13))
+        End If
+        kdr.Close()
+        Return kds
+    End Function
+    Public Shared Function SaveRecord(ditl, cnn) As Boolean
+        Dim cnscom As MySql.Data.MySqlClient.MySqlCommand
+        Dim parlist() As MySql.Data.MySqlClient.MySqlParameter
+
+        Dim sql As String = ResourceTable.ResourceStrings.jsj(19520)
+        ReDim parlist(12)
+
+        parlist(0) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(15202), MySql.Data.MySqlClient.MySqlDbType.DateTime)
+        parlist(1) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(13506), MySql.Data.MySqlClient.MySqlDbType.VarChar)
+        parlist(2) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(13520), MySql.Data.MySqlClient.MySqlDbType.VarChar)
+        parlist(3) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(13534), MySql.Data.MySqlClient.MySqlDbType.VarChar)
+        parlist(4) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(13548), MySql.Data.MySqlClient.MySqlDbType.Decimal)
+        parlist(5) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(13558), MySql.Data.MySqlClient.MySqlDbType.Decimal)
+        parlist(6) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(13572), MySql.Data.MySqlClient.MySqlDbType.Decimal)
+        parlist(7) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(13584), MySql.Data.MySqlClient.MySqlDbType.Decimal)
+        parlist(8) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(13598), MySql.Data.MySqlClient.MySqlDbType.VarChar)
+        parlist(9) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(13612), MySql.Data.MySqlClient.MySqlDbType.VarChar)
+        parlist(10) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(13626), MySql.Data.MySqlClient.MySqlDbType.VarChar)
+        parlist(11) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(13640), MySql.Data.MySqlClient.MySqlDbType.VarChar)
+        parlist(12) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(19852), MySql.Data.MySqlClient.MySqlDbType.VarChar)
+
+        cnscom = New MySql.Data.MySqlClient.MySqlCommand(sql, cnn)
+        If parlist IsNot Nothing Then
+            cnscom.Parameters.AddRange(parlist)
+        End If
+
+        parlist(0).Value = CType(ditl, App.Records.Record).CreatedAt
+        parlist(1).Value = CType(ditl, App.Records.Record).Name
+        parlist(2).Value = CType(ditl, App.Records.Record).Code
+        parlist(3).Value = CType(ditl, App.Records.Record).Notes
+        parlist(4).Value = CType(ditl, App.Records.Record).Weight
+        parlist(5).Value = CType(ditl, App.Records.Record).Price
+        parlist(6).Value = CType(ditl, App.Records.Record).Discount
+        parlist(7).Value = CType(ditl, App.Records.Record).Tax
+        parlist(8).Value = CType(ditl, App.Records.Record).Comment
+        parlist(9).Value = CType(ditl, App.Records.Record).Remarks
+        parlist(10).Value = CType(ditl, App.Records.Record).Description
+        parlist(11).Value = CType(ditl, App.Records.Record).Reference
+        parlist(12).Value = CType(ditl, App.Records.Record).Status
+
+        If cnscom.ExecuteNonQuery > 0 Then
+            Return True
+        End If
+        Return False
+    End Function
+End Class
+End Namespace

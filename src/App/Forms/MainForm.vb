@@ -1,0 +1,73 @@
+Namespace App.Forms
+<Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Friend Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' The Finally block makes the base Form dispose its handle and controls even if disposing
+        ' the component list throws.
+        Try
+            ' When disposing is False the call comes from the finalizer, so other managed objects
+            ' must not be touched.
+            If disposing AndAlso _components IsNot Nothing Then
+                _components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private _components As Object
+
+    ''' <summary>
+    ''' A WithEvents field attaches its Handles-clause handlers only when it is assigned, and
+    ''' detaches them when it is reassigned or set to Nothing.
+    ''' </summary>
+    Friend WithEvents _leftPanel As bp.PanelControl
+    Friend WithEvents _leftSplitter As System.Windows.Forms.Splitter
+    Friend WithEvents _middlePanel As bp.PanelControl
+    Friend WithEvents _rightSplitter As System.Windows.Forms.Splitter
+    Friend WithEvents _rightPanel As bp.PanelControl
+    Friend WithEvents _productGrid As System.Windows.Forms.DataGridView
+    Friend WithEvents _endDateLabel As System.Windows.Forms.Label
+    Friend WithEvents _endDatePicker As System.Windows.Forms.DateTimePicker
+    Friend WithEvents _startDatePicker As System.Windows.Forms.DateTimePicker
+    Friend WithEvents _startDateLabel As System.Windows.Forms.Label
+    Friend WithEvents _secondaryButton As bl.CrystalButton
+    Friend WithEvents _primaryButton As bl.CrystalButton
+    Friend WithEvents _searchBox As HintTextBoxControls.HintTextBox
+    Friend WithEvents _pngButton As DraggableImage.DraggableImageControl
+    Friend WithEvents _toolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents _progressBar As bq.ProgressControl
+    Friend WithEvents _detailLabel As System.Windows.Forms.Label
+    Friend WithEvents _countLabel As System.Windows.Forms.Label
+    Friend WithEvents _thirdButton As System.Windows.Forms.Button
+    Friend WithEvents _secondButton As System.Windows.Forms.Button
+    Friend WithEvents _urlTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents _firstButton As System.Windows.Forms.Button
+    Friend WithEvents _backgroundWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents _productContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents _deleteMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _openProductLinkItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents _addFavoriteItem As System.Windows.Forms.ToolStripMenuItem
+
+#Region "字段"
+    Private _pageIndex As Integer
+    Private _columnCount As Integer
+    Private _filterText As Object = ""
+    Private _loadState As Integer = 0
+    Private _currentPage As Integer = 1
+    Private _retryCount As Integer = 0
+    Private _pageSize As Integer = 2000
+    Private _lastRefreshTicks As Long = 0
+#End Region
+
+End Class
+End Namespace

@@ -1,0 +1,245 @@
+Imports System.ComponentModel
+
+Namespace App.Forms2
+    Partial Friend Class MainForm
+        Inherits Form
+
+        Private _processedCount As Integer
+        Private _currentPage As Integer
+        Private _pageIndex As Integer
+        Private _intervalMs As Integer
+        Private _elapsedTicks As Long
+
+        Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+            DirectCast(GetMainHostForm(GetAppHost()), Global.x.AppShell).avp = False
+        End Sub
+
+        Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+            Dim pickedDate As DateTime
+            InvokeInitialLoad(Me)
+            ' Keeps the header height and template row height from the initial layout.
+            _cursorIndex = GetColumnHeadersHeight(GetDataGridView(Me))
+            _itemIndex = GetRowHeight(GetRowTemplate(GetDataGridView(Me)))
+            ApplyRowLayout(Me)
+            pickedDate = ToDateValue(FormatValue(GetDateTimePickerValue(GetStartDatePicker(Me)), GetResourceString(20684)))
+            ' Both pickers are built from the same formatted day, each with its own appended text.
+            SetPickerValue(GetStartDatePicker(Me), ToDateValue(ConcatStrings(ToStringValue(pickedDate), GetResourceString(20708))))
+            SetPickerValue(GetEndDatePicker(Me), ToDateValue(ConcatStrings(ToStringValue(pickedDate), GetResourceString(20730))))
+        End Sub
+
+        Private Sub PopulateHeaders()
+            ClearColumns(GetColumns(GetDataGridView(Me)))
+            SetGridDataSource(GetDataGridView(Me), Nothing)
+            AddColumn(GetColumns(GetDataGridView(Me)), IntToString(0), GetResourceString(21480))
+            AddColumn(GetColumns(GetDataGridView(Me)), IntToString(1), GetResourceString(20776))
+            AddColumn(GetColumns(GetDataGridView(Me)), IntToString(2), GetResourceString(20788))
+            AddColumn(GetColumns(GetDataGridView(Me)), IntToString(3), GetResourceString(20800))
+            AddColumn(GetColumns(GetDataGridView(Me)), IntToString(4), GetResourceString(20812))
+            AddColumn(GetColumns(GetDataGridView(Me)), IntToString(5), GetResourceString(20820))
+            AddColumn(GetColumns(GetDataGridView(Me)), IntToString(6), GetResourceString(20832))
+            AddColumn(GetColumns(GetDataGridView(Me)), IntToString(7), GetResourceString(21290))
+            AddColumn(GetColumns(GetDataGridView(Me)), IntToString(8), GetResourceString(20854))
+            AddColumn(GetColumns(GetDataGridView(Me)), IntToString(9), GetResourceString(20866))
+            AddColumn(GetColumns(GetDataGridView(Me)), IntToString(10), GetResourceString(20878))
+        End Sub
+
+        Private Sub HandleRowsAdded(ByVal sender As Object, ByVal e As DataGridViewRowsAddedEventArgs)
+            ' Numbers row headers from 1 but stops before the last row, which is the filler row
+            ' sized by SaveRows. With zero or one row nothing is numbered.
+            For i As Integer = 0 To GetRowCount(GetRows(GetDataGridView(Me))) - 2
+                SetCellValue(GetHeaderCell(GetRowAt(GetRows(GetDataGridView(Me)), i)), (i + 1).ToString())
+            Next
+        End Sub
+
+        Private Sub HandleRowsRemoved(ByVal sender As Object, ByVal e As DataGridViewRowsRemovedEventArgs)
+            ' Same renumbering as after an add, so numbers stay in sequence once a row is deleted.
+            For i As Integer = 0 To GetRowCount(GetRows(GetDataGridView(Me))) - 2
+                SetCellValue(GetHeaderCell(GetRowAt(GetRows(GetDataGridView(Me)), i)), (i + 1).ToString())
+            Next
+        End Sub
+
+        Private Sub RefreshGrid(ByVal sender As Object, ByVal e As EventArgs)
+            Try
+                ' Clears the selection when the selected row is the last row, which is the filler
+                ' row. Any exception, such as having no selected row, is swallowed and the
+                ' selection stays.
+                If GetBandIndex(GetSelectedRowAt(GetSelectedRows(GetDataGridView(Me)), 0)) = GetRowCount(GetRows(GetDataGridView(Me))) - 1 Then
+                    ClearGridSelection(GetDataGridView(Me))
+                End If
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        Private Sub SaveRows()
+            Dim rowHeight As Integer
+            Dim headerHeight As Integer
+            Dim lastIndex As Integer
+            headerHeight = GetColumnHeadersHeight(GetDataGridView(Me))
+            rowHeight = GetRowHeight(GetRowTemplate(GetDataGridView(Me)))
+            LateCallMember(LateGetMember(GetGridDataSource(GetDataGridView(Me)), Nothing, GetResourceString(20890), New Object() {}, Nothing, Nothing, Nothing), Nothing, GetResourceString(8810), New Object() {Nothing, ""}, Nothing, Nothing, Nothing, True)
+            ' The last grid row is a read-only filler that takes up the unused height below the
+            ' data rows.
+            lastIndex = GetGridRowCount(GetDataGridView(Me)) - 1
+            Try
+                If lastIndex = 0 Then
+                    ' Only the filler row exists. Example: height 300, header 25, one row gives
+                    ' 300 - 25 - 0 = 275.
+                    SetRowHeight(GetRowAt(GetRows(GetDataGridView(Me)), lastIndex), GetControlHeight(GetDataGridView(Me)) - headerHeight - (GetGridRowCount(GetDataGridView(Me)) - 1) * rowHeight)
+                    SetRowReadOnly(GetRowAt(GetRows(GetDataGridView(Me)), lastIndex), True)
+                Else
+                    ' The row before the filler becomes an ordinary row again, so it gets back the
+                    ' template height and becomes editable.
+                    SetRowReadOnly(GetRowAt(GetRows(GetDataGridView(Me)), lastIndex - 1), False)
+                    SetRowHeight(GetRowAt(GetRows(GetDataGridView(Me)), lastIndex - 1), rowHeight)
+                    ' Rows overflow the control, so the filler shrinks to 10 pixels instead of
+                    ' getting a negative height. Example: header 25, 20 rows of 22 gives 25 +
+                    ' 19*22 = 443; against a height of 300 the filler is 10.
+                    If headerHeight + (GetGridRowCount(GetDataGridView(Me)) - 1) * rowHeight > GetControlHeight(GetDataGridView(Me)) Then
+                        SetRowHeight(GetRowAt(GetRows(GetDataGridView(Me)), lastIndex), 10)
+                        SetRowReadOnly(GetRowAt(GetRows(GetDataGridView(Me)), lastIndex), True)
+                    Else
+                        ' Example: height 300, header 25, 5 rows of 22 gives a filler height of
+                        ' 300 - 25 - 4*22 = 187.
+                        SetRowHeight(GetRowAt(GetRows(GetDataGridView(Me)), lastIndex), GetControlHeight(GetDataGridView(Me)) - headerHeight - (GetGridRowCount(GetDataGridView(Me)) - 1) * rowHeight)
+                        SetRowReadOnly(GetRowAt(GetRows(GetDataGridView(Me)), lastIndex), True)
+                    End If
+                End If
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        Private Sub BindDataTable(ByVal table As DataTable, ByVal e As EventArgs)
+            ' Old columns are removed before binding, so the new table's columns replace them.
+            ClearColumns(GetColumns(GetDataGridView(Me)))
+            SetGridDataSource(GetDataGridView(Me), table)
+        End Sub
+
+        Private Sub ShowStartupNotice(ByVal sender As Object, ByVal e As EventArgs)
+            ' Sends the same string that FetchProduct treats as one page back.
+            InvokeEbd(Me, GetResourceString(20902))
+        End Sub
+
+        Public Sub FetchProduct(ByVal mode As String)
+            Dim totalPages As Integer
+            Dim recordCount As Integer
+            Dim table As DataTable
+            Dim page As Integer
+            Dim pageSize As Integer
+            Dim command As String
+            Try
+                _elapsedTicks = 0
+                recordCount = 0
+                page = 1
+                totalPages = 0
+                ' Page size is 2000 rows, the same as the background load.
+                pageSize = ToInt32Value(2000)
+                command = mode
+                ' The mode picks the page. Two modes step one page from the text box, one reads
+                ' the footer's page total, and one takes the text box as typed. Any other mode
+                ' stays on page 1.
+                If CompareStrings(command, GetResourceString(20910), False) = 0 Then
+                    page = ParseInt(GetTextBoxText(GetInputTextBox(Me))) + 1
+                ElseIf CompareStrings(command, GetResourceString(20902), False) = 0 Then
+                    page = ParseInt(GetTextBoxText(GetInputTextBox(Me))) - 1
+                ElseIf CompareStrings(command, GetResourceString(20922), False) = 0 Then
+                    page = ParseInt(GetLabelText(GetFooterLabel(Me)))
+                ElseIf CompareStrings(command, GetResourceString(20932), False) = 0 Then
+                    page = ParseInt(GetTextBoxText(GetInputTextBox(Me)))
+                End If
+
+                table = Database.OleDbDataHelper.GetPagedTable(page, pageSize, totalPages, recordCount, _lastValue)
+
+                ' No rows or a single page disables all three buttons. Page 1 disables only the
+                ' first, and the last page disables only the third.
+                If GetDataRowCount(GetTableRows(table)) = 0 OrElse totalPages = 1 Then
+                    SetControlEnabled(GetFirstButton(Me), False)
+                    SetControlEnabled(GetSecondButton(Me), False)
+                    SetControlEnabled(GetThirdButton(Me), False)
+                ElseIf page = 1 Then
+                    SetControlEnabled(GetFirstButton(Me), False)
+                    SetControlEnabled(GetSecondButton(Me), True)
+                    SetControlEnabled(GetThirdButton(Me), True)
+                ElseIf page = totalPages Then
+                    SetControlEnabled(GetFirstButton(Me), True)
+                    SetControlEnabled(GetSecondButton(Me), True)
+                    SetControlEnabled(GetThirdButton(Me), False)
+                Else
+                    SetControlEnabled(GetFirstButton(Me), True)
+                    SetControlEnabled(GetSecondButton(Me), True)
+                    SetControlEnabled(GetThirdButton(Me), True)
+                End If
+
+                ClearColumns(GetColumns(GetDataGridView(Me)))
+                SetGridDataSource(GetDataGridView(Me), GetDefaultView(table))
+                SetTextBoxText(GetInputTextBox(Me), page.ToString())
+                SetLabelText(GetFooterLabel(Me), totalPages.ToString())
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        Private Sub ShowStatusNotice(ByVal sender As Object, ByVal e As EventArgs)
+            InvokeEbd(Me, GetResourceString(20910))
+        End Sub
+
+        Private Sub ShowCompletionNotice(ByVal sender As Object, ByVal e As EventArgs)
+            InvokeEbd(Me, GetResourceString(20932))
+        End Sub
+
+        Private Sub BuildLookupParams(ByVal sender As Object, ByVal e As MouseEventArgs)
+            _lastValue = ""
+            _elapsedTicks = 0
+            ' Builds the date-range filter from both pickers. It is rebuilt on every click, before
+            ' the busy check.
+            _lastValue = ConcatAll(New String() {CStr(GetResourceString(21492)), CStr(FormatValue(GetDateTimePickerValue(GetStartDatePicker(Me)), GetResourceString(12484))), CStr(GetResourceString(14628)), CStr(FormatValue(GetDateTimePickerValue(GetEndDatePicker(Me)), GetResourceString(12484))), CStr(GetResourceString(14646))})
+            SetWorkerReportsProgress(GetSourceValue(Me), True)
+            SetWorkerSupportsCancellation(GetSourceValue(Me), True)
+            ' A click while a load is running does not start a second run.
+            If Not IsWorkerBusy(GetSourceValue(Me)) Then
+                SetVisible(GetProgressBar(Me), True)
+                RunWorker(GetSourceValue(Me))
+            End If
+        End Sub
+
+        Private Sub HandleDoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs)
+            _processedCount = 0
+            _currentPage = 1
+            _pageIndex = 0
+            _intervalMs = ToInt32Value(2000)
+            ' Runs on the worker thread and always loads page 1. Binding is passed back to the
+            ' control's thread through InvokeOnControl. _intervalMs is passed as the page size.
+            InvokeOnControl(Me, New EventHandler(AddressOf OnDataSourceEvent), New Object() {Database.OleDbDataHelper.GetPagedTable(_currentPage, _intervalMs, _pageIndex, _processedCount, _lastValue)})
+        End Sub
+
+        Private Sub HandleWorkCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
+            Try
+                SetTextBoxText(GetInputTextBox(Me), _currentPage.ToString())
+                SetLabelText(GetFooterLabel(Me), _pageIndex.ToString())
+                ' Judges emptiness by the grid's row count rather than by the table, and uses the
+                ' same button rules as FetchProduct.
+                If GetRowCount(GetRows(GetDataGridView(Me))) = 0 OrElse _pageIndex = 1 Then
+                    SetControlEnabled(GetFirstButton(Me), False)
+                    SetControlEnabled(GetSecondButton(Me), False)
+                    SetControlEnabled(GetThirdButton(Me), False)
+                ElseIf _currentPage = 1 Then
+                    SetControlEnabled(GetFirstButton(Me), False)
+                    SetControlEnabled(GetSecondButton(Me), True)
+                    SetControlEnabled(GetThirdButton(Me), True)
+                ElseIf _currentPage = _pageIndex Then
+                    SetControlEnabled(GetFirstButton(Me), True)
+                    SetControlEnabled(GetSecondButton(Me), True)
+                    SetControlEnabled(GetThirdButton(Me), False)
+                Else
+                    SetControlEnabled(GetFirstButton(Me), True)
+                    SetControlEnabled(GetSecondButton(Me), True)
+                    SetControlEnabled(GetThirdButton(Me), True)
+                End If
+            Catch ex As Exception
+            End Try
+            ExecuteEba(Me)
+            ' Sits outside the Try, so the progress bar is hidden even when setting up the buttons
+            ' fails.
+            SetVisible(GetProgressBar(Me), False)
+        End Sub
+
+    End Class
+End Namespace

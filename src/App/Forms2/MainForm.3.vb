@@ -1,0 +1,477 @@
+Imports ConfirmDialogs
+Imports MessageDialogs
+Imports System.ComponentModel
+Imports System.Text
+Imports NPOI.XSSF.UserModel
+Imports NPOI.HSSF.UserModel
+Imports NPOI.SS.UserModel
+Imports App.Timing
+Imports Maintenance
+Imports Buttons
+Imports HintTextBoxControls
+Imports DraggableImage
+Imports ResourceTable
+Namespace App.Forms2
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Private Sub ShowSaveDialog(sender As Object, e As MouseEventArgs)
+        ' The confirm text joins resource fragments around the start and end picker values, so it
+        ' changes as the pickers change.
+        Dim dialog As New ConfirmForm(CStr(GetResourceString(21392)) & CStr(GetDateTimePickerValue(GetStartDatePicker(Me))) & CStr(GetResourceString(21412)) & CStr(GetDateTimePickerValue(GetEndDatePicker(Me))) & CStr(GetResourceString(21422)), CStr(GetResourceString(10880)))
+        If ShowFormDialog(dialog) = DialogResult.OK Then
+            ' CheckValue runs only after the user confirms, and its result chooses which message
+            ' is shown.
+            If CheckValue(GetStartDatePicker(Me), GetEndDatePicker(Me)) Then
+                Dim info As New MessageDialog(CStr(GetResourceString(21364)), CStr(GetResourceString(3438)))
+                ShowFormDialog(info)
+            Else
+                Dim info As New MessageDialog(CStr(GetResourceString(21378)), CStr(GetResourceString(3438)))
+                ShowFormDialog(info)
+            End If
+        End If
+    End Sub
+
+    Private Sub HandleEnterKey(sender As Object, e As KeyPressEventArgs)
+        ' ChrW(13) is the carriage return sent by Enter. The key is marked handled so the control
+        ' does not process it further.
+        If GetKeyChar(e) = ChrW(13) Then
+            SetKeyHandled(e, True)
+            ExecuteEbn(Me)
+        End If
+    End Sub
+
+    Private Sub HandleMouseRefresh(sender As Object, e As MouseEventArgs)
+        ExecuteEbn(Me)
+    End Sub
+
+    Private Sub InitializeState()
+        ' An empty keyword starts nothing and leaves the previous state untouched.
+        If CStr(GetHpqValue(GetCustomTextBox(Me))) <> "" Then
+            ' These are replaced before the busy check, so they change even when no new run
+            ' starts.
+            _lastValue = ""
+            _elapsedTicks = 0
+            ' The query text joins the keyword and both dates, each date formatted with the same
+            ' resource format string.
+            _lastValue = CStr(GetResourceString(21036)) & CStr(GetHpqValue(GetCustomTextBox(Me))) & CStr(GetResourceString(21538)) & CStr(FormatValue(GetDateTimePickerValue(GetStartDatePicker(Me)), GetResourceString(12484))) & CStr(GetResourceString(14628)) & CStr(FormatValue(GetDateTimePickerValue(GetEndDatePicker(Me)), GetResourceString(12484))) & CStr(GetResourceString(14646))
+            ' Both flags are set on every call, before the worker is started.
+            SetWorkerReportsProgress(GetSourceValue(Me), True)
+            SetWorkerSupportsCancellation(GetSourceValue(Me), True)
+            ' A second request while the worker is busy is dropped rather than queued.
+            If Not IsWorkerBusy(GetSourceValue(Me)) Then
+                MyProgress1.Visible = True
+                RunWorker(GetSourceValue(Me))
+            End If
+        End If
+    End Sub
+
+    Private Sub UpdateProductPrice(sender As Object, e As EventArgs)
+        Dim url As String = ""
+        ' The row index is held as Long but narrowed with CInt when the row is fetched.
+        Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(DataGridView1))
+        Try
+            ' Column 10 holds the product URL. Any failure while reading it is swallowed and
+            ' leaves url empty, so the handler then does nothing.
+            url = CStr(GetCellValue(GetCellAt(GetCells(GetRowAt(GetRows(DataGridView1), CInt(rowIndex))), 10)))
+        Catch ex As Exception
+        End Try
+        ' A cell holding Nothing gives a Nothing string from CStr, and VB compares that equal to
+        ' "", so empty and null cells are both skipped.
+        If url <> "" Then
+            ' The licence check needs both conditions: the description must match the resource
+            ' string, and EndTime must compare later than LastRunTime. VB's And evaluates both
+            ' sides, so EndTime is read even when the description does not match.
+            If CType(SetupHelpers.Telemetry, TimeRecord).Description = CStr(GetResourceString(21124)) And CompareDates(CType(SetupHelpers.Telemetry, TimeRecord).EndTime, SetupHelpers.LastRunTime) > 0 Then
+                Try
+                    StartProcess(url)
+                Catch ex As Exception
+                    Dim info As New MessageDialog(CStr(GetResourceString(21160)) & CStr(GetExceptionText(ex)), CStr(GetResourceString(3438)))
+                    ShowFormDialog(info)
+                End Try
+            Else
+                Dim info As New MessageDialog(CStr(GetResourceString(21134)), CStr(GetResourceString(3438)))
+                ShowFormDialog(info)
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Same body as UpdateProductPrice, taking mouse arguments instead. Keep the two in step.
+    ''' </summary>
+    Private Sub UpdateProductPriceOnClick(sender As Object, e As MouseEventArgs)
+        Dim url As String = ""
+        Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(DataGridView1))
+        Try
+            url = CStr(GetCellValue(GetCellAt(GetCells(GetRowAt(GetRows(DataGridView1), CInt(rowIndex))), 10)))
+        Catch ex As Exception
+        End Try
+        If url <> "" Then
+            ' Same licence check as UpdateProductPrice. Change the two together.
+            If CType(SetupHelpers.Telemetry, TimeRecord).Description = CStr(GetResourceString(21124)) And CompareDates(CType(SetupHelpers.Telemetry, TimeRecord).EndTime, SetupHelpers.LastRunTime) > 0 Then
+                Try
+                    StartProcess(url)
+                Catch ex As Exception
+                    Dim info As New MessageDialog(CStr(GetResourceString(21160)) & CStr(GetExceptionText(ex)), CStr(GetResourceString(3438)))
+                    ShowFormDialog(info)
+                End Try
+            Else
+                Dim info As New MessageDialog(CStr(GetResourceString(21134)), CStr(GetResourceString(3438)))
+                ShowFormDialog(info)
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The shared helpers below take Object and cast with DirectCast. A wrong type throws
+    ''' InvalidCastException. Nothing passes the cast, but the member access then throws
+    ''' NullReferenceException.
+    ''' </summary>
+    Friend Shared Sub AddFormClosingHandler(e As Object, o As Object)
+        AddHandler DirectCast(e, Form).FormClosing, DirectCast(o, FormClosingEventHandler)
+    End Sub
+
+    Friend Shared Sub AddLoadHandler(e As Object, o As Object)
+        AddHandler DirectCast(e, Form).Load, DirectCast(o, EventHandler)
+    End Sub
+
+    Friend Shared Sub ClearState(e As Object)
+        RegisterInstance(e)
+    End Sub
+
+    ''' <summary>
+    ''' Despite the name, this builds the form's controls by running InitializeComponent.
+    ''' </summary>
+    Friend Shared Sub ClearFormCache(e As Object)
+        DirectCast(e, MainForm).InitializeComponent()
+    End Sub
+
+    Friend Shared Function GetTrackedCount(e As Object) As Integer
+        Return DirectCast(e, List(Of WeakReference)).Count
+    End Function
+
+    Friend Shared Function GetTrackedCapacity(e As Object) As Integer
+        Return DirectCast(e, List(Of WeakReference)).Capacity
+    End Function
+
+    Friend Shared Function IsTargetAlive(e As Object) As Boolean
+        Return DirectCast(e, WeakReference).IsAlive
+    End Function
+
+    ''' <summary>
+    ''' Throws if index or count is negative or the range runs past Count.
+    ''' </summary>
+    Friend Shared Sub RemoveTrackedRange(e As Object, o As Integer, count As Integer)
+        DirectCast(e, List(Of WeakReference)).RemoveRange(o, count)
+    End Sub
+
+    ''' <summary>
+    ''' Setting Capacity below Count throws ArgumentOutOfRangeException.
+    ''' </summary>
+    Friend Shared Sub SetTrackedCapacity(e As Object, o As Integer)
+        DirectCast(e, List(Of WeakReference)).Capacity = o
+    End Sub
+
+    ''' <summary>
+    ''' Returns the same reference it was given. Nothing is copied.
+    ''' </summary>
+    Friend Shared Function GetValueCopy(e As Object) As Object
+        Return e
+    End Function
+
+    ''' <summary>
+    ''' Monitor.Exit throws SynchronizationLockException if the calling thread does not hold the
+    ''' lock on this object.
+    ''' </summary>
+    Friend Shared Sub ExitMonitor(e As Object)
+        System.Threading.Monitor.Exit(e)
+    End Sub
+
+    Friend Shared Sub DisposeObject(e As Object)
+        DirectCast(e, IDisposable).Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' Passing True releases managed resources as well as unmanaged ones.
+    ''' </summary>
+    Friend Shared Sub DisposeForm(e As Object, o As Boolean)
+        DirectCast(e, MainForm).Dispose(o)
+    End Sub
+
+    ''' <summary>
+    ''' In the setters below, a Nothing argument passes the cast and clears the field.
+    ''' </summary>
+    Friend Shared Sub SetBackgroundWorker(e As Object, o As Object)
+        DirectCast(e, MainForm).SetBackgroundWorker1(DirectCast(o, BackgroundWorker))
+    End Sub
+
+    Friend Shared Sub SetDeleteMenuItem(e As Object, o As Object)
+        DirectCast(e, MainForm).删除ToolStripMenuItem = DirectCast(o, ToolStripMenuItem)
+    End Sub
+
+    Friend Shared Sub SetContextMenuStrip(e As Object, o As Object)
+        DirectCast(e, MainForm).ContextMenuStrip1 = DirectCast(o, ContextMenuStrip)
+    End Sub
+
+    Friend Shared Sub SetOpenProductMenuItem(e As Object, o As Object)
+        DirectCast(e, MainForm).打开商品网址ToolStripMenuItem = DirectCast(o, ToolStripMenuItem)
+    End Sub
+
+    Friend Shared Sub SetProgressBar(e As Object, o As Object)
+        DirectCast(e, MainForm).MyProgress1 = DirectCast(o, bq.ProgressControl)
+    End Sub
+
+    Friend Shared Sub SetDataGridView(e As Object, o As Object)
+        DirectCast(e, MainForm).DataGridView1 = DirectCast(o, DataGridView)
+    End Sub
+
+    Friend Shared Sub SetPanel3(e As Object, o As Object)
+        DirectCast(e, MainForm).MyPanel3 = DirectCast(o, bp.PanelControl)
+    End Sub
+
+    Friend Shared Sub SetSplitter2(e As Object, o As Object)
+        DirectCast(e, MainForm).Splitter2 = DirectCast(o, Splitter)
+    End Sub
+
+    Friend Shared Sub InitializeToolTip(e As Object, o As Object)
+        DirectCast(e, MainForm).SetToolTip1(DirectCast(o, ToolTip))
+    End Sub
+
+    Friend Shared Sub SetPngButton(e As Object, o As Object)
+        DirectCast(e, MainForm).PngButton1 = DirectCast(o, DraggableImageControl)
+    End Sub
+
+    Friend Shared Sub SetLabel9(e As Object, o As Object)
+        DirectCast(e, MainForm).Label9 = DirectCast(o, Label)
+    End Sub
+
+    Friend Shared Sub SetPanel2(e As Object, o As Object)
+        DirectCast(e, MainForm).MyPanel2 = DirectCast(o, bp.PanelControl)
+    End Sub
+
+    Friend Shared Sub SetLabel8(e As Object, o As Object)
+        DirectCast(e, MainForm).Label8 = DirectCast(o, Label)
+    End Sub
+
+    Friend Shared Sub SetButton3(e As Object, o As Object)
+        DirectCast(e, MainForm).Button3 = DirectCast(o, Button)
+    End Sub
+
+    Friend Shared Sub SetButton2(e As Object, o As Object)
+        DirectCast(e, MainForm).Button2 = DirectCast(o, Button)
+    End Sub
+
+    Friend Shared Sub SetTextBox1(e As Object, o As Object)
+        DirectCast(e, MainForm).TextBox1 = DirectCast(o, TextBox)
+    End Sub
+
+    Friend Shared Sub SetButton1(e As Object, o As Object)
+        DirectCast(e, MainForm).Button1 = DirectCast(o, Button)
+    End Sub
+
+    Friend Shared Sub SetDateTimePicker1(e As Object, o As Object)
+        DirectCast(e, MainForm).DateTimePicker1 = DirectCast(o, DateTimePicker)
+    End Sub
+
+    Friend Shared Sub SetLabel1(e As Object, o As Object)
+        DirectCast(e, MainForm).Label1 = DirectCast(o, Label)
+    End Sub
+
+    Friend Shared Sub SetTextBoxControl(e As Object, o As Object)
+        DirectCast(e, MainForm).MyTextBox1 = DirectCast(o, HintTextBox)
+    End Sub
+
+    Friend Shared Sub SetCrystalButton2(e As Object, o As Object)
+        DirectCast(e, MainForm).CrystalButton2 = DirectCast(o, CrystalButton)
+    End Sub
+
+    Friend Shared Sub SetCrystalButton1(e As Object, o As Object)
+        DirectCast(e, MainForm).CrystalButton1 = DirectCast(o, CrystalButton)
+    End Sub
+
+    Friend Shared Sub SetLabel2(e As Object, o As Object)
+        DirectCast(e, MainForm).Label2 = DirectCast(o, Label)
+    End Sub
+
+    Friend Shared Sub SetDateTimePicker2(e As Object, o As Object)
+        DirectCast(e, MainForm).DateTimePicker2 = DirectCast(o, DateTimePicker)
+    End Sub
+
+    Friend Shared Sub SetSplitter1(e As Object, o As Object)
+        DirectCast(e, MainForm).Splitter1 = DirectCast(o, Splitter)
+    End Sub
+
+    Friend Shared Sub SetPanel1(e As Object, o As Object)
+        DirectCast(e, MainForm).MyPanel1 = DirectCast(o, bp.PanelControl)
+    End Sub
+
+    Friend Shared Function GetContextMenuStrip(e As Object) As Object
+        Return DirectCast(e, MainForm).ContextMenuStrip1
+    End Function
+
+    Friend Shared Sub SuspendControlLayout(e As Object)
+        DirectCast(e, Control).SuspendLayout()
+    End Sub
+
+    Friend Shared Function GetDataGridView(e As Object) As Object
+        Return DirectCast(e, MainForm).DataGridView1
+    End Function
+
+    Friend Shared Sub BeginInitialize(e As Object)
+        DirectCast(e, ISupportInitialize).BeginInit()
+    End Sub
+
+    Friend Shared Function GetPanel3(e As Object) As Object
+        Return DirectCast(e, MainForm).MyPanel3
+    End Function
+
+    Friend Shared Function GetPanel2(e As Object) As Object
+        Return DirectCast(e, MainForm).MyPanel2
+    End Function
+
+    Friend Shared Function GetPanel1(e As Object) As Object
+        Return DirectCast(e, MainForm).MyPanel1
+    End Function
+
+    Friend Shared Function GetDeleteMenuItem(e As Object) As Object
+        Return DirectCast(e, MainForm).删除ToolStripMenuItem
+    End Function
+
+    ''' <summary>
+    ''' Strings are looked up by integer id, and the result is returned as Object. Callers wrap it
+    ''' in CStr.
+    ''' </summary>
+    Friend Shared Function GetResourceString(e As Integer) As Object
+        Return ResourceStrings.GetString(e)
+    End Function
+
+    Friend Shared Sub SetItemName(e As Object, o As Object)
+        DirectCast(e, ToolStripItem).Name = CStr(o)
+    End Sub
+
+    Friend Shared Sub SetItemSize(e As Object, o As Size)
+        DirectCast(e, ToolStripItem).Size = o
+    End Sub
+
+    Friend Shared Sub SetItemText(e As Object, o As Object)
+        DirectCast(e, ToolStripItem).Text = CStr(o)
+    End Sub
+
+    Friend Shared Function GetToolStripItems(e As Object) As Object
+        Return DirectCast(e, ToolStrip).Items
+    End Function
+
+    Friend Shared Function GetOpenProductMenuItem(e As Object) As Object
+        Return DirectCast(e, MainForm).打开商品网址ToolStripMenuItem
+    End Function
+
+    Friend Shared Sub AddToolStripItems(e As Object, o As Object)
+        ' The argument must be a ToolStripItem array. An array of another element type fails the
+        ' cast even when every element is a ToolStripItem.
+        DirectCast(e, ToolStripItemCollection).AddRange(DirectCast(o, ToolStripItem()))
+    End Sub
+
+    Friend Shared Sub SetControlName(e As Object, o As Object)
+        DirectCast(e, Control).Name = CStr(o)
+    End Sub
+
+    Friend Shared Sub SetControlSize(e As Object, o As Size)
+        DirectCast(e, Control).Size = o
+    End Sub
+
+    Friend Shared Function GetProgressBar(e As Object) As Object
+        Return DirectCast(e, MainForm).MyProgress1
+    End Function
+
+    Friend Shared Function GetResourceObject(e As Object, o As Object) As Object
+        ' GetObject returns Nothing for an unknown name. Passed on to SetBackgroundImage, that
+        ' clears the image.
+        Return DirectCast(e, System.Resources.ResourceManager).GetObject(CStr(o))
+    End Function
+
+    Friend Shared Sub SetBackgroundImage(e As Object, o As Object)
+        DirectCast(e, Control).BackgroundImage = DirectCast(o, Image)
+    End Sub
+
+    Friend Shared Sub SetLocation(e As Object, o As Point)
+        DirectCast(e, Control).Location = o
+    End Sub
+
+    Friend Shared Sub SetProgressValue(e As Object, o As Long)
+        DirectCast(e, bq.ProgressControl).SetValue(o)
+    End Sub
+
+    Friend Shared Sub SetProgressTitle(e As Object, o As Object)
+        DirectCast(e, bq.ProgressControl).SetTitle(CStr(o))
+    End Sub
+
+    Friend Shared Sub SetProgressMessage(e As Object, o As Object)
+        DirectCast(e, bq.ProgressControl).SetMessage(CStr(o))
+    End Sub
+
+    Friend Shared Sub SetTabIndex(e As Object, o As Integer)
+        DirectCast(e, Control).TabIndex = o
+    End Sub
+
+    Friend Shared Sub SetVisible(e As Object, o As Boolean)
+        DirectCast(e, Control).Visible = o
+    End Sub
+
+    Friend Shared Sub SetAllowUserToAddRows(e As Object, o As Boolean)
+        DirectCast(e, DataGridView).AllowUserToAddRows = o
+    End Sub
+
+    Friend Shared Sub SetAllowUserToDeleteRows(e As Object, o As Boolean)
+        DirectCast(e, DataGridView).AllowUserToDeleteRows = o
+    End Sub
+
+    Friend Shared Sub SetAllowUserToResizeRows(e As Object, o As Boolean)
+        DirectCast(e, DataGridView).AllowUserToResizeRows = o
+    End Sub
+
+    ''' <summary>
+    ''' Each component must be 0 to 255, or FromArgb throws ArgumentException. Alpha is always 255,
+    ''' so CreateColor(255, 255, 255) gives opaque white.
+    ''' </summary>
+    Friend Shared Function CreateColor(e As Integer, o As Integer, blue As Integer) As Color
+        Return Color.FromArgb(e, o, blue)
+    End Function
+
+    Friend Shared Sub SetCellStyleBackColor(e As Object, o As Color)
+        DirectCast(e, DataGridViewCellStyle).BackColor = o
+    End Sub
+
+    Friend Shared Sub SetAlternatingRowsCellStyle(e As Object, o As Object)
+        DirectCast(e, DataGridView).AlternatingRowsDefaultCellStyle = DirectCast(o, DataGridViewCellStyle)
+    End Sub
+
+    Friend Shared Sub SetAutoSizeColumnsMode(e As Object, o As DataGridViewAutoSizeColumnsMode)
+        DirectCast(e, DataGridView).AutoSizeColumnsMode = o
+    End Sub
+
+    Friend Shared Function GetWhiteColor() As Color
+        Return Color.White
+    End Function
+
+    Friend Shared Sub SetBackgroundColor(e As Object, o As Color)
+        DirectCast(e, DataGridView).BackgroundColor = o
+    End Sub
+
+    Friend Shared Sub SetBorderStyle(e As Object, o As BorderStyle)
+        DirectCast(e, DataGridView).BorderStyle = o
+    End Sub
+
+    Friend Shared Sub SetCellBorderStyle(e As Object, o As DataGridViewCellBorderStyle)
+        DirectCast(e, DataGridView).CellBorderStyle = o
+    End Sub
+
+    Friend Shared Sub SetClipboardCopyMode(e As Object, o As DataGridViewClipboardCopyMode)
+        DirectCast(e, DataGridView).ClipboardCopyMode = o
+    End Sub
+
+    Friend Shared Sub SetColumnHeadersBorderStyle(e As Object, o As DataGridViewHeaderBorderStyle)
+        DirectCast(e, DataGridView).ColumnHeadersBorderStyle = o
+    End Sub
+
+End Class
+End Namespace

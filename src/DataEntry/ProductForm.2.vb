@@ -1,0 +1,37 @@
+Imports MySql.Data.MySqlClient
+Imports System.Drawing.Printing
+Imports System.IO.Path
+Imports System
+Imports System.Security.Cryptography
+Namespace DataEntry
+Partial Friend Class ProductForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ExportWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents RefreshWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents RefreshTimer As System.Windows.Forms.Timer
+
+    Private Sub HandleFormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        ' AppShell.avs is set back to 0 whenever this form starts closing.
+        AppShell.avs = 0
+    End Sub
+
+    Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim baseDate As Date
+        ' Both connections are set from the same SessionCache.
+        ApplyRecord(_connection, Maintenance.SetupHelpers.SessionCache)
+        ApplyRecord(_dbConnection, Maintenance.SetupHelpers.SessionCache)
+        ResetGridState(Me)
+        ' _pageIndex and _pageSize hold the grid's header height and template row height as they
+        ' stand after ResetGridState.
+        _pageIndex = GetColumnHeaderHeight(GetProductGrid(Me))
+        _pageSize = GetRowHeight(GetGridRowTemplate(GetProductGrid(Me)))
+        RefreshRowLayout(Me)
+        baseDate = ParseDate(FormatValue(GetPickerDate(GetDateTimePicker1(Me)), GetResourceString(20684)))
+        ' The range starts three days before baseDate and ends on it: a base of day 10 puts
+        ' DateTimePicker1 on day 7 and DateTimePicker2 on day 10.
+        SetPickerDate(GetDateTimePicker1(Me), ParseDate(JoinText(FormatDate(baseDate.AddDays(-3)), GetResourceString(20708))))
+        SetPickerDate(GetDateTimePicker2(Me), ParseDate(JoinText(FormatDate(baseDate), GetResourceString(20730))))
+    End Sub
+End Class
+End Namespace

@@ -1,0 +1,219 @@
+Namespace DataEntry
+    Partial Friend Class ProductForm
+        Inherits Form
+
+        Private Sub ApplyCaptions()
+
+            Call ClearColumns(GetColumns(GetProductGrid(Me)))
+            Call SetGridDataSource(GetProductGrid(Me), Nothing)
+            AddGridColumn(GetColumns(GetProductGrid(Me)), FormatInt(0), GetResourceString(22216))
+            AddGridColumn(GetColumns(GetProductGrid(Me)), FormatInt(1), GetResourceString(20776))
+            AddGridColumn(GetColumns(GetProductGrid(Me)), FormatInt(2), GetResourceString(20788))
+            AddGridColumn(GetColumns(GetProductGrid(Me)), FormatInt(3), GetResourceString(20800))
+            AddGridColumn(GetColumns(GetProductGrid(Me)), FormatInt(4), GetResourceString(20812))
+            AddGridColumn(GetColumns(GetProductGrid(Me)), FormatInt(5), GetResourceString(20820))
+            AddGridColumn(GetColumns(GetProductGrid(Me)), FormatInt(6), GetResourceString(20832))
+            AddGridColumn(GetColumns(GetProductGrid(Me)), FormatInt(7), GetResourceString(20842))
+            AddGridColumn(GetColumns(GetProductGrid(Me)), FormatInt(8), GetResourceString(20854))
+            AddGridColumn(GetColumns(GetProductGrid(Me)), FormatInt(9), GetResourceString(20866))
+            AddGridColumn(GetColumns(GetProductGrid(Me)), FormatInt(10), GetResourceString(20878))
+
+        End Sub
+
+        ''' <summary>
+        ''' Numbers row headers from 1 but skips the last row, which is left unnumbered. With 5
+        ''' rows, headers 1 to 4 are set.
+        ''' </summary>
+        Private Sub OnGridRowsAdded(e As Object, o As DataGridViewRowsAddedEventArgs)
+            Dim i As Integer
+            For i = 0 To GetRowCount(GetGridRows(GetProductGrid(Me))) - 2
+                SetCellValue(GetRowHeaderCell(GetRowAt(GetGridRows(GetProductGrid(Me)), i)), (i + 1).ToString())
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' Renumbers the same way after a removal so the numbers stay in sequence.
+        ''' </summary>
+        Private Sub OnGridRowsRemoved(e As Object, o As DataGridViewRowsRemovedEventArgs)
+            Dim i As Integer
+            For i = 0 To GetRowCount(GetGridRows(GetProductGrid(Me))) - 2
+                SetCellValue(GetRowHeaderCell(GetRowAt(GetGridRows(GetProductGrid(Me)), i)), (i + 1).ToString())
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' If the selected row is the last row, the selection is cleared so that row does not stay
+        ''' selected. Any exception, such as there being no selected row, is swallowed.
+        ''' </summary>
+        Private Sub OnRecordValidated(e As Object, o As EventArgs)
+            Try
+
+                Dim Cenzuo As Boolean = GetBandIndex(GetSelectedRowAt(GetSelectedRows(GetProductGrid(Me)), 0)) = GetRowCount(GetGridRows(GetProductGrid(Me))) - 1
+
+                If Cenzuo Then
+                    Call ClearGridSelection(GetProductGrid(Me))
+                End If
+
+            Catch ex As Exception
+
+            End Try
+
+        End Sub
+
+        ''' <summary>
+        ''' The last row fills the grid's leftover height and is read-only. The row before it goes
+        ''' back to the template height and becomes editable again.
+        ''' </summary>
+        Private Sub SaveGridChanges()
+
+            Dim pagenum As Int32
+            Dim pagejustnum As Int32
+            Dim pagethissum As Int32
+
+            pagejustnum = GetColumnHeaderHeight(GetProductGrid(Me))
+            pagenum = GetRowHeight(GetGridRowTemplate(GetProductGrid(Me)))
+
+            LateCallMember(LateGetMember(GetGridDataSource(GetProductGrid(Me)), Nothing, GetResourceString(20890), New Object() {}, Nothing, Nothing, Nothing), Nothing, GetResourceString(8810), New Object() {Nothing, ""}, Nothing, Nothing, Nothing, True)
+
+            pagethissum = GetGridRowCount(GetProductGrid(Me)) - 1
+
+            Try
+
+                If pagethissum = 0 Then
+                    ' For example, a control height of 400, a header of 30 and a row height of 22
+                    ' with 5 rows give 400 - 30 - 4*22 = 282.
+                    SetGridRowHeight(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum), GetControlHeight(GetProductGrid(Me)) - pagejustnum - (GetGridRowCount(GetProductGrid(Me)) - 1) * pagenum)
+                    SetRowReadOnly(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum), True)
+                Else
+                    SetRowReadOnly(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum - 1), False)
+                    SetGridRowHeight(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum - 1), pagenum)
+
+                    ' When the rows already overflow the control, the filler row is cut to 10 so
+                    ' no negative height is set.
+                    If pagejustnum + (GetGridRowCount(GetProductGrid(Me)) - 1) * pagenum > GetControlHeight(GetProductGrid(Me)) Then
+                        SetGridRowHeight(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum), 10)
+                        SetRowReadOnly(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum), True)
+                    Else
+                        SetGridRowHeight(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum), GetControlHeight(GetProductGrid(Me)) - pagejustnum - (GetGridRowCount(GetProductGrid(Me)) - 1) * pagenum)
+                        SetRowReadOnly(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum), True)
+                    End If
+                End If
+
+            Catch ex As Exception
+
+            End Try
+
+        End Sub
+
+        Private Sub BindDataSource(e As DataTable, o As EventArgs)
+
+            Call ClearColumns(GetColumns(GetProductGrid(Me)))
+            SetGridDataSource(GetProductGrid(Me), e)
+
+        End Sub
+
+        Private Sub ShowInfoMessage(e As Object, o As EventArgs)
+            ShowMessageText(Me, GetResourceString(20902))
+        End Sub
+
+        ''' <summary>
+        ''' The method returns early if IsReadyToSave is already true. Otherwise it calls
+        ''' IsSelectionValid and continues only if IsReadyToSave is true afterwards.
+        ''' </summary>
+        Public Sub LoadRecords(e As String)
+
+            Dim pagesum As Int32
+            Dim recordsum As Int32
+            Dim _result As DataTable
+            Dim args As Int32
+            Dim pagenum As Int32
+
+            If Not ValidateInput(Me) Then
+                Return
+            End If
+
+            If IsReadyToSave(_connection) Then
+                Return
+            End If
+
+            If Not IsReadyToSave(_connection) Then
+                IsSelectionValid(_connection)
+            End If
+
+            If IsReadyToSave(_connection) Then
+
+                Try
+                    _offset = 0
+                    recordsum = 0
+                    args = 1
+                    pagesum = 0
+                    pagenum = ConvertToInt(1000)
+
+                    ' args is the page to load. If e matches no case, args stays at 1.
+                    Select Case e
+                        Case GetResourceString(20910)
+                            args = ParseInt(GetTextBoxText(GetTextBox1(Me))) + 1
+                        Case GetResourceString(20902)
+                            args = ParseInt(GetTextBoxText(GetTextBox1(Me))) - 1
+                        Case GetResourceString(20922)
+                            args = ParseInt(GetLabelText(GetLabel9(Me)))
+                        Case GetResourceString(20932)
+                            args = ParseInt(GetTextBoxText(GetTextBox1(Me)))
+                    End Select
+
+                    ' The button states below read pagesum after this call.
+                    _result = ak.DataLoader.cqp(args, pagenum, pagesum, recordsum, _commandParameters, CType(GetRecordSource(_connection), MySql.Data.MySqlClient.MySqlConnection))
+
+                    ' An empty result or a single page disables all three buttons. Page 1 disables
+                    ' only Button1, and the last page disables only Button3.
+                    If GetTableRowCount(GetTableRows(_result)) = 0 OrElse pagesum = 1 Then
+                        Call SetControlEnabled(GetButton1(Me), False)
+                        Call SetControlEnabled(GetButton2(Me), False)
+                        Call SetControlEnabled(GetButton3(Me), False)
+                    ElseIf args = 1 Then
+                        Call SetControlEnabled(GetButton1(Me), False)
+                        Call SetControlEnabled(GetButton2(Me), True)
+                        Call SetControlEnabled(GetButton3(Me), True)
+                    ElseIf args = pagesum Then
+                        Call SetControlEnabled(GetButton1(Me), True)
+                        Call SetControlEnabled(GetButton2(Me), True)
+                        Call SetControlEnabled(GetButton3(Me), False)
+                    Else
+                        Call SetControlEnabled(GetButton1(Me), True)
+                        Call SetControlEnabled(GetButton2(Me), True)
+                        Call SetControlEnabled(GetButton3(Me), True)
+                    End If
+
+                    ' Columns are cleared first so none from the previous source stay beside the
+                    ' new table's columns.
+                    Call ClearColumns(GetColumns(GetProductGrid(Me)))
+                    SetGridDataSource(GetProductGrid(Me), GetTableView(_result))
+                    ' The text box and label are written only after a successful load. An
+                    ' exception leaves their old values in place.
+                    SetTextBoxText(GetTextBox1(Me), args.ToString())
+                    SetLabelText(GetLabel9(Me), pagesum.ToString())
+
+                Catch ex As Exception
+
+                End Try
+
+                Try
+                    HasPendingChanges(_connection)
+                Catch ex As Exception
+
+                End Try
+
+            End If
+
+        End Sub
+
+        Private Sub ShowWarningMessage(e As Object, o As EventArgs)
+            ShowMessageText(Me, GetResourceString(20910))
+        End Sub
+
+        Private Sub ShowNotFoundMessage(e As Object, o As EventArgs)
+            ShowMessageText(Me, GetResourceString(20932))
+        End Sub
+
+    End Class
+End Namespace

@@ -49,5 +49,8 @@ Namespace App
         Private Sub PngButton1_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PngButton1.MouseClick
             Me.Close()
         End Sub
+        Friend Shared Sub Start(ByVal o As Object)
+        End Sub
+
     End Class
 End Namespace

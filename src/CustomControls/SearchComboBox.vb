@@ -6,7 +6,7 @@ Partial Friend Class SearchComboBox
     Private _hintText As String = ""
     Private _hintActive As Boolean = True
     Private _hasText As Boolean = False
-    Private _dataType As TextDataType = TextDataType.Text
+    Private _dataType As HintTextBoxControls.HintTextBox.TextDataType = HintTextBoxControls.HintTextBox.TextDataType.AnyText
     Private _contextMenu As ContextMenuStrip = New ContextMenuStrip()
     Private _customContextMenu As Boolean = False
     Private _autoCompleteDropdown As Boolean = False
@@ -82,11 +82,11 @@ Partial Friend Class SearchComboBox
     <System.ComponentModel.Browsable(True)>
     <System.ComponentModel.DefaultValue(1)>
     <System.ComponentModel.Category("MyCustomize")>
-    Public Property DataType As TextDataType
+    Public Property DataType As HintTextBoxControls.HintTextBox.TextDataType
         Get
             Return _dataType
         End Get
-        Set(ByVal value As TextDataType)
+        Set(ByVal value As HintTextBoxControls.HintTextBox.TextDataType)
             _dataType = value
         End Set
     End Property
@@ -213,7 +213,7 @@ Partial Friend Class SearchComboBox
     ''' </summary>
     Private Sub SearchComboBox_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
         Select Case DataType
-            Case TextDataType.WholeNumber
+            Case HintTextBoxControls.HintTextBox.TextDataType.WholeNumber
                 If Char.IsDigit(e.KeyChar) Or e.KeyChar = ChrW(8) Or CStr(e.KeyChar) = CStr(ResourceTable.ResourceStrings.jsj(23580)) Then
                     ' The resource character 23580 is allowed only as the first character.
                     If CStr(e.KeyChar) = CStr(ResourceTable.ResourceStrings.jsj(23580)) And Text.Length > 0 Then
@@ -235,7 +235,7 @@ Partial Friend Class SearchComboBox
                     e.Handled = True
                 End If
 
-            Case TextDataType.DecimalNumber
+            Case HintTextBoxControls.HintTextBox.TextDataType.DecimalNumber
                 If Char.IsDigit(e.KeyChar) Or e.KeyChar = ChrW(8) Or CStr(e.KeyChar) = CStr(ResourceTable.ResourceStrings.jsj(25876)) Or CStr(e.KeyChar) = CStr(ResourceTable.ResourceStrings.jsj(23580)) Then
                     If CStr(e.KeyChar) = CStr(ResourceTable.ResourceStrings.jsj(23580)) And Text.Length > 0 Then
                         e.Handled = True
@@ -256,7 +256,7 @@ Partial Friend Class SearchComboBox
                     e.Handled = True
                 End If
 
-            Case TextDataType.IPAddress
+            Case HintTextBoxControls.HintTextBox.TextDataType.IPAddress
                 ' The check assumes the key lands at the end of Text, whatever the caret position.
                 ' For example, with Text "10.0." a typed "." gives "10.0..", which fails, so it is
                 ' blocked.

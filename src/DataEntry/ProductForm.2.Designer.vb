@@ -10,7 +10,7 @@ Partial Class ProductForm
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents CrystalButton1 As bl.CrystalButton
+    Friend WithEvents CrystalButton1 As Buttons.CrystalButton
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents DateTimePicker2 As System.Windows.Forms.DateTimePicker
     Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker

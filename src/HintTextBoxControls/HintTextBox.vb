@@ -18,6 +18,14 @@ Partial Friend Class HintTextBox
     Private DeleteMenuItem As ToolStripMenuItem
     Private m_isFocused As Boolean
 
+    ''' <summary>What the box accepts from the keyboard.</summary>
+    Public Enum TextDataType
+        AnyText
+        WholeNumber
+        DecimalNumber
+        IPAddress
+    End Enum
+
     <DescriptionAttribute("是否显示自定义的右键菜单."), DefaultValueAttribute(False), CategoryAttribute("MyCustomize")>
     Public Property ShowCustomMenu As Boolean
         Get
@@ -217,7 +225,7 @@ Partial Friend Class HintTextBox
 
                 Exit Sub
 
-            Case TextDataType.IntegerNumber
+            Case TextDataType.WholeNumber
 
                 If Char.IsDigit(e.KeyChar) Or e.KeyChar = Chr(8) Or e.KeyChar = "-" Then '8为退格输入
                     ' The minus sign is accepted only while the box is empty. The check uses the

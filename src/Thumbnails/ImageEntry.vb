@@ -44,7 +44,7 @@ Friend Class ImageEntry
     End Sub
 
     Public Sub New( _
-        ByVal value, ByVal image As System.Drawing.Image)
+        ByVal value As Object, ByVal image As System.Drawing.Image)
 
         Me._value = value
         Me._image = image

@@ -59,9 +59,9 @@ Namespace x
             ' Maximizing then fills only the working area, not the taskbar, of the screen the form
             ' is on at load time.
             Me.MaximizedBounds = Screen.GetWorkingArea(Me)
-            Maintenance.SetupHelpers.Logger.aqw(New u.DialogHost.CloseCallback(AddressOf DialogHost_Closed))
+            Maintenance.SetupHelpers.Logger.AddCloseCallback(New u.DialogHost.CloseCallback(AddressOf DialogHost_Closed))
             ResetView()
-            Maintenance.SetupHelpers.Logger.aqt(New u.DialogHost.ResultCallback(AddressOf DialogHost_Result))
+            Maintenance.SetupHelpers.Logger.AddResultCallback(New u.DialogHost.ResultCallback(AddressOf DialogHost_Result))
             RefreshView()
             ' The start page is opened once. Its flag keeps any later run of this code from adding
             ' a second tab.
@@ -149,7 +149,7 @@ Namespace x
             Dim value As String = ""
             ' An empty result shows the AppUi form. Any other value stores a registry value and
             ' then shows the login form.
-            value = CStr(Maintenance.SetupHelpers.aaj(Maintenance.SetupHelpers.ReadTertiaryRegistryValue(), CStr(ResourceTable.ResourceStrings.jsj(5744))))
+            value = CStr(Maintenance.SetupHelpers.ResolveValue(Maintenance.SetupHelpers.ReadTertiaryRegistryValue(), CStr(ResourceTable.ResourceStrings.jsj(5744))))
             If value <> "" Then
                 Maintenance.SetupHelpers.WriteSecondaryRegistryValue(CStr(ResourceTable.ResourceStrings.jsj(10892)))
                 Dim login As New App.Login2.LoginForm

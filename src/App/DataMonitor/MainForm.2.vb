@@ -5,11 +5,6 @@ Namespace App.DataMonitor
     Partial Friend Class MainForm
         Inherits System.Windows.Forms.Form
 
-        Private _currentPage As Integer
-        Private _fetchedCount As Integer
-        Private _intervalMs As Integer
-        Private _elapsedTicks As Long
-
         Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
             ' Clears IsRunning on the shell form so it can tell this screen has closed.
             CType(ReadOwnerForm(ReadSharedInstance()), x.AppShell).IsRunning = False

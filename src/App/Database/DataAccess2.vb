@@ -210,5 +210,8 @@ Partial Class DataAccess2
         Return ResourceTable.ResourceStrings.jsj(id)
     End Function
 
+    Friend Shared Sub RegisterInstance(ByVal o As Object)
+    End Sub
+
 End Class
 End Namespace

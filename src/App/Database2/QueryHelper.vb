@@ -211,5 +211,8 @@ Namespace App.Database2
             Return CDate(value)
         End Function
 
+        Friend Shared Sub AttachInstance(ByVal o As Object)
+        End Sub
+
     End Class
 End Namespace

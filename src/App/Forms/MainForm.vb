@@ -40,8 +40,8 @@ Partial Friend Class MainForm
     Friend WithEvents _endDatePicker As System.Windows.Forms.DateTimePicker
     Friend WithEvents _startDatePicker As System.Windows.Forms.DateTimePicker
     Friend WithEvents _startDateLabel As System.Windows.Forms.Label
-    Friend WithEvents _secondaryButton As bl.CrystalButton
-    Friend WithEvents _primaryButton As bl.CrystalButton
+    Friend WithEvents _secondaryButton As Buttons.CrystalButton
+    Friend WithEvents _primaryButton As Buttons.CrystalButton
     Friend WithEvents _searchBox As HintTextBoxControls.HintTextBox
     Friend WithEvents _pngButton As DraggableImage.DraggableImageControl
     Friend WithEvents _toolTip As System.Windows.Forms.ToolTip

@@ -4,12 +4,6 @@ Namespace App.Forms2
     Partial Friend Class MainForm
         Inherits Form
 
-        Private _processedCount As Integer
-        Private _currentPage As Integer
-        Private _pageIndex As Integer
-        Private _intervalMs As Integer
-        Private _elapsedTicks As Long
-
         Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
             DirectCast(GetMainHostForm(GetAppHost()), Global.x.AppShell).avp = False
         End Sub

@@ -73,5 +73,8 @@ Partial Class LoginForm
         Me.Close()
     End Sub
 
+    Friend Shared Sub PrepareInstance(ByVal o As Object)
+    End Sub
+
 End Class
 End Namespace

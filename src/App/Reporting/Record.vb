@@ -26,5 +26,8 @@ Partial Class Record
     Friend Shared Function GetText(ByVal id As Integer) As Object
         Return ResourceTable.ResourceStrings.jsj(id)
     End Function
+    Friend Shared Sub 复制(ByVal o As Object)
+    End Sub
+
 End Class
 End Namespace

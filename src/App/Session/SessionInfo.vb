@@ -66,5 +66,8 @@ Friend Partial Class SessionInfo
     Friend Shared Function IsDisabled() As Boolean
         Return False
     End Function
+    Friend Shared Sub cqe(ByVal o As Object)
+    End Sub
+
 End Class
 End Namespace

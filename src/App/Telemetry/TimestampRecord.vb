@@ -40,7 +40,7 @@ Namespace App.Telemetry
         End Sub
 
         Friend Shared Sub FlushPending()
-            Housekeeper.jus()
+            Bootstrap.Bootstrapper.jus()
         End Sub
 
         Friend Shared Function GetCurrentTime() As Date
@@ -48,7 +48,7 @@ Namespace App.Telemetry
         End Function
 
         Friend Shared Function LookupResource(e As Integer) As Object
-            Return ResourceLookup.jsj(e)
+            Return ResourceTable.ResourceStrings.jsj(e)
         End Function
 
         Friend Shared Function FormatValue(e As Object, o As Object) As Object
@@ -58,6 +58,9 @@ Namespace App.Telemetry
         Friend Shared Function ParseDate(e As Object) As Date
             Return CDate(CStr(e))
         End Function
+
+        Friend Shared Sub Register(ByVal o As Object)
+        End Sub
 
     End Class
 End Namespace

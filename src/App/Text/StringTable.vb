@@ -362,5 +362,16 @@ Partial Friend Class StringTable
         Return UBound(CType(values, Array), dimension)
     End Function
 
+    Friend Shared Sub SetCell(ByVal values As Object, ByVal row As Integer, ByVal index As Integer, ByVal value As Object)
+        CType(values, String(,))(row, index) = DirectCast(value, String)
+    End Sub
+
+    Friend Shared Function GetCell(ByVal values As Object, ByVal row As Integer, ByVal index As Integer) As Object
+        Return CType(values, String(,))(row, index)
+    End Function
+
+    Friend Shared Sub Attach(ByVal o As Object)
+    End Sub
+
 End Class
 End Namespace

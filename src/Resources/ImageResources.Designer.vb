@@ -24,7 +24,7 @@ Namespace Resources
         Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
                 If Object.ReferenceEquals(resourceMan, Nothing) Then
-                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager(CStr(GetResourceString(196)), GetType(ImageResources).Assembly)
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.Resources.BlankResourceManager(CStr(GetResourceString(196)), GetType(ImageResources).Assembly)
                     resourceMan = temp
                 End If
                 Return CType(resourceMan, Global.System.Resources.ResourceManager)

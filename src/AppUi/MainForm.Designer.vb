@@ -54,12 +54,12 @@ Namespace AppUi
         'Button2
         '
         Me.Button2.BackColor = System.Drawing.Color.Transparent
-        Me.Button2.ButtonBackColor = System.Drawing.Color.FromArgb(34, 147, 26)
+        Me.Button2.ButtonColor = System.Drawing.Color.FromArgb(34, 147, 26)
         Me.Button2.ButtonText = "Button2"
         Me.Button2.ButtonOpacity = 192
-        Me.Button2.BorderWidth = 255
-        Me.Button2.ButtonAlpha = 255
-        Me.Button2.BorderColor = System.Drawing.Color.White
+        Me.Button2.HoverOpacity = 255
+        Me.Button2.PressedOpacity = 255
+        Me.Button2.TextColor = System.Drawing.Color.White
         Me.Button2.Font = New System.Drawing.Font("宋体", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Button2.Location = New System.Drawing.Point(187, 9)
         Me.Button2.Margin = New System.Windows.Forms.Padding(4)
@@ -70,12 +70,12 @@ Namespace AppUi
         'Button1
         '
         Me.Button1.BackColor = System.Drawing.Color.Transparent
-        Me.Button1.ButtonBackColor = System.Drawing.Color.FromArgb(34, 147, 26)
+        Me.Button1.ButtonColor = System.Drawing.Color.FromArgb(34, 147, 26)
         Me.Button1.ButtonText = "Button1"
         Me.Button1.ButtonOpacity = 192
-        Me.Button1.BorderWidth = 255
-        Me.Button1.ButtonAlpha = 255
-        Me.Button1.BorderColor = System.Drawing.Color.White
+        Me.Button1.HoverOpacity = 255
+        Me.Button1.PressedOpacity = 255
+        Me.Button1.TextColor = System.Drawing.Color.White
         Me.Button1.Font = New System.Drawing.Font("宋体", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Button1.Location = New System.Drawing.Point(78, 9)
         Me.Button1.Margin = New System.Windows.Forms.Padding(4)

@@ -97,12 +97,12 @@ Partial Class ConfirmForm
         'Button2
         '
         Me.Button2.BackColor = System.Drawing.Color.Transparent
-        Me.Button2.BaseColor = System.Drawing.Color.FromArgb(34, 147, 26)
-        Me.Button2.Caption = "No"
-        Me.Button2.Radius = 192
-        Me.Button2.Alpha = 255
-        Me.Button2.BorderWidth = 255
-        Me.Button2.HoverColor = System.Drawing.Color.White
+        Me.Button2.ButtonColor = System.Drawing.Color.FromArgb(34, 147, 26)
+        Me.Button2.ButtonText = "No"
+        Me.Button2.ButtonOpacity = 192
+        Me.Button2.HoverOpacity = 255
+        Me.Button2.PressedOpacity = 255
+        Me.Button2.TextColor = System.Drawing.Color.White
         Me.Button2.Font = New System.Drawing.Font("Arial", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Button2.Location = New System.Drawing.Point(296, 6)
         Me.Button2.Margin = New System.Windows.Forms.Padding(4)
@@ -113,12 +113,12 @@ Partial Class ConfirmForm
         'Button1
         '
         Me.Button1.BackColor = System.Drawing.Color.Transparent
-        Me.Button1.BaseColor = System.Drawing.Color.FromArgb(34, 147, 26)
-        Me.Button1.Caption = "OK"
-        Me.Button1.Radius = 192
-        Me.Button1.Alpha = 255
-        Me.Button1.BorderWidth = 255
-        Me.Button1.HoverColor = System.Drawing.Color.White
+        Me.Button1.ButtonColor = System.Drawing.Color.FromArgb(34, 147, 26)
+        Me.Button1.ButtonText = "OK"
+        Me.Button1.ButtonOpacity = 192
+        Me.Button1.HoverOpacity = 255
+        Me.Button1.PressedOpacity = 255
+        Me.Button1.TextColor = System.Drawing.Color.White
         Me.Button1.Font = New System.Drawing.Font("Arial", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Button1.Location = New System.Drawing.Point(207, 6)
         Me.Button1.Margin = New System.Windows.Forms.Padding(4)

@@ -84,19 +84,19 @@ Namespace Database
             reader = ole.ExecuteReader()
             reso = reader.Read()
             If reso Then
-                temp.csg = CLng(reader.GetValue(0))
-                temp.csh = CDate(reader.GetValue(1))
-                temp.csi = CStr(reader.GetValue(2))
-                temp.csj = CStr(reader.GetValue(3))
-                temp.csk = CStr(reader.GetValue(4))
-                temp.csl = CDbl(reader.GetValue(5))
-                temp.csm = CDbl(reader.GetValue(6))
-                temp.csn = CDbl(reader.GetValue(7))
-                temp.cso = CDbl(reader.GetValue(8))
-                temp.csp = CStr(reader.GetValue(9))
-                temp.csq = CStr(reader.GetValue(10))
-                temp.csr = CStr(reader.GetValue(11))
-                temp.css = CStr(reader.GetValue(12))
+                temp.Id = CLng(reader.GetValue(0))
+                temp.RecordDate = CDate(reader.GetValue(1))
+                temp.ItemId = CStr(reader.GetValue(2))
+                temp.Title = CStr(reader.GetValue(3))
+                temp.ShopName = CStr(reader.GetValue(4))
+                temp.Price = CDbl(reader.GetValue(5))
+                temp.Sales = CDbl(reader.GetValue(6))
+                temp.ReviewCount = CDbl(reader.GetValue(7))
+                temp.Rating = CDbl(reader.GetValue(8))
+                temp.Category = CStr(reader.GetValue(9))
+                temp.Location = CStr(reader.GetValue(10))
+                temp.Url = CStr(reader.GetValue(11))
+                temp.Remark = CStr(reader.GetValue(12))
                 reader.Close()
                 rowdetail = temp
             Else
@@ -133,18 +133,18 @@ Namespace Database
                 ole.Parameters.AddRange(paramarr)
             End If
             With CType(record, al.ProductInfo)
-                paramarr(0).Value = .csh
-                paramarr(1).Value = .csi
-                paramarr(2).Value = .csj
-                paramarr(3).Value = .csk
-                paramarr(4).Value = .csl
-                paramarr(5).Value = .csm
-                paramarr(6).Value = .csn
-                paramarr(7).Value = .cso
-                paramarr(8).Value = .csp
-                paramarr(9).Value = .csq
-                paramarr(10).Value = .csr
-                paramarr(11).Value = .css
+                paramarr(0).Value = .RecordDate
+                paramarr(1).Value = .ItemId
+                paramarr(2).Value = .Title
+                paramarr(3).Value = .ShopName
+                paramarr(4).Value = .Price
+                paramarr(5).Value = .Sales
+                paramarr(6).Value = .ReviewCount
+                paramarr(7).Value = .Rating
+                paramarr(8).Value = .Category
+                paramarr(9).Value = .Location
+                paramarr(10).Value = .Url
+                paramarr(11).Value = .Remark
             End With
             If ole.ExecuteNonQuery() > 0 Then
                 erroflag = True
@@ -181,18 +181,18 @@ Namespace Database
                 ole.Parameters.AddRange(paramarr)
             End If
             With CType(record, al.ProductInfo)
-                paramarr(0).Value = .csh
-                paramarr(1).Value = .csi
-                paramarr(2).Value = .csj
-                paramarr(3).Value = .csk
-                paramarr(4).Value = .csl
-                paramarr(5).Value = .csm
-                paramarr(6).Value = .csn
-                paramarr(7).Value = .cso
-                paramarr(8).Value = .csp
-                paramarr(9).Value = .csq
-                paramarr(10).Value = .csr
-                paramarr(11).Value = .css
+                paramarr(0).Value = .RecordDate
+                paramarr(1).Value = .ItemId
+                paramarr(2).Value = .Title
+                paramarr(3).Value = .ShopName
+                paramarr(4).Value = .Price
+                paramarr(5).Value = .Sales
+                paramarr(6).Value = .ReviewCount
+                paramarr(7).Value = .Rating
+                paramarr(8).Value = .Category
+                paramarr(9).Value = .Location
+                paramarr(10).Value = .Url
+                paramarr(11).Value = .Remark
             End With
             If ole.ExecuteNonQuery() > 0 Then
                 erroflag = True
@@ -322,7 +322,7 @@ Namespace Database
             Using reader As OleDbDataReader = ole.ExecuteReader()
                 While reader.Read()
                     If skipCount < 1 Then
-                        temp = temp & LookupString(6194) & reader.GetInt32(0).ToString() & ""
+                        temp = temp & LookupString(6194) & CInt(reader.GetValue(0)).ToString() & ""
                     End If
                     skipCount = skipCount - 1
                 End While
@@ -330,6 +330,9 @@ Namespace Database
             result = temp.Substring(1)
             Return result
         End Function
+
+        Friend Shared Sub cto(ByVal o As Object)
+        End Sub
 
         Friend Shared Function LookupString(ByVal id As Integer) As String
             Return CStr(ResourceTable.ResourceStrings.jsj(id))

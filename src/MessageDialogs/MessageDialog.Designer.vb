@@ -108,10 +108,10 @@ Partial Class MessageDialog
         Me.Button1.BackColor = System.Drawing.Color.Transparent
         Me.Button1.ButtonColor = System.Drawing.Color.FromArgb(CType(CType(34, Byte), Integer), CType(CType(147, Byte), Integer), CType(CType(26, Byte), Integer))
         Me.Button1.ButtonText = Nothing
-        Me.Button1.ButtonWidth = 192
-        Me.Button1.ButtonHeight = 255
-        Me.Button1.ButtonCorner = 255
-        Me.Button1.BorderColor = System.Drawing.Color.White
+        Me.Button1.ButtonOpacity = 192
+        Me.Button1.HoverOpacity = 255
+        Me.Button1.PressedOpacity = 255
+        Me.Button1.TextColor = System.Drawing.Color.White
         Me.Button1.Font = New System.Drawing.Font("", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Button1.Location = New System.Drawing.Point(300, 5)
         Me.Button1.Margin = New System.Windows.Forms.Padding(4)

@@ -35,28 +35,26 @@ Partial Friend Class MainForm
     Friend WithEvents _middlePanel As bp.PanelControl
     Friend WithEvents _rightSplitter As System.Windows.Forms.Splitter
     Friend WithEvents _rightPanel As bp.PanelControl
-    Friend WithEvents _productGrid As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents _endDateLabel As System.Windows.Forms.Label
-    Friend WithEvents _endDatePicker As System.Windows.Forms.DateTimePicker
-    Friend WithEvents _startDatePicker As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DateTimePicker2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
     Friend WithEvents _startDateLabel As System.Windows.Forms.Label
-    Friend WithEvents _secondaryButton As Buttons.CrystalButton
-    Friend WithEvents _primaryButton As Buttons.CrystalButton
-    Friend WithEvents _searchBox As HintTextBoxControls.HintTextBox
-    Friend WithEvents _pngButton As DraggableImage.DraggableImageControl
+    Friend WithEvents CrystalButton2 As Buttons.CrystalButton
+    Friend WithEvents CrystalButton1 As Buttons.CrystalButton
+    Friend WithEvents MyTextBox1 As HintTextBoxControls.HintTextBox
+    Friend WithEvents PngButton1 As DraggableImage.DraggableImageControl
     Friend WithEvents _toolTip As System.Windows.Forms.ToolTip
-    Friend WithEvents _progressBar As bq.ProgressControl
+    Friend WithEvents MyProgress1 As bq.ProgressControl
     Friend WithEvents _detailLabel As System.Windows.Forms.Label
-    Friend WithEvents _countLabel As System.Windows.Forms.Label
-    Friend WithEvents _thirdButton As System.Windows.Forms.Button
-    Friend WithEvents _secondButton As System.Windows.Forms.Button
-    Friend WithEvents _urlTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _firstButton As System.Windows.Forms.Button
-    Friend WithEvents _backgroundWorker As System.ComponentModel.BackgroundWorker
-    Friend WithEvents _productContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents _deleteMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _openProductLinkItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _addFavoriteItem As System.Windows.Forms.ToolStripMenuItem
 
 #Region "字段"
     Private _pageIndex As Integer

@@ -154,12 +154,12 @@ Partial Class LoginForm
         Me.PngButton1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PngButton1.BackColor = System.Drawing.Color.Transparent
         Me.PngButton1.BackgroundImage = ImageResources.GetIcon1526()
-        Me.PngButton1.PressedImage(ImageResources.GetIcon1550())
-        Me.PngButton1.Caption("")
-        Me.PngButton1.HoverImage(ImageResources.GetIcon1538())
-        Me.PngButton1.Opacity(255)
-        Me.PngButton1.TintColor(System.Drawing.Color.White)
-        Me.PngButton1.NormalImage(ImageResources.GetIcon1526())
+        Me.PngButton1.PressedImage = ImageResources.GetIcon1550()
+        Me.PngButton1.Caption = ""
+        Me.PngButton1.HoverImage = ImageResources.GetIcon1538()
+        Me.PngButton1.Opacity = 255
+        Me.PngButton1.TintColor = System.Drawing.Color.White
+        Me.PngButton1.NormalImage = ImageResources.GetIcon1526()
         Me.PngButton1.Location = New System.Drawing.Point(312, 0)
         Me.PngButton1.Name = ResourceStrings.GetString(4086)
         Me.PngButton1.Size = New System.Drawing.Size(45, 30)
@@ -180,12 +180,12 @@ Partial Class LoginForm
         'Button2
         '
         Me.Button2.BackColor = System.Drawing.Color.Transparent
-        Me.Button2.BorderColor(System.Drawing.Color.FromArgb(34, 147, 26))
-        Me.Button2.ButtonText(ResourceStrings.GetString(4148))
-        Me.Button2.Radius(192)
-        Me.Button2.BorderWidth(255)
-        Me.Button2.Alpha(255)
-        Me.Button2.BaseColor(System.Drawing.Color.White)
+        Me.Button2.ButtonColor = System.Drawing.Color.FromArgb(34, 147, 26)
+        Me.Button2.ButtonText = ResourceStrings.GetString(4148)
+        Me.Button2.ButtonOpacity = 192
+        Me.Button2.HoverOpacity = 255
+        Me.Button2.PressedOpacity = 255
+        Me.Button2.TextColor = System.Drawing.Color.White
         Me.Button2.Font = New System.Drawing.Font(ResourceStrings.GetString(12240), 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Button2.Location = New System.Drawing.Point(190, 10)
         Me.Button2.Margin = New System.Windows.Forms.Padding(4)
@@ -196,12 +196,12 @@ Partial Class LoginForm
         'Button1
         '
         Me.Button1.BackColor = System.Drawing.Color.Transparent
-        Me.Button1.BorderColor(System.Drawing.Color.FromArgb(34, 147, 26))
-        Me.Button1.ButtonText(ResourceStrings.GetString(12400))
-        Me.Button1.Radius(192)
-        Me.Button1.BorderWidth(255)
-        Me.Button1.Alpha(255)
-        Me.Button1.BaseColor(System.Drawing.Color.White)
+        Me.Button1.ButtonColor = System.Drawing.Color.FromArgb(34, 147, 26)
+        Me.Button1.ButtonText = ResourceStrings.GetString(12400)
+        Me.Button1.ButtonOpacity = 192
+        Me.Button1.HoverOpacity = 255
+        Me.Button1.PressedOpacity = 255
+        Me.Button1.TextColor = System.Drawing.Color.White
         Me.Button1.Font = New System.Drawing.Font(ResourceStrings.GetString(12240), 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Button1.Location = New System.Drawing.Point(73, 10)
         Me.Button1.Margin = New System.Windows.Forms.Padding(4)

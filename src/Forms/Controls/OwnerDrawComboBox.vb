@@ -24,8 +24,8 @@ Friend Class OwnerDrawComboBox
         ' ItemSource is built here and tied to Items when the base builds its child-control
         ' collection.
         ItemSource = New Widgets.ImageEntryCollection(Of Thumbnails.ImageEntry)
-        ItemSource.SetItems(Me.Items)
-        ItemSource.AddItemsChanged(AddressOf ItemSource_ItemsChanged)
+        ItemSource.Items = Me.Items
+        AddHandler ItemSource.ItemsChanged, AddressOf ItemSource_ItemsChanged
         Return MyBase.CreateControlsInstance()
     End Function
 
@@ -46,8 +46,8 @@ Friend Class OwnerDrawComboBox
             Dim entry As Thumbnails.ImageEntry = CType(ItemSource(e.Index), Thumbnails.ImageEntry)
             ' The picture is a square of ItemHeight at the left edge; with ItemHeight 16 it is
             ' 16x16, and the text starts 16 pixels to its right.
-            e.Graphics.DrawImage(CType(entry.GetImage(), Image), e.Bounds.X, e.Bounds.Y, Me.ItemHeight, Me.ItemHeight)
-            e.Graphics.DrawString(CType(ItemSource(e.Index), Thumbnails.ImageEntry).GetValue().ToString(), Me.Font, Brushes.Black, New Drawing.RectangleF(e.Bounds.X + Me.ItemHeight, e.Bounds.Y, Me.DropDownWidth, Me.ItemHeight))
+            e.Graphics.DrawImage(CType(entry.Image, Image), e.Bounds.X, e.Bounds.Y, Me.ItemHeight, Me.ItemHeight)
+            e.Graphics.DrawString(CType(ItemSource(e.Index), Thumbnails.ImageEntry).Value.ToString(), Me.Font, Brushes.Black, New Drawing.RectangleF(e.Bounds.X + Me.ItemHeight, e.Bounds.Y, Me.DropDownWidth, Me.ItemHeight))
         End If
         '画焦点矩形，静止就是这个矩形是没有轮廓，焦点状态下才显出来
         e.DrawFocusRectangle()

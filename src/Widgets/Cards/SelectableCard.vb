@@ -288,12 +288,14 @@ Partial Class SelectableCard : Inherits System.Windows.Forms.UserControl
         RaiseEvent Activated(sender, e)
     End Sub
 
-    Private Sub Panel1_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub Panel1_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Panel1.MouseClick
         RaiseEvent Activated(sender, e)
     End Sub
 
 #End Region
 
+    Friend Shared Sub iir(ByVal o As Object)
+    End Sub
 
 End Class
 End Namespace

@@ -140,12 +140,12 @@ Namespace App
             'Button1
             '
             Me.Button1.BackColor = System.Drawing.Color.Transparent
-            Me.Button1.gzi(System.Drawing.Color.FromArgb(34, 147, 26))
-            Me.Button1.gzo(CStr(ResourceStrings.jsj(12232)))
-            Me.Button1.gzk(192)
-            Me.Button1.gzm(255)
-            Me.Button1.gzs(255)
-            Me.Button1.gzq(System.Drawing.Color.White)
+            Me.Button1.ButtonColor = System.Drawing.Color.FromArgb(34, 147, 26)
+            Me.Button1.ButtonText = CStr(ResourceStrings.jsj(12232))
+            Me.Button1.ButtonOpacity = 192
+            Me.Button1.HoverOpacity = 255
+            Me.Button1.PressedOpacity = 255
+            Me.Button1.TextColor = System.Drawing.Color.White
             Me.Button1.Font = New System.Drawing.Font(CStr(ResourceStrings.jsj(12240)), 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
             Me.Button1.Location = New System.Drawing.Point(394, 4)
             Me.Button1.Margin = New System.Windows.Forms.Padding(4)
@@ -170,12 +170,12 @@ Namespace App
             Me.PngButton1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
             Me.PngButton1.BackColor = System.Drawing.Color.Transparent
             Me.PngButton1.BackgroundImage = Global.Resources.ImageResources.GetIcon1526()
-            Me.PngButton1.PressedImage(Global.Resources.ImageResources.GetIcon1550())
-            Me.PngButton1.Caption("")
-            Me.PngButton1.HoverImage(Global.Resources.ImageResources.GetIcon1538())
-            Me.PngButton1.Opacity(255)
-            Me.PngButton1.TintColor(System.Drawing.Color.White)
-            Me.PngButton1.NormalImage(Global.Resources.ImageResources.GetIcon1526())
+            Me.PngButton1.PressedImage = Global.Resources.ImageResources.GetIcon1550()
+            Me.PngButton1.Caption = ""
+            Me.PngButton1.HoverImage = Global.Resources.ImageResources.GetIcon1538()
+            Me.PngButton1.Opacity = 255
+            Me.PngButton1.TintColor = System.Drawing.Color.White
+            Me.PngButton1.NormalImage = Global.Resources.ImageResources.GetIcon1526()
             Me.PngButton1.Location = New System.Drawing.Point(435, 0)
             Me.PngButton1.Name = CStr(ResourceStrings.jsj(4086))
             Me.PngButton1.Size = New System.Drawing.Size(45, 30)

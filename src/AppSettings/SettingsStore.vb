@@ -66,8 +66,12 @@ Namespace AppSettings
 
         ''' <summary>True when both the Access store and the MySQL store open.</summary>
         Public Function ValidateStores() As Boolean
-            Maintenance.SetupHelpers.PrimaryWorker.Open()
-            Maintenance.SetupHelpers.SecondaryWorker.Open()
+            Try
+                Maintenance.SetupHelpers.PrimaryWorker.Open()
+                Maintenance.SetupHelpers.SecondaryWorker.Open()
+            Catch ex As Exception
+                Return False
+            End Try
             Return Maintenance.SetupHelpers.PrimaryWorker.IsOpen() And Maintenance.SetupHelpers.SecondaryWorker.IsOpen()
         End Function
 

@@ -12,8 +12,8 @@ Partial Friend Class ProductForm
     Friend WithEvents RefreshTimer As System.Windows.Forms.Timer
 
     Private Sub HandleFormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
-        ' AppShell.avs is set back to 0 whenever this form starts closing.
-        AppShell.avs = 0
+        ' The shell's ProductViewOpened flag is cleared whenever this form starts closing.
+        x.AppShell.ProductViewOpened = False
     End Sub
 
     Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -205,20 +205,20 @@ Namespace DataEntry
                 ShowModalDialog(deniedDialog)
                 Return
             End If
-            ' Unlike the worker, this copies the fields by matching name.
+            ' Like the worker, this copies the fields by position.
             Dim product As al.ProductInfo = New al.ProductInfo()
-            product.CreatedAt = ParseDate(FormatValue(GetCurrentTime(), GetResourceString(12484)))
-            product.Title = info.Title
-            product.Caption = info.Caption
-            product.Tag = info.Tag
-            product.Ratio = info.Ratio
-            product.Weight = info.Weight
-            product.Scale = info.Scale
-            product.Offset = info.Offset
-            product.Footer = info.Footer
-            product.Header = info.Header
-            product.Prefix = info.Prefix
-            product.Suffix = info.Suffix
+            product.RecordDate = ParseDate(FormatValue(GetCurrentTime(), GetResourceString(12484)))
+            product.ItemId = info.Title
+            product.Title = info.Caption
+            product.ShopName = info.Tag
+            product.Price = info.Ratio
+            product.Sales = info.Weight
+            product.ReviewCount = info.Scale
+            product.Rating = info.Offset
+            product.Category = info.Footer
+            product.Location = info.Header
+            product.Url = info.Prefix
+            product.Remark = info.Suffix
             ' The outcome of IsValidEntry only chooses between dialog 21176 and dialog 21190.
             Dim valid As Boolean = IsValidEntry(product)
             If valid Then

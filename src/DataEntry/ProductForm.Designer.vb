@@ -22,17 +22,17 @@ Namespace DataEntry
             Me.DetailsSplitter = New System.Windows.Forms.Splitter()
             Me.ListSplitter = New System.Windows.Forms.Splitter()
             Me.RefreshWorker = New System.ComponentModel.BackgroundWorker()
-            Me.FilterPanel = New PanelControl()
-            Me.LoadProgress = New ProgressControl()
+            Me.FilterPanel = New bp.PanelControl()
+            Me.LoadProgress = New bq.ProgressControl()
             Me.ProductGrid = New System.Windows.Forms.DataGridView()
-            Me.SearchPanel = New PanelControl()
+            Me.SearchPanel = New bp.PanelControl()
             Me.Label9 = New System.Windows.Forms.Label()
             Me.Label8 = New System.Windows.Forms.Label()
             Me.Button3 = New System.Windows.Forms.Button()
             Me.Button2 = New System.Windows.Forms.Button()
             Me.TextBox1 = New System.Windows.Forms.TextBox()
             Me.Button1 = New System.Windows.Forms.Button()
-            Me.MyPanel1 = New PanelControl()
+            Me.MyPanel1 = New bp.PanelControl()
             Me.CheckBox4 = New System.Windows.Forms.CheckBox()
             Me.GroupBox4 = New System.Windows.Forms.GroupBox()
             Me.MyTextBox13 = New HintTextBoxControls.HintTextBox()
@@ -142,9 +142,9 @@ Namespace DataEntry
             Me.LoadProgress.BackgroundImage = CType(resources.GetObject(GetResourceString(20298)), System.Drawing.Image)
             Me.LoadProgress.Location = New System.Drawing.Point(314, 86)
             Me.LoadProgress.Name = GetResourceString(20356)
-            Me.LoadProgress.DataSinkLong = 0L
-            Me.LoadProgress.DataSinkText = GetResourceString(2304)
-            Me.LoadProgress.DataSinkAlternateText = Nothing
+            Me.LoadProgress.ProgressValue = 0L
+            Me.LoadProgress.ProgressTitle = GetResourceString(2304)
+            Me.LoadProgress.ProgressMessage = Nothing
             Me.LoadProgress.Size = New System.Drawing.Size(380, 120)
             Me.LoadProgress.TabIndex = 20
             Me.LoadProgress.Visible = False
@@ -357,24 +357,24 @@ Namespace DataEntry
             Me.MyTextBox13.Location = New System.Drawing.Point(7, 15)
             Me.MyTextBox13.Name = GetResourceString(21686)
             Me.MyTextBox13.ShortcutsEnabled = False
-            Me.MyTextBox13.Title = ""
-            Me.MyTextBox13.EnabledFlag = True
+            Me.MyTextBox13.HintText = ""
+            Me.MyTextBox13.ShowCustomMenu = True
             Me.MyTextBox13.Size = New System.Drawing.Size(103, 21)
             Me.MyTextBox13.TabIndex = 2
             Me.MyTextBox13.Text = GetResourceString(3798)
-            Me.MyTextBox13.Mode = HintTextBoxControls.HintTextBox.TextDataType.DecimalNumber
+            Me.MyTextBox13.DataType = HintTextBoxControls.HintTextBox.TextDataType.DecimalNumber
             '
             'MyTextBox9
             '
             Me.MyTextBox9.Location = New System.Drawing.Point(178, 15)
             Me.MyTextBox9.Name = GetResourceString(21712)
             Me.MyTextBox9.ShortcutsEnabled = False
-            Me.MyTextBox9.Title = ""
-            Me.MyTextBox9.EnabledFlag = True
+            Me.MyTextBox9.HintText = ""
+            Me.MyTextBox9.ShowCustomMenu = True
             Me.MyTextBox9.Size = New System.Drawing.Size(103, 21)
             Me.MyTextBox9.TabIndex = 1
             Me.MyTextBox9.Text = GetResourceString(3798)
-            Me.MyTextBox9.Mode = HintTextBoxControls.HintTextBox.TextDataType.DecimalNumber
+            Me.MyTextBox9.DataType = HintTextBoxControls.HintTextBox.TextDataType.DecimalNumber
             '
             'Label13
             '
@@ -388,12 +388,12 @@ Namespace DataEntry
             'CrystalButton2
             '
             Me.CrystalButton2.BackColor = System.Drawing.Color.Transparent
-            Me.CrystalButton2.SeriesColor = System.Drawing.Color.FromArgb(34, 147, 26)
-            Me.CrystalButton2.SeriesLabel = GetResourceString(7604)
-            Me.CrystalButton2.SeriesStart = 192
-            Me.CrystalButton2.SeriesEnd = 255
-            Me.CrystalButton2.SeriesStep = 255
-            Me.CrystalButton2.SeriesBorderColor = System.Drawing.Color.White
+            Me.CrystalButton2.ButtonColor = System.Drawing.Color.FromArgb(34, 147, 26)
+            Me.CrystalButton2.ButtonText = GetResourceString(7604)
+            Me.CrystalButton2.ButtonOpacity = 192
+            Me.CrystalButton2.HoverOpacity = 255
+            Me.CrystalButton2.PressedOpacity = 255
+            Me.CrystalButton2.TextColor = System.Drawing.Color.White
             Me.CrystalButton2.Font = New System.Drawing.Font(CStr(GetResourceString(20506)), 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
             Me.CrystalButton2.Location = New System.Drawing.Point(887, 117)
             Me.CrystalButton2.Margin = New System.Windows.Forms.Padding(5, 6, 5, 6)
@@ -438,24 +438,24 @@ Namespace DataEntry
             Me.MyTextBox11.Location = New System.Drawing.Point(6, 15)
             Me.MyTextBox11.Name = GetResourceString(21836)
             Me.MyTextBox11.ShortcutsEnabled = False
-            Me.MyTextBox11.Title = ""
-            Me.MyTextBox11.EnabledFlag = True
+            Me.MyTextBox11.HintText = ""
+            Me.MyTextBox11.ShowCustomMenu = True
             Me.MyTextBox11.Size = New System.Drawing.Size(109, 21)
             Me.MyTextBox11.TabIndex = 2
             Me.MyTextBox11.Text = GetResourceString(3798)
-            Me.MyTextBox11.Mode = HintTextBoxControls.HintTextBox.TextDataType.WholeNumber
+            Me.MyTextBox11.DataType = HintTextBoxControls.HintTextBox.TextDataType.WholeNumber
             '
             'MyTextBox7
             '
             Me.MyTextBox7.Location = New System.Drawing.Point(170, 15)
             Me.MyTextBox7.Name = GetResourceString(21862)
             Me.MyTextBox7.ShortcutsEnabled = False
-            Me.MyTextBox7.Title = ""
-            Me.MyTextBox7.EnabledFlag = True
+            Me.MyTextBox7.HintText = ""
+            Me.MyTextBox7.ShowCustomMenu = True
             Me.MyTextBox7.Size = New System.Drawing.Size(109, 21)
             Me.MyTextBox7.TabIndex = 1
             Me.MyTextBox7.Text = GetResourceString(21886)
-            Me.MyTextBox7.Mode = HintTextBoxControls.HintTextBox.TextDataType.WholeNumber
+            Me.MyTextBox7.DataType = HintTextBoxControls.HintTextBox.TextDataType.WholeNumber
             '
             'Label11
             '
@@ -483,24 +483,24 @@ Namespace DataEntry
             Me.MyTextBox12.Location = New System.Drawing.Point(7, 15)
             Me.MyTextBox12.Name = GetResourceString(21942)
             Me.MyTextBox12.ShortcutsEnabled = False
-            Me.MyTextBox12.Title = ""
-            Me.MyTextBox12.EnabledFlag = True
+            Me.MyTextBox12.HintText = ""
+            Me.MyTextBox12.ShowCustomMenu = True
             Me.MyTextBox12.Size = New System.Drawing.Size(103, 21)
             Me.MyTextBox12.TabIndex = 2
             Me.MyTextBox12.Text = GetResourceString(3798)
-            Me.MyTextBox12.Mode = HintTextBoxControls.HintTextBox.TextDataType.WholeNumber
+            Me.MyTextBox12.DataType = HintTextBoxControls.HintTextBox.TextDataType.WholeNumber
             '
             'MyTextBox8
             '
             Me.MyTextBox8.Location = New System.Drawing.Point(178, 15)
             Me.MyTextBox8.Name = GetResourceString(21968)
             Me.MyTextBox8.ShortcutsEnabled = False
-            Me.MyTextBox8.Title = ""
-            Me.MyTextBox8.EnabledFlag = True
+            Me.MyTextBox8.HintText = ""
+            Me.MyTextBox8.ShowCustomMenu = True
             Me.MyTextBox8.Size = New System.Drawing.Size(103, 21)
             Me.MyTextBox8.TabIndex = 1
             Me.MyTextBox8.Text = GetResourceString(21886)
-            Me.MyTextBox8.Mode = HintTextBoxControls.HintTextBox.TextDataType.WholeNumber
+            Me.MyTextBox8.DataType = HintTextBoxControls.HintTextBox.TextDataType.WholeNumber
             '
             'Label12
             '
@@ -538,24 +538,24 @@ Namespace DataEntry
             Me.MyTextBox10.Location = New System.Drawing.Point(6, 15)
             Me.MyTextBox10.Name = GetResourceString(22070)
             Me.MyTextBox10.ShortcutsEnabled = False
-            Me.MyTextBox10.Title = ""
-            Me.MyTextBox10.EnabledFlag = True
+            Me.MyTextBox10.HintText = ""
+            Me.MyTextBox10.ShowCustomMenu = True
             Me.MyTextBox10.Size = New System.Drawing.Size(109, 21)
             Me.MyTextBox10.TabIndex = 2
             Me.MyTextBox10.Text = GetResourceString(3798)
-            Me.MyTextBox10.Mode = HintTextBoxControls.HintTextBox.TextDataType.DecimalNumber
+            Me.MyTextBox10.DataType = HintTextBoxControls.HintTextBox.TextDataType.DecimalNumber
             '
             'MyTextBox1
             '
             Me.MyTextBox1.Location = New System.Drawing.Point(170, 15)
             Me.MyTextBox1.Name = GetResourceString(4176)
             Me.MyTextBox1.ShortcutsEnabled = False
-            Me.MyTextBox1.Title = ""
-            Me.MyTextBox1.EnabledFlag = True
+            Me.MyTextBox1.HintText = ""
+            Me.MyTextBox1.ShowCustomMenu = True
             Me.MyTextBox1.Size = New System.Drawing.Size(109, 21)
             Me.MyTextBox1.TabIndex = 1
             Me.MyTextBox1.Text = GetResourceString(3798)
-            Me.MyTextBox1.Mode = HintTextBoxControls.HintTextBox.TextDataType.DecimalNumber
+            Me.MyTextBox1.DataType = HintTextBoxControls.HintTextBox.TextDataType.DecimalNumber
             '
             'Label10
             '
@@ -572,9 +572,9 @@ Namespace DataEntry
             Me.MyTextBox6.ForeColor = System.Drawing.Color.Silver
             Me.MyTextBox6.Location = New System.Drawing.Point(394, 49)
             Me.MyTextBox6.Name = GetResourceString(22130)
-            Me.MyTextBox6.Title = GetResourceString(22154)
-            Me.MyTextBox6.VisibleFlag = True
-            Me.MyTextBox6.EnabledFlag = True
+            Me.MyTextBox6.HintText = GetResourceString(22154)
+            Me.MyTextBox6.ShowHint = True
+            Me.MyTextBox6.ShowCustomMenu = True
             Me.MyTextBox6.Size = New System.Drawing.Size(248, 26)
             Me.MyTextBox6.TabIndex = 175
             Me.MyTextBox6.Text = GetResourceString(22154)
@@ -594,9 +594,9 @@ Namespace DataEntry
             Me.MyTextBox5.ForeColor = System.Drawing.Color.Silver
             Me.MyTextBox5.Location = New System.Drawing.Point(394, 14)
             Me.MyTextBox5.Name = GetResourceString(22168)
-            Me.MyTextBox5.Title = GetResourceString(22154)
-            Me.MyTextBox5.VisibleFlag = True
-            Me.MyTextBox5.EnabledFlag = True
+            Me.MyTextBox5.HintText = GetResourceString(22154)
+            Me.MyTextBox5.ShowHint = True
+            Me.MyTextBox5.ShowCustomMenu = True
             Me.MyTextBox5.Size = New System.Drawing.Size(248, 26)
             Me.MyTextBox5.TabIndex = 173
             Me.MyTextBox5.Text = GetResourceString(22154)
@@ -616,9 +616,9 @@ Namespace DataEntry
             Me.MyTextBox4.ForeColor = System.Drawing.Color.Silver
             Me.MyTextBox4.Location = New System.Drawing.Point(74, 133)
             Me.MyTextBox4.Name = GetResourceString(22192)
-            Me.MyTextBox4.Title = GetResourceString(22154)
-            Me.MyTextBox4.VisibleFlag = True
-            Me.MyTextBox4.EnabledFlag = True
+            Me.MyTextBox4.HintText = GetResourceString(22154)
+            Me.MyTextBox4.ShowHint = True
+            Me.MyTextBox4.ShowCustomMenu = True
             Me.MyTextBox4.Size = New System.Drawing.Size(233, 26)
             Me.MyTextBox4.TabIndex = 171
             Me.MyTextBox4.Text = GetResourceString(22154)
@@ -638,9 +638,9 @@ Namespace DataEntry
             Me.MyTextBox3.ForeColor = System.Drawing.Color.Silver
             Me.MyTextBox3.Location = New System.Drawing.Point(74, 91)
             Me.MyTextBox3.Name = GetResourceString(12278)
-            Me.MyTextBox3.Title = GetResourceString(22154)
-            Me.MyTextBox3.VisibleFlag = True
-            Me.MyTextBox3.EnabledFlag = True
+            Me.MyTextBox3.HintText = GetResourceString(22154)
+            Me.MyTextBox3.ShowHint = True
+            Me.MyTextBox3.ShowCustomMenu = True
             Me.MyTextBox3.Size = New System.Drawing.Size(233, 26)
             Me.MyTextBox3.TabIndex = 169
             Me.MyTextBox3.Text = GetResourceString(22154)
@@ -660,9 +660,9 @@ Namespace DataEntry
             Me.MyTextBox2.ForeColor = System.Drawing.Color.Silver
             Me.MyTextBox2.Location = New System.Drawing.Point(74, 49)
             Me.MyTextBox2.Name = GetResourceString(12314)
-            Me.MyTextBox2.Title = GetResourceString(22154)
-            Me.MyTextBox2.VisibleFlag = True
-            Me.MyTextBox2.EnabledFlag = True
+            Me.MyTextBox2.HintText = GetResourceString(22154)
+            Me.MyTextBox2.ShowHint = True
+            Me.MyTextBox2.ShowCustomMenu = True
             Me.MyTextBox2.Size = New System.Drawing.Size(233, 26)
             Me.MyTextBox2.TabIndex = 167
             Me.MyTextBox2.Text = GetResourceString(22154)
@@ -679,12 +679,12 @@ Namespace DataEntry
             'CrystalButton1
             '
             Me.CrystalButton1.BackColor = System.Drawing.Color.Transparent
-            Me.CrystalButton1.SeriesColor = System.Drawing.Color.FromArgb(34, 147, 26)
-            Me.CrystalButton1.SeriesLabel = GetResourceString(8062)
-            Me.CrystalButton1.SeriesStart = 192
-            Me.CrystalButton1.SeriesEnd = 255
-            Me.CrystalButton1.SeriesStep = 255
-            Me.CrystalButton1.SeriesBorderColor = System.Drawing.Color.White
+            Me.CrystalButton1.ButtonColor = System.Drawing.Color.FromArgb(34, 147, 26)
+            Me.CrystalButton1.ButtonText = GetResourceString(8062)
+            Me.CrystalButton1.ButtonOpacity = 192
+            Me.CrystalButton1.HoverOpacity = 255
+            Me.CrystalButton1.PressedOpacity = 255
+            Me.CrystalButton1.TextColor = System.Drawing.Color.White
             Me.CrystalButton1.Font = New System.Drawing.Font(CStr(GetResourceString(20506)), 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
             Me.CrystalButton1.Location = New System.Drawing.Point(662, 117)
             Me.CrystalButton1.Margin = New System.Windows.Forms.Padding(5, 6, 5, 6)

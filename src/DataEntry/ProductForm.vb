@@ -40,8 +40,6 @@ Partial Friend Class ProductForm
     'Windows 窗体设计器所需的
     Private _pendingState As Object
 
-    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents MyTextBox6 As HintTextBoxControls.HintTextBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
@@ -68,9 +66,6 @@ Partial Friend Class ProductForm
     Friend WithEvents MyTextBox10 As HintTextBoxControls.HintTextBox
     Friend WithEvents MyTextBox13 As HintTextBoxControls.HintTextBox
     Friend WithEvents MyTextBox12 As HintTextBoxControls.HintTextBox
-    Friend WithEvents BackgroundWorker2 As System.ComponentModel.BackgroundWorker
-    Friend WithEvents BackgroundWorker3 As System.ComponentModel.BackgroundWorker
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
 
     Dim _connection As Object = New AppSettings.SettingsStore(q.df.LoadMode.Cached)
     Dim _dbConnection As Object = New AppSettings.SettingsStore(q.df.LoadMode.Cached)

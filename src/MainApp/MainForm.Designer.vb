@@ -89,10 +89,10 @@ Partial Class MainForm
         Me.Button1.BackColor = System.Drawing.Color.Transparent
         Me.Button1.ButtonColor = System.Drawing.Color.FromArgb(34, 147, 26)
         Me.Button1.ButtonText = "关闭"
-        Me.Button1.Radius = 192
-        Me.Button1.Border = 255
-        Me.Button1.Corner = 255
-        Me.Button1.HoverColor = System.Drawing.Color.White
+        Me.Button1.ButtonOpacity = 192
+        Me.Button1.HoverOpacity = 255
+        Me.Button1.PressedOpacity = 255
+        Me.Button1.TextColor = System.Drawing.Color.White
         Me.Button1.Font = New System.Drawing.Font("宋体", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Button1.Location = New System.Drawing.Point(482, 4)
         Me.Button1.Margin = New System.Windows.Forms.Padding(4)

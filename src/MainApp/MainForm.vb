@@ -82,5 +82,8 @@ Partial Friend Class MainForm
         Me.Close()
     End Sub
 
+    Friend Shared Sub AttachFormEvents(ByVal o As Object)
+    End Sub
+
 End Class
 End Namespace

@@ -69,6 +69,8 @@ Partial Class ScheduleState
         Return CDate(CStr(e))
     End Function
 
+    Friend Shared Sub InitializeInstance(ByVal o As Object)
+    End Sub
 
 End Class
 

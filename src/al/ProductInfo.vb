@@ -12,7 +12,7 @@ Namespace al
         Public Rating As Double
         Public Category As String = ""
         Public Location As String = ""
-        Public Url As String = ""
         Public Remark As String = ""
+        Public Url As String = ""
     End Class
 End Namespace

@@ -7,12 +7,12 @@ Namespace App.Favorites
     Partial Friend Class MainForm
         Inherits System.Windows.Forms.Form
 
-        Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
-            ' Clears the unsaved-change flag on the startup form when this window closes.
-            CType(GetStartupForm(GetConfigValue()), AppShell).ChangeWithSave = False
+        Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+            ' Clears the page's opened flag on the startup form when this window closes.
+            CType(GetStartupForm(GetConfigValue()), Global.x.AppShell).FavoritesViewOpened = False
         End Sub
 
-        Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
             Dim today As DateTime
             ApplyEntry(_connection, SetupHelpers.SessionCache)
             InvokeFormStep(Me)
@@ -44,7 +44,7 @@ Namespace App.Favorites
             AddGridColumn(GetGridColumns(GetDataGridView1(Me)), FormatInteger(11), ResolveProductItem(20878))
         End Sub
 
-        Private Sub HandleRowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs)
+        Private Sub HandleRowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
             Dim column As New DataGridViewTextBoxColumn()
             ' Numbers row headers from 1 and stops at Count - 2, so the last grid row never gets a
             ' number; with fewer than two rows the loop does not run.
@@ -53,7 +53,7 @@ Namespace App.Favorites
             Next
         End Sub
 
-        Private Sub HandleRowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs)
+        Private Sub HandleRowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DataGridView1.RowsRemoved
             Dim column As New DataGridViewTextBoxColumn()
             ' Renumbers after a removal using the same rule as for added rows, so the headers stay
             ' a gapless 1..n sequence.
@@ -62,7 +62,7 @@ Namespace App.Favorites
             Next
         End Sub
 
-        Private Sub ValidateRows(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub ValidateRows(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.SelectionChanged
             Try
                 ' A selection on the last row is cleared, so that row cannot stay selected; any
                 ' exception here is swallowed.
@@ -83,9 +83,9 @@ Namespace App.Favorites
             Dim lastIndex As Integer
             headerHeight = GetColumnHeaderHeight(GetDataGridView1(Me))
             rowHeight = GetRowHeight(GetRowTemplate(GetDataGridView1(Me)))
-            LateCallMember(LateGetMember(GetGridDataSource(GetDataGridView1(Me)), Nothing, ResolveProductItem(20890), New Object() {}, Nothing, Nothing, Nothing), Nothing, ResolveProductItem(8810), New Object() {Nothing, ""}, Nothing, Nothing, Nothing, True)
-            lastIndex = GetGridRowTotal(GetDataGridView1(Me)) - 1
             Try
+                LateCallMember(LateGetMember(GetGridDataSource(GetDataGridView1(Me)), Nothing, ResolveProductItem(20890), New Object() {}, Nothing, Nothing, Nothing), Nothing, ResolveProductItem(8810), New Object() {Nothing, ""}, Nothing, Nothing, Nothing, True)
+                lastIndex = GetGridRowTotal(GetDataGridView1(Me)) - 1
                 If lastIndex = 0 Then
                     ' With header 25, row height 22 and control height 300, a single row gets 300
                     ' - 25 - 0 * 22 = 275 pixels.
@@ -118,7 +118,7 @@ Namespace App.Favorites
             SetGridDataSource(GetDataGridView1(Me), table)
         End Sub
 
-        Private Sub HandleReload(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub HandleReload(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
             ApplyFilterText(Me, ResolveProductItem(20902))
         End Sub
 
@@ -193,15 +193,15 @@ Namespace App.Favorites
             End If
         End Sub
 
-        Private Sub HandleSecondAction(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub HandleSecondAction(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
             ApplyFilterText(Me, ResolveProductItem(20910))
         End Sub
 
-        Private Sub HandleThirdAction(ByVal sender As Object, ByVal e As System.EventArgs)
+        Private Sub HandleThirdAction(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
             ApplyFilterText(Me, ResolveProductItem(20932))
         End Sub
 
-        Private Sub HandleMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Private Sub HandleMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CrystalButton1.MouseUp
             Dim dialog As MessageDialog
             Dim startDate As DateTime
 
@@ -234,7 +234,7 @@ Namespace App.Favorites
         ''' Runs on the worker thread, so only the fetch happens here and the grid is bound on the
         ''' UI thread through InvokeOnControl.
         ''' </summary>
-        Private Sub HandleBackgroundWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        Private Sub HandleBackgroundWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
             If Not CheckEntryValid(_connection) Then
                 CheckEntryReady(_connection)
             End If
@@ -244,8 +244,343 @@ Namespace App.Favorites
                 _loadState = 1
                 _pendingCount = 0
                 _batchSize = ConvertToInt(1000)
-                InvokeOnControl(Me, New EventHandler(AddressOf HandleDataSourceChanged), New Object() {DatabaseHelper.FetchPagedTable(_loadState, _batchSize, _pendingCount, _refreshPhase, _queryText, CType(GetEntryValue(_connection), MySqlConnection))})
+                InvokeOnControl(Me, New EventHandler(AddressOf HandleDataSourceChanged), New Object() {DatabaseHelper.FetchPagedTable(_loadState, _batchSize, _pendingCount, _refreshPhase, _queryText, CType(GetEntryValue(_connection), MySqlConnection)), EventArgs.Empty})
             End If
+        End Sub
+
+        ''' <summary>
+        ''' Runs on the UI thread once the worker ends, also after a failed fetch; the store the
+        ''' worker opened is closed here so the next query can open it again.
+        ''' </summary>
+        Private Sub HandleWorkCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
+            Try
+                SetTextBoxText(GetTextBox1(Me), _loadState.ToString())
+                SetLabelText(GetLabel9(Me), _pendingCount.ToString())
+                ' Same button rules as ExecuteQuery, judged by the grid's row count.
+                If GetGridRowCount(GetGridRows(GetDataGridView1(Me))) = 0 OrElse _pendingCount = 1 Then
+                    SetControlEnabled(GetButton1(Me), False)
+                    SetControlEnabled(GetButton2(Me), False)
+                    SetControlEnabled(GetButton3(Me), False)
+                ElseIf _loadState = 1 Then
+                    SetControlEnabled(GetButton1(Me), False)
+                    SetControlEnabled(GetButton2(Me), True)
+                    SetControlEnabled(GetButton3(Me), True)
+                ElseIf _loadState = _pendingCount Then
+                    SetControlEnabled(GetButton1(Me), True)
+                    SetControlEnabled(GetButton2(Me), True)
+                    SetControlEnabled(GetButton3(Me), False)
+                Else
+                    SetControlEnabled(GetButton1(Me), True)
+                    SetControlEnabled(GetButton2(Me), True)
+                    SetControlEnabled(GetButton3(Me), True)
+                End If
+            Catch ex As Exception
+            End Try
+            RunFormRefresh(Me)
+            SetControlVisible(GetMyProgress1(Me), False)
+            CheckEntryLoaded(_connection)
+        End Sub
+
+        Friend Shared Function ResolveProductItem(e As Integer) As Object
+            Return ResourceTable.ResourceStrings.jsj(e)
+        End Function
+
+        ''' <summary>
+        ''' The button's art is missing here: the image manager gives its blank placeholder.
+        ''' </summary>
+        Friend Shared Function GetProductService() As Image
+            Return DirectCast(Resources.ImageResources.ResourceManager.GetObject("", Nothing), Image)
+        End Function
+
+        Friend Shared Function GetConfigValue() As Object
+            Return My.Forms
+        End Function
+
+        Friend Shared Function GetStartupForm(e As Object) As Object
+            Return DirectCast(e, My.MyProject.MyForms).AppShell
+        End Function
+
+        Friend Shared Sub ApplyEntry(e As Object, o As Object)
+            DirectCast(e, AppSettings.SettingsStore).Configure(CStr(o))
+        End Sub
+
+        Friend Shared Function CheckEntryValid(e As Object) As Boolean
+            Return DirectCast(e, AppSettings.SettingsStore).IsOpen()
+        End Function
+
+        Friend Shared Sub CheckEntryReady(e As Object)
+            DirectCast(e, AppSettings.SettingsStore).Open()
+        End Sub
+
+        Friend Shared Sub CheckEntryLoaded(e As Object)
+            DirectCast(e, AppSettings.SettingsStore).Close()
+        End Sub
+
+        Friend Shared Function GetEntryValue(e As Object) As Object
+            Return DirectCast(e, AppSettings.SettingsStore).GetStoreValue()
+        End Function
+
+        Friend Shared Function CheckFormState(e As Object) As Boolean
+            Return DirectCast(e, Form).IsHandleCreated
+        End Function
+
+        Friend Shared Sub InvokeFormStep(e As Object)
+            DirectCast(e, MainForm).SetupColumns()
+        End Sub
+
+        Friend Shared Sub RunFormRefresh(e As Object)
+            DirectCast(e, MainForm).ApplyCellValues()
+        End Sub
+
+        Friend Shared Sub ApplyFilterText(e As Object, o As Object)
+            DirectCast(e, MainForm).ExecuteQuery(CStr(o))
+        End Sub
+
+        Friend Shared Function InvokeFormHelper(e As Object) As Object
+            Return DirectCast(e, MainForm).BackgroundWorker1
+        End Function
+
+        Friend Shared Function GetDataGridView1(e As Object) As Object
+            Return DirectCast(e, MainForm).DataGridView1
+        End Function
+
+        Friend Shared Function GetDateTimePicker1(e As Object) As Object
+            Return DirectCast(e, MainForm).DateTimePicker1
+        End Function
+
+        Friend Shared Function GetDateTimePicker2(e As Object) As Object
+            Return DirectCast(e, MainForm).DateTimePicker2
+        End Function
+
+        Friend Shared Function GetButton1(e As Object) As Object
+            Return DirectCast(e, MainForm).Button1
+        End Function
+
+        Friend Shared Function GetButton2(e As Object) As Object
+            Return DirectCast(e, MainForm).Button2
+        End Function
+
+        Friend Shared Function GetButton3(e As Object) As Object
+            Return DirectCast(e, MainForm).Button3
+        End Function
+
+        Friend Shared Function GetTextBox1(e As Object) As Object
+            Return DirectCast(e, MainForm).TextBox1
+        End Function
+
+        Friend Shared Function GetLabel9(e As Object) As Object
+            Return DirectCast(e, MainForm).Label9
+        End Function
+
+        Friend Shared Function GetMyProgress1(e As Object) As Object
+            Return DirectCast(e, MainForm).MyProgress1
+        End Function
+
+        Friend Shared Function GetColumnHeaderHeight(e As Object) As Integer
+            Return DirectCast(e, DataGridView).ColumnHeadersHeight
+        End Function
+
+        Friend Shared Function GetRowTemplate(e As Object) As Object
+            Return DirectCast(e, DataGridView).RowTemplate
+        End Function
+
+        Friend Shared Function GetRowHeight(e As Object) As Integer
+            Return DirectCast(e, DataGridViewRow).Height
+        End Function
+
+        Friend Shared Sub SetRowHeight(e As Object, o As Integer)
+            DirectCast(e, DataGridViewRow).Height = o
+        End Sub
+
+        Friend Shared Sub SetRowReadOnly(e As Object, o As Boolean)
+            DirectCast(e, DataGridViewRow).ReadOnly = o
+        End Sub
+
+        Friend Shared Function GetControlHeight(e As Object) As Integer
+            Return DirectCast(e, Control).Height
+        End Function
+
+        Friend Shared Function GetGridColumns(e As Object) As Object
+            Return DirectCast(e, DataGridView).Columns
+        End Function
+
+        Friend Shared Sub ClearGridColumns(e As Object)
+            DirectCast(e, DataGridViewColumnCollection).Clear()
+        End Sub
+
+        Friend Shared Sub AddGridColumn(e As Object, o As Object, header As Object)
+            DirectCast(e, DataGridViewColumnCollection).Add(CStr(o), CStr(header))
+        End Sub
+
+        Friend Shared Function GetGridDataSource(e As Object) As Object
+            Return DirectCast(e, DataGridView).DataSource
+        End Function
+
+        Friend Shared Sub SetGridDataSource(e As Object, o As Object)
+            DirectCast(e, DataGridView).DataSource = o
+        End Sub
+
+        Friend Shared Function GetGridRows(e As Object) As Object
+            Return DirectCast(e, DataGridView).Rows
+        End Function
+
+        Friend Shared Function GetGridRowCount(e As Object) As Integer
+            Return DirectCast(e, DataGridViewRowCollection).Count
+        End Function
+
+        Friend Shared Function GetGridRowTotal(e As Object) As Integer
+            Return DirectCast(e, DataGridView).RowCount
+        End Function
+
+        Friend Shared Function GetGridRowAt(e As Object, o As Integer) As Object
+            Return DirectCast(e, DataGridViewRowCollection)(o)
+        End Function
+
+        Friend Shared Function GetRowHeaderCell(e As Object) As Object
+            Return DirectCast(e, DataGridViewRow).HeaderCell
+        End Function
+
+        Friend Shared Sub SetCellValue(e As Object, o As Object)
+            DirectCast(e, DataGridViewCell).Value = o
+        End Sub
+
+        Friend Shared Function GetSelectedRows(e As Object) As Object
+            Return DirectCast(e, DataGridView).SelectedRows
+        End Function
+
+        Friend Shared Function GetSelectedRowAt(e As Object, o As Integer) As Object
+            Return DirectCast(e, DataGridViewSelectedRowCollection)(o)
+        End Function
+
+        Friend Shared Function GetBandIndex(e As Object) As Integer
+            Return DirectCast(e, DataGridViewBand).Index
+        End Function
+
+        Friend Shared Sub ClearGridSelection(e As Object)
+            DirectCast(e, DataGridView).ClearSelection()
+        End Sub
+
+        Friend Shared Function LateGetMember(e As Object, o As Type, name As String, args As Object(), names As String(), types As Type(), copyBack As Boolean()) As Object
+            Return Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateGet(e, o, name, args, names, types, copyBack)
+        End Function
+
+        Friend Shared Sub LateCallMember(e As Object, o As Type, name As String, args As Object(), names As String(), types As Type(), copyBack As Boolean(), ignoreReturn As Boolean)
+            Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateCall(e, o, name, args, names, types, copyBack, ignoreReturn)
+        End Sub
+
+        Friend Shared Function GetTableRows(e As Object) As Object
+            Return DirectCast(e, DataTable).Rows
+        End Function
+
+        Friend Shared Function GetTableRowCount(e As Object) As Integer
+            Return DirectCast(e, DataRowCollection).Count
+        End Function
+
+        Friend Shared Function GetTableView(e As Object) As Object
+            Return DirectCast(e, DataTable).DefaultView
+        End Function
+
+        Friend Shared Sub SetControlEnabled(e As Object, o As Boolean)
+            DirectCast(e, Control).Enabled = o
+        End Sub
+
+        Friend Shared Sub SetControlVisible(e As Object, o As Boolean)
+            DirectCast(e, Control).Visible = o
+        End Sub
+
+        Friend Shared Function GetTextBoxText(e As Object) As Object
+            Return DirectCast(e, TextBox).Text
+        End Function
+
+        Friend Shared Sub SetTextBoxText(e As Object, o As Object)
+            DirectCast(e, TextBox).Text = CStr(o)
+        End Sub
+
+        Friend Shared Function GetLabelText(e As Object) As Object
+            Return DirectCast(e, Label).Text
+        End Function
+
+        Friend Shared Sub SetLabelText(e As Object, o As Object)
+            DirectCast(e, Label).Text = CStr(o)
+        End Sub
+
+        Friend Shared Function GetPickerDate(e As Object) As Date
+            Return DirectCast(e, DateTimePicker).Value
+        End Function
+
+        Friend Shared Sub SetPickerDate(e As Object, o As Date)
+            DirectCast(e, DateTimePicker).Value = o
+        End Sub
+
+        Friend Shared Function CompareDates(e As Date, o As Date) As Integer
+            Return Date.Compare(e, o)
+        End Function
+
+        ''' <summary>
+        ''' CInt throws on text that is not a number; the callers' Catch takes it.
+        ''' </summary>
+        Friend Shared Function ParseInt(e As Object) As Integer
+            Return CInt(e)
+        End Function
+
+        Friend Shared Function ConvertToInt(e As Object) As Integer
+            Return Convert.ToInt32(e)
+        End Function
+
+        Friend Shared Function FormatInteger(e As Integer) As Object
+            Return e.ToString()
+        End Function
+
+        Friend Shared Function FormatText(e As Object, o As Object) As Object
+            Return Format(e, CStr(o))
+        End Function
+
+        ''' <summary>
+        ''' CStr leaves out a midnight time, so a day read back through FormatText joins cleanly
+        ''' with a time of day.
+        ''' </summary>
+        Friend Shared Function FormatDate(e As Date) As Object
+            Return CStr(e)
+        End Function
+
+        Friend Shared Function ParseDate(e As Object) As Date
+            Return CDate(e)
+        End Function
+
+        Friend Shared Function JoinText(e As Object, o As Object) As Object
+            Return CStr(e) & CStr(o)
+        End Function
+
+        Friend Shared Function JoinTextArray(e As String()) As Object
+            Return String.Concat(e)
+        End Function
+
+        Friend Shared Function ShowFormDialog(e As Object) As DialogResult
+            Return DirectCast(e, Form).ShowDialog()
+        End Function
+
+        Friend Shared Sub SetWorkerReportsProgress(e As Object, o As Boolean)
+            DirectCast(e, System.ComponentModel.BackgroundWorker).WorkerReportsProgress = o
+        End Sub
+
+        Friend Shared Sub SetWorkerSupportsCancel(e As Object, o As Boolean)
+            DirectCast(e, System.ComponentModel.BackgroundWorker).WorkerSupportsCancellation = o
+        End Sub
+
+        Friend Shared Function GetWorkerIsBusy(e As Object) As Boolean
+            Return DirectCast(e, System.ComponentModel.BackgroundWorker).IsBusy
+        End Function
+
+        Friend Shared Sub StartWorker(e As Object)
+            DirectCast(e, System.ComponentModel.BackgroundWorker).RunWorkerAsync()
+        End Sub
+
+        ''' <summary>
+        ''' Runs the delegate on the control's UI thread; an EventHandler needs both of its
+        ''' arguments in the array (Mono does not fill in the second).
+        ''' </summary>
+        Friend Shared Sub InvokeOnControl(e As Object, o As Object, args As Object())
+            DirectCast(e, Control).Invoke(DirectCast(o, [Delegate]), args)
         End Sub
     End Class
 End Namespace

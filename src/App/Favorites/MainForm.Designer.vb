@@ -104,9 +104,9 @@ Partial Class MainForm
         Me.MyProgress1.BackgroundImage = CType(resources.GetObject(ResolveProductItem(20298)), System.Drawing.Image)
         Me.MyProgress1.Location = New System.Drawing.Point(296, 134)
         Me.MyProgress1.Name = ResolveProductItem(20356)
-        ApplyLongSetting(Me.MyProgress1, 0L)
-        ApplyStringSetting(Me.MyProgress1, ResolveProductItem(2304))
-        ApplyStringValue(Me.MyProgress1, Nothing)
+        Me.MyProgress1.ProgressValue = 0L
+        Me.MyProgress1.ProgressTitle = ResolveProductItem(2304)
+        Me.MyProgress1.ProgressMessage = Nothing
         Me.MyProgress1.Size = New System.Drawing.Size(380, 120)
         Me.MyProgress1.TabIndex = 20
         Me.MyProgress1.Visible = False
@@ -280,12 +280,12 @@ Partial Class MainForm
         Me.PngButton1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PngButton1.BackColor = System.Drawing.Color.White
         Me.PngButton1.BackgroundImage = GetProductService()
-        SetPngImageOne(Me.PngButton1, GetProductService())
-        SetPngImageName(Me.PngButton1, "")
-        SetPngImageTwo(Me.PngButton1, GetProductService())
-        SetPngImageIndex(Me.PngButton1, 255)
-        SetPngHoverColor(Me.PngButton1, System.Drawing.Color.White)
-        SetPngImageThree(Me.PngButton1, GetProductService())
+        Me.PngButton1.PressedImage = GetProductService()
+        Me.PngButton1.Caption = ""
+        Me.PngButton1.HoverImage = GetProductService()
+        Me.PngButton1.Opacity = 255
+        Me.PngButton1.TintColor = System.Drawing.Color.White
+        Me.PngButton1.NormalImage = GetProductService()
         Me.PngButton1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.PngButton1.Location = New System.Drawing.Point(949, 13)
         Me.PngButton1.Name = ResolveProductItem(4086)
@@ -300,9 +300,9 @@ Partial Class MainForm
         Me.MyTextBox1.ForeColor = System.Drawing.Color.Silver
         Me.MyTextBox1.Location = New System.Drawing.Point(523, 11)
         Me.MyTextBox1.Name = ResolveProductItem(4176)
-        SetTargetText(Me.MyTextBox1, ResolveProductItem(20484))
-        SetTargetFlagOne(Me.MyTextBox1, True)
-        SetTargetFlagTwo(Me.MyTextBox1, True)
+        Me.MyTextBox1.HintText = ResolveProductItem(20484)
+        Me.MyTextBox1.ShowHint = True
+        Me.MyTextBox1.ShowCustomMenu = True
         Me.MyTextBox1.Size = New System.Drawing.Size(450, 26)
         Me.MyTextBox1.TabIndex = 164
         Me.MyTextBox1.Text = ResolveProductItem(20484)
@@ -310,12 +310,12 @@ Partial Class MainForm
         'CrystalButton1
         '
         Me.CrystalButton1.BackColor = System.Drawing.Color.Transparent
-        SetItemColor(Me.CrystalButton1, System.Drawing.Color.FromArgb(CType(CType(34, Byte), Integer), CType(CType(147, Byte), Integer), CType(CType(26, Byte), Integer)))
-        SetItemCaption(Me.CrystalButton1, ResolveProductItem(8062))
-        SetItemIndex(Me.CrystalButton1, 192)
-        SetItemOrder(Me.CrystalButton1, 255)
-        SetItemWidth(Me.CrystalButton1, 255)
-        SetItemBackColor(Me.CrystalButton1, System.Drawing.Color.White)
+        Me.CrystalButton1.ButtonColor = System.Drawing.Color.FromArgb(CType(CType(34, Byte), Integer), CType(CType(147, Byte), Integer), CType(CType(26, Byte), Integer))
+        Me.CrystalButton1.ButtonText = ResolveProductItem(8062)
+        Me.CrystalButton1.ButtonOpacity = 192
+        Me.CrystalButton1.HoverOpacity = 255
+        Me.CrystalButton1.PressedOpacity = 255
+        Me.CrystalButton1.TextColor = System.Drawing.Color.White
         Me.CrystalButton1.Font = New System.Drawing.Font(CStr(ResolveProductItem(20506)), 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.CrystalButton1.Location = New System.Drawing.Point(315, 9)
         Me.CrystalButton1.Margin = New System.Windows.Forms.Padding(5, 6, 5, 6)

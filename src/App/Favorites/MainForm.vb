@@ -28,8 +28,8 @@ Namespace App.Favorites
         Friend WithEvents MyPanel3 As bp.PanelControl
         Friend WithEvents MyProgress1 As bq.ProgressControl
         Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
-        Friend WithEvents 打开商品网址ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-        Friend WithEvents 添加收藏ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents OpenProductUrlMenuItem As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents AddFavoriteMenuItem As System.Windows.Forms.ToolStripMenuItem
 
         Private _connection As Object = New AppSettings.SettingsStore(q.df.LoadMode.Database)
         Private _retryCount As Integer

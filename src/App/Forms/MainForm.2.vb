@@ -6,12 +6,12 @@ Partial Class MainForm
     Friend WithEvents 添加收藏ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     Private Sub HandleFormClosing(ByVal sender As System.Object, _
-                ByVal e As System.Windows.Forms.FormClosingEventArgs)
+                ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        My.Forms.AppShell.窗体已打开 = False
+        My.Forms.AppShell.FormsViewOpened = False
     End Sub
     Private Sub HandleFormLoad(ByVal sender As System.Object, _
-                ByVal e As System.EventArgs)
+                ByVal e As System.EventArgs) Handles Me.Load
         Dim 日期 As Date
         SetupColumnHeaders()
         _pageIndex = Me.DataGridView1.ColumnHeadersHeight
@@ -41,7 +41,7 @@ Partial Class MainForm
 
     End Sub
     Private Sub HandleRowsAdded(ByVal sender As System.Object, _
-          ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs)
+          ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
         Dim Column As DataGridViewTextBoxColumn
         Column = New DataGridViewTextBoxColumn
         ' Stops at Count - 2, so the last row, used as the filler, gets no number.
@@ -52,14 +52,14 @@ Partial Class MainForm
         Next
     End Sub
     Private Sub HandleRowsRemoved(ByVal sender As System.Object, _
-     ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs)
+     ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DataGridView1.RowsRemoved
         Dim Column As DataGridViewTextBoxColumn
         Column = New DataGridViewTextBoxColumn
         For i As Integer = 0 To Me.DataGridView1.Rows.Count - 2
             Me.DataGridView1.Rows(i).HeaderCell.Value = (i + 1).ToString()
         Next
     End Sub
-    Private Sub SaveCurrentRow(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SaveCurrentRow(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView1.SelectionChanged
         Try
             ' Selecting the filler row clears the selection. With nothing selected,
             ' SelectedRows(0) throws and the Catch ignores it.
@@ -110,7 +110,7 @@ Partial Class MainForm
         Me.DataGridView1.DataSource = dt
     End Sub
 
-    Private Sub ShowInfoMessage(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ShowInfoMessage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         LoadProductPage(LookupResource(20902))
     End Sub
 
@@ -137,7 +137,7 @@ Partial Class MainForm
                     当前页 = CInt(Me.TextBox1.Text)
             End Select
             ' 总页数 starts at 0. The buttons and Label9 read it after this call.
-            dt = Reporting.ReportQueries.QueryPage(当前页, 每页, 总页数, 总记录数, _filterText)
+            dt = Global.Reporting.ReportQueries.QueryPage(当前页, 每页, 总页数, 总记录数, _filterText)
 
             If dt.Rows.Count = 0 OrElse 总页数 = 1 Then
                 Me.Button1.Enabled = False
@@ -170,15 +170,15 @@ Partial Class MainForm
     End Sub
 
     Private Sub ShowWarning(ByVal sender As System.Object, _
-            ByVal e As System.EventArgs)
+            ByVal e As System.EventArgs) Handles Button3.Click
 
         LoadProductPage(LookupResource(20910))
     End Sub
     Private Sub ShowNotice(ByVal sender As System.Object, _
-            ByVal e As System.EventArgs)
+            ByVal e As System.EventArgs) Handles Button2.Click
         LoadProductPage(LookupResource(20932))
     End Sub
-    Private Sub HandleGridMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub HandleGridMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CrystalButton1.MouseClick
         _filterText = ""
         _lastRefreshTicks = 0
         _filterText = LookupResource(21302) & Format(Me.DateTimePicker1.Value, LookupResource(12484)) & LookupResource(14628) & Format(Me.DateTimePicker2.Value, LookupResource(12484)) & LookupResource(14646)
@@ -193,7 +193,7 @@ Partial Class MainForm
     End Sub
 
     Private Sub RunPageWorker(ByVal sender As System.Object, _
-              ByVal e As System.ComponentModel.DoWorkEventArgs)
+              ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         _loadState = 0
         _currentPage = 1
         _retryCount = 0
@@ -201,10 +201,10 @@ Partial Class MainForm
         ' Runs on the worker thread, so the grid is only touched through Me.Invoke on the UI
         ' thread. _pageSize must stay equal to 每页 in LoadProductPage (2000) or the two loading
         ' paths would page differently.
-        Me.Invoke(New EventHandler(AddressOf OnDataSourceChanged), New Object() {Reporting.ReportQueries.QueryPage(_currentPage, _pageSize, _retryCount, _loadState, _filterText)})
+        Me.Invoke(New EventHandler(AddressOf BindGridData), New Object() {Global.Reporting.ReportQueries.QueryPage(_currentPage, _pageSize, _retryCount, _loadState, _filterText), EventArgs.Empty})
     End Sub
     Private Sub HandleWorkerCompleted(ByVal sender As System.Object, _
-  ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+  ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Try
 
             ' RunWorkerCompleted is raised on the UI thread, so controls can be set directly here,

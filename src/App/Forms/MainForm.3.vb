@@ -8,7 +8,7 @@ Namespace App.Forms
     Partial Friend Class MainForm
         Inherits Form
 
-        Private Sub OnAddFavoriteClick(sender As Object, e As MouseEventArgs)
+        Private Sub OnAddFavoriteClick(sender As Object, e As MouseEventArgs) Handles CrystalButton2.MouseClick
             ' The confirmation text embeds both picker dates so the user sees the exact range
             ' being acted on.
             Dim message As String = CStr(LookupResource(21392)) & CStr(DateTimePicker1.Value) & CStr(LookupResource(21412)) & CStr(DateTimePicker2.Value) & CStr(LookupResource(21422))
@@ -25,7 +25,7 @@ Namespace App.Forms
             End If
         End Sub
 
-        Private Sub OnKeyPressed(sender As Object, e As KeyPressEventArgs)
+        Private Sub OnKeyPressed(sender As Object, e As KeyPressEventArgs) Handles MyTextBox1.KeyPress
             If e.KeyChar = ControlChars.Cr Then
                 ' Marking the key handled keeps Enter from reaching the text box after it triggers
                 ' the refresh.
@@ -34,30 +34,30 @@ Namespace App.Forms
             End If
         End Sub
 
-        Private Sub OnOpenProductClick(sender As Object, e As MouseEventArgs)
+        Private Sub OnOpenProductClick(sender As Object, e As MouseEventArgs) Handles PngButton1.MouseClick
             RefreshSummary()
         End Sub
 
         Private Sub RefreshSummary()
             ' An empty keyword never starts a refresh.
-            If MyTextBox1.Text <> "" Then
+            If MyTextBox1.GetDisplayedText() <> "" Then
                 _filterText = ""
                 _lastRefreshTicks = 0
                 ' Both dates use the same format resource, so the query's date range is written
                 ' consistently.
-                _filterText = CStr(LookupResource(21036)) & MyTextBox1.Text & CStr(LookupResource(21434)) & Format(DateTimePicker1.Value, CStr(LookupResource(12484))) & CStr(LookupResource(14628)) & Format(DateTimePicker2.Value, CStr(LookupResource(12484))) & CStr(LookupResource(14646))
-                BackgroundWorker2.WorkerReportsProgress = True
-                BackgroundWorker2.WorkerSupportsCancellation = True
+                _filterText = CStr(LookupResource(21036)) & MyTextBox1.GetDisplayedText() & CStr(LookupResource(21434)) & Format(DateTimePicker1.Value, CStr(LookupResource(12484))) & CStr(LookupResource(14628)) & Format(DateTimePicker2.Value, CStr(LookupResource(12484))) & CStr(LookupResource(14646))
+                BackgroundWorker1.WorkerReportsProgress = True
+                BackgroundWorker1.WorkerSupportsCancellation = True
                 ' A request while a refresh runs is dropped, but _filterText and _lastRefreshTicks
                 ' have already been replaced.
-                If Not BackgroundWorker2.IsBusy Then
+                If Not BackgroundWorker1.IsBusy Then
                     MyProgress1.Visible = True
-                    BackgroundWorker2.RunWorkerAsync()
+                    BackgroundWorker1.RunWorkerAsync()
                 End If
             End If
         End Sub
 
-        Private Sub OnFormLoad(sender As Object, e As EventArgs)
+        Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles 打开商品网址ToolStripMenuItem.Click
             Dim url As String = ""
             Dim rowIndex As Long = DataGridView1.CurrentCell.RowIndex
             Try
@@ -111,7 +111,7 @@ Namespace App.Forms
             Return result
         End Function
 
-        Private Sub OnRefreshClick(sender As Object, e As MouseEventArgs)
+        Private Sub OnRefreshClick(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseDoubleClick
             Dim url As String = ""
             Dim rowIndex As Long = DataGridView1.CurrentCell.RowIndex
             Try
@@ -136,7 +136,7 @@ Namespace App.Forms
             End If
         End Sub
 
-        Private Sub OnSubmitItem(sender As Object, e As EventArgs)
+        Private Sub OnSubmitItem(sender As Object, e As EventArgs) Handles 添加收藏ToolStripMenuItem.Click
             Dim rowIndex As Long = DataGridView1.CurrentCell.RowIndex
             If rowIndex >= 0 Then
                 Dim info As New ProductInfo()
@@ -160,5 +160,17 @@ Namespace App.Forms
                 End If
             End If
         End Sub
+
+        Friend Shared Function LookupResource(e As Integer) As Object
+            Return ResourceTable.ResourceStrings.jsj(e)
+        End Function
+
+        Friend Shared Function ValuesMatch(e As Object, o As Object) As Boolean
+            Return Global.Reporting.ReportQueries.DeleteRecord(e, o)
+        End Function
+
+        Friend Shared Function IsValidEntry(e As Object) As Boolean
+            Return Global.Database.OleDbDataHelper.SaveRecord(e)
+        End Function
     End Class
 End Namespace

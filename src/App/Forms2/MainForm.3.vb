@@ -202,11 +202,11 @@ Partial Class MainForm
     ''' In the setters below, a Nothing argument passes the cast and clears the field.
     ''' </summary>
     Friend Shared Sub SetBackgroundWorker(e As Object, o As Object)
-        DirectCast(e, MainForm).SetBackgroundWorker1(DirectCast(o, BackgroundWorker))
+        DirectCast(e, MainForm).BackgroundWorker1 = DirectCast(o, BackgroundWorker)
     End Sub
 
     Friend Shared Sub SetDeleteMenuItem(e As Object, o As Object)
-        DirectCast(e, MainForm).删除ToolStripMenuItem = DirectCast(o, ToolStripMenuItem)
+        DirectCast(e, MainForm).DeleteMenuItem = DirectCast(o, ToolStripMenuItem)
     End Sub
 
     Friend Shared Sub SetContextMenuStrip(e As Object, o As Object)
@@ -214,7 +214,7 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Sub SetOpenProductMenuItem(e As Object, o As Object)
-        DirectCast(e, MainForm).打开商品网址ToolStripMenuItem = DirectCast(o, ToolStripMenuItem)
+        DirectCast(e, MainForm).OpenProductMenuItem = DirectCast(o, ToolStripMenuItem)
     End Sub
 
     Friend Shared Sub SetProgressBar(e As Object, o As Object)
@@ -226,7 +226,7 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Sub SetPanel3(e As Object, o As Object)
-        DirectCast(e, MainForm).MyPanel3 = DirectCast(o, bp.PanelControl)
+        DirectCast(e, MainForm).Panel3 = DirectCast(o, bp.PanelControl)
     End Sub
 
     Friend Shared Sub SetSplitter2(e As Object, o As Object)
@@ -234,11 +234,11 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Sub InitializeToolTip(e As Object, o As Object)
-        DirectCast(e, MainForm).SetToolTip1(DirectCast(o, ToolTip))
+        DirectCast(e, MainForm).ToolTip1 = DirectCast(o, ToolTip)
     End Sub
 
     Friend Shared Sub SetPngButton(e As Object, o As Object)
-        DirectCast(e, MainForm).PngButton1 = DirectCast(o, DraggableImageControl)
+        DirectCast(e, MainForm).PngButton = DirectCast(o, DraggableImageControl)
     End Sub
 
     Friend Shared Sub SetLabel9(e As Object, o As Object)
@@ -246,7 +246,7 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Sub SetPanel2(e As Object, o As Object)
-        DirectCast(e, MainForm).MyPanel2 = DirectCast(o, bp.PanelControl)
+        DirectCast(e, MainForm).Panel2 = DirectCast(o, bp.PanelControl)
     End Sub
 
     Friend Shared Sub SetLabel8(e As Object, o As Object)
@@ -278,7 +278,7 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Sub SetTextBoxControl(e As Object, o As Object)
-        DirectCast(e, MainForm).MyTextBox1 = DirectCast(o, HintTextBox)
+        DirectCast(e, MainForm).TextBoxControl = DirectCast(o, HintTextBox)
     End Sub
 
     Friend Shared Sub SetCrystalButton2(e As Object, o As Object)
@@ -302,7 +302,7 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Sub SetPanel1(e As Object, o As Object)
-        DirectCast(e, MainForm).MyPanel1 = DirectCast(o, bp.PanelControl)
+        DirectCast(e, MainForm).Panel1 = DirectCast(o, bp.PanelControl)
     End Sub
 
     Friend Shared Function GetContextMenuStrip(e As Object) As Object
@@ -322,19 +322,19 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Function GetPanel3(e As Object) As Object
-        Return DirectCast(e, MainForm).MyPanel3
+        Return DirectCast(e, MainForm).Panel3
     End Function
 
     Friend Shared Function GetPanel2(e As Object) As Object
-        Return DirectCast(e, MainForm).MyPanel2
+        Return DirectCast(e, MainForm).Panel2
     End Function
 
     Friend Shared Function GetPanel1(e As Object) As Object
-        Return DirectCast(e, MainForm).MyPanel1
+        Return DirectCast(e, MainForm).Panel1
     End Function
 
     Friend Shared Function GetDeleteMenuItem(e As Object) As Object
-        Return DirectCast(e, MainForm).删除ToolStripMenuItem
+        Return DirectCast(e, MainForm).DeleteMenuItem
     End Function
 
     ''' <summary>
@@ -362,7 +362,7 @@ Partial Class MainForm
     End Function
 
     Friend Shared Function GetOpenProductMenuItem(e As Object) As Object
-        Return DirectCast(e, MainForm).打开商品网址ToolStripMenuItem
+        Return DirectCast(e, MainForm).OpenProductMenuItem
     End Function
 
     Friend Shared Sub AddToolStripItems(e As Object, o As Object)

@@ -14,7 +14,7 @@ Namespace App.Forms2
             Me.DeleteMenuItem = New System.Windows.Forms.ToolStripMenuItem()
             Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me._resourceHandle)
             Me.OpenProductMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-            Me.ProgressBar1 = New bq.ProgressControl()
+            Me.MyProgress1 = New bq.ProgressControl()
             Me.DataGridView1 = New System.Windows.Forms.DataGridView()
             Me.Panel3 = New bp.PanelControl()
             Me.Splitter2 = New System.Windows.Forms.Splitter()
@@ -63,15 +63,15 @@ Namespace App.Forms2
             '
             'ProgressBar1
             '
-            Me.ProgressBar1.BackgroundImage = CType(resources.GetObject(GetResourceString(20298)), System.Drawing.Image)
-            Me.ProgressBar1.Location = New System.Drawing.Point(300, 133)
-            Me.ProgressBar1.Name = GetResourceString(20356)
-            Me.ProgressBar1.ProgressValue = 0L
-            Me.ProgressBar1.ProgressTitle = GetResourceString(2304)
-            Me.ProgressBar1.ProgressMessage = Nothing
-            Me.ProgressBar1.Size = New System.Drawing.Size(380, 120)
-            Me.ProgressBar1.TabIndex = 20
-            Me.ProgressBar1.Visible = False
+            Me.MyProgress1.BackgroundImage = CType(resources.GetObject(GetResourceString(20298)), System.Drawing.Image)
+            Me.MyProgress1.Location = New System.Drawing.Point(300, 133)
+            Me.MyProgress1.Name = GetResourceString(20356)
+            Me.MyProgress1.ProgressValue = 0L
+            Me.MyProgress1.ProgressTitle = GetResourceString(2304)
+            Me.MyProgress1.ProgressMessage = Nothing
+            Me.MyProgress1.Size = New System.Drawing.Size(380, 120)
+            Me.MyProgress1.TabIndex = 20
+            Me.MyProgress1.Visible = False
             '
             'DataGridView1
             '
@@ -130,7 +130,7 @@ Namespace App.Forms2
             '
             'Panel3
             '
-            Me.Panel3.Controls.Add(Me.ProgressBar1)
+            Me.Panel3.Controls.Add(Me.MyProgress1)
             Me.Panel3.Controls.Add(Me.DataGridView1)
             Me.Panel3.Dock = System.Windows.Forms.DockStyle.Fill
             Me.Panel3.Location = New System.Drawing.Point(0, 49)
@@ -153,12 +153,12 @@ Namespace App.Forms2
             Me.PngButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
             Me.PngButton.BackColor = System.Drawing.Color.White
             Me.PngButton.BackgroundImage = GetProfileStore()
-            Me.PngButton.FrameImage = GetProfileStore()
-            Me.PngButton.FrameText = ""
-            Me.PngButton.FrameHoverImage = GetProfileStore()
-            Me.PngButton.FrameIndex = 255
-            Me.PngButton.FrameTint = System.Drawing.Color.White
-            Me.PngButton.FrameBackgroundImage = GetProfileStore()
+            Me.PngButton.PressedImage = GetProfileStore()
+            Me.PngButton.Caption = ""
+            Me.PngButton.HoverImage = GetProfileStore()
+            Me.PngButton.Opacity = 255
+            Me.PngButton.TintColor = System.Drawing.Color.White
+            Me.PngButton.NormalImage = GetProfileStore()
             Me.PngButton.Cursor = System.Windows.Forms.Cursors.Hand
             Me.PngButton.Location = New System.Drawing.Point(949, 13)
             Me.PngButton.Name = GetResourceString(4086)
@@ -286,9 +286,9 @@ Namespace App.Forms2
             Me.TextBoxControl.ForeColor = System.Drawing.Color.Silver
             Me.TextBoxControl.Location = New System.Drawing.Point(523, 11)
             Me.TextBoxControl.Name = GetResourceString(4176)
-            Me.TextBoxControl.RecordLabel = GetResourceString(20484)
-            Me.TextBoxControl.RecordVisible = True
-            Me.TextBoxControl.RecordEnabled = True
+            Me.TextBoxControl.HintText = GetResourceString(20484)
+            Me.TextBoxControl.ShowHint = True
+            Me.TextBoxControl.ShowCustomMenu = True
             Me.TextBoxControl.Size = New System.Drawing.Size(450, 26)
             Me.TextBoxControl.TabIndex = 164
             Me.TextBoxControl.Text = GetResourceString(20484)
@@ -296,12 +296,12 @@ Namespace App.Forms2
             'CrystalButton2
             '
             Me.CrystalButton2.BackColor = System.Drawing.Color.Transparent
-            Me.CrystalButton2.BorderColor = System.Drawing.Color.FromArgb(CType(CType(34, Byte), Integer), CType(CType(147, Byte), Integer), CType(CType(26, Byte), Integer))
-            Me.CrystalButton2.BorderCaption = GetResourceString(8844)
-            Me.CrystalButton2.BorderWidth = 192
-            Me.CrystalButton2.BorderPadding = 255
-            Me.CrystalButton2.BorderRadius = 255
-            Me.CrystalButton2.BorderShadowColor = System.Drawing.Color.White
+            Me.CrystalButton2.ButtonColor = System.Drawing.Color.FromArgb(CType(CType(34, Byte), Integer), CType(CType(147, Byte), Integer), CType(CType(26, Byte), Integer))
+            Me.CrystalButton2.ButtonText = GetResourceString(8844)
+            Me.CrystalButton2.ButtonOpacity = 192
+            Me.CrystalButton2.HoverOpacity = 255
+            Me.CrystalButton2.PressedOpacity = 255
+            Me.CrystalButton2.TextColor = System.Drawing.Color.White
             Me.CrystalButton2.Font = New System.Drawing.Font(CStr(GetResourceString(20506)), 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
             Me.CrystalButton2.Location = New System.Drawing.Point(397, 9)
             Me.CrystalButton2.Margin = New System.Windows.Forms.Padding(5, 6, 5, 6)
@@ -312,12 +312,12 @@ Namespace App.Forms2
             'CrystalButton1
             '
             Me.CrystalButton1.BackColor = System.Drawing.Color.Transparent
-            Me.CrystalButton1.BorderColor = System.Drawing.Color.FromArgb(CType(CType(34, Byte), Integer), CType(CType(147, Byte), Integer), CType(CType(26, Byte), Integer))
-            Me.CrystalButton1.BorderCaption = GetResourceString(8062)
-            Me.CrystalButton1.BorderWidth = 192
-            Me.CrystalButton1.BorderPadding = 255
-            Me.CrystalButton1.BorderRadius = 255
-            Me.CrystalButton1.BorderShadowColor = System.Drawing.Color.White
+            Me.CrystalButton1.ButtonColor = System.Drawing.Color.FromArgb(CType(CType(34, Byte), Integer), CType(CType(147, Byte), Integer), CType(CType(26, Byte), Integer))
+            Me.CrystalButton1.ButtonText = GetResourceString(8062)
+            Me.CrystalButton1.ButtonOpacity = 192
+            Me.CrystalButton1.HoverOpacity = 255
+            Me.CrystalButton1.PressedOpacity = 255
+            Me.CrystalButton1.TextColor = System.Drawing.Color.White
             Me.CrystalButton1.Font = New System.Drawing.Font(CStr(GetResourceString(20506)), 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
             Me.CrystalButton1.Location = New System.Drawing.Point(315, 9)
             Me.CrystalButton1.Margin = New System.Windows.Forms.Padding(5, 6, 5, 6)

@@ -24,7 +24,7 @@ Partial Friend Class MainForm
     '注意: 以下过程是 Windows 窗体设计器所必需的
     '可以使用 Windows 窗体设计器修改它。
     '不要使用代码编辑器修改它。
-    Friend WithEvents 打开商品网址ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenProductMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     Private _cursorIndex As Integer, _itemIndex As Integer
     ''' <summary>

@@ -12,6 +12,7 @@ Friend Class OwnerDrawComboBox
         Me.DrawMode = Windows.Forms.DrawMode.OwnerDrawVariable
         AddHandler DrawItem, AddressOf ComboBox_DrawItem
         AddHandler MeasureItem, AddressOf ComboBox_MeasureItem
+        ItemSource.Items = Me.Items
     End Sub
 
     ''' <summary>
@@ -22,7 +23,7 @@ Friend Class OwnerDrawComboBox
 
     Protected Overrides Function CreateControlsInstance() As Control.ControlCollection
         ' ItemSource is built here and tied to Items when the base builds its child-control
-        ' collection.
+        ' collection; Mono builds Items only after that, so New ties them again.
         ItemSource = New Widgets.ImageEntryCollection(Of Thumbnails.ImageEntry)
         ItemSource.Items = Me.Items
         AddHandler ItemSource.ItemsChanged, AddressOf ItemSource_ItemsChanged

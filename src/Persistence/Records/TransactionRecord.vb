@@ -21,5 +21,8 @@ Namespace Persistence.Records
             CreatedAt = CDate(Format(Now, CStr(ResourceTable.ResourceStrings.jsj(12484))))
             Comment = ""
         End Sub
+
+        Friend Shared Sub RegisterInstance(ByVal o As Object)
+        End Sub
     End Class
 End Namespace

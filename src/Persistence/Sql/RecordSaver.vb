@@ -44,5 +44,8 @@ Namespace Persistence.Sql
                 Return False
             End If
         End Function
+
+        Friend Shared Sub RegisterInstance(ByVal o As Object)
+        End Sub
     End Class
 End Namespace

@@ -20,21 +20,23 @@ Module ControlsExample
         Dim card As New Global.Widgets.Cards.SelectableCard With {.Location = New Point(10, 50), .BannerImage = Swatch(Color.SteelBlue, 165, 45), .HoverImage = Swatch(Color.LightSkyBlue, 165, 45), .OverlayImage = Swatch(Color.Navy, 165, 45), .SecondaryImage = Swatch(Color.SeaGreen, 165, 45), .PanelImage = Swatch(Color.Gold), .TitleText = "Selectable card"}
         AddHandler card.Activated, Sub(s, e) card.IsSelected = Not card.IsSelected
 
-        Dim tile As New Global.ImageTiles.ImageTile With {.Location = New Point(200, 50), .Size = New Size(80, 120), .NormalImage = Swatch(Color.DimGray), .LeaveImage = Swatch(Color.Gray), .PressedImage = Swatch(Color.Black), .EnterImage = Swatch(Color.Orange), .PanelNormalImage = Swatch(Color.Yellow), .PanelPressedImage = Swatch(Color.Red), .Caption = "Tile", .LabelHeight = 20}
+        Dim tile As New Global.ImageTiles.ImageTile With {.Location = New Point(230, 50), .Size = New Size(80, 120), .NormalImage = Swatch(Color.DimGray), .LeaveImage = Swatch(Color.Gray), .PressedImage = Swatch(Color.Black), .EnterImage = Swatch(Color.Orange), .PanelNormalImage = Swatch(Color.Yellow), .PanelPressedImage = Swatch(Color.Red), .Caption = "Tile", .LabelHeight = 20}
         AddHandler tile.Selected, Sub(s, e) form.Text = "Tile selected"
 
-        Dim combo As New Global.Forms.Controls.OwnerDrawComboBox With {.Location = New Point(300, 50), .Width = 150}
+        Dim combo As New Global.Forms.Controls.OwnerDrawComboBox With {.Location = New Point(330, 50), .Width = 150}
         combo.ItemSource.AddImage(New Global.Thumbnails.ImageEntry("Red", Swatch(Color.Red)))
         combo.ItemSource.AddImage(New Global.Thumbnails.ImageEntry("Green", Swatch(Color.Green)))
         combo.SelectedIndex = 0
 
-        Dim editor As New RichTextBox With {.Location = New Point(10, 220), .Size = New Size(700, 250), .Text = "Select some text, then use the toolbar above or Find."}
+        Dim editor As New RichTextBox With {.Location = New Point(10, 220), .Size = New Size(700, 250), .HideSelection = False, .Text = "Select some text, then use the toolbar above or Find."}
         Dim toolbar As New Global.RichTextEditor.RichTextToolbar With {.Location = New Point(10, 185), .Width = 620}
         toolbar.SetTargetEditor(editor)
         Dim find As New Button With {.Location = New Point(635, 185), .Text = "Find..."}
         AddHandler find.Click, Sub(s, e)
                                    Dim dialog As New Global.TextFinder.FindForm(editor.SelectedText)
-                                   If dialog.ShowDialog(form) = DialogResult.OK Then editor.Find(dialog.GetSearchText(), dialog.GetFindOptions())
+                                   If dialog.ShowDialog(form) <> DialogResult.OK Then Return
+                                   Dim at As Integer = editor.Find(dialog.GetSearchText(), dialog.GetFindOptions())
+                                   If at >= 0 Then editor.Select(at, dialog.GetSearchText().Length)
                                End Sub
 
         form.Controls.AddRange(New Control() {editor, search, label, card, tile, combo, toolbar, find})

@@ -11,12 +11,12 @@ Partial Friend Class ProductForm
     Friend WithEvents RefreshWorker As System.ComponentModel.BackgroundWorker
     Friend WithEvents RefreshTimer As System.Windows.Forms.Timer
 
-    Private Sub HandleFormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub HandleFormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The shell's ProductViewOpened flag is cleared whenever this form starts closing.
-        x.AppShell.ProductViewOpened = False
+        Global.x.AppShell.ProductViewOpened = False
     End Sub
 
-    Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim baseDate As Date
         ' Both connections are set from the same SessionCache.
         ApplyRecord(_connection, Maintenance.SetupHelpers.SessionCache)

@@ -24,7 +24,7 @@ Namespace DataEntry
         ''' Numbers row headers from 1 but skips the last row, which is left unnumbered. With 5
         ''' rows, headers 1 to 4 are set.
         ''' </summary>
-        Private Sub OnGridRowsAdded(e As Object, o As DataGridViewRowsAddedEventArgs)
+        Private Sub OnGridRowsAdded(e As Object, o As DataGridViewRowsAddedEventArgs) Handles ProductGrid.RowsAdded
             Dim i As Integer
             For i = 0 To GetRowCount(GetGridRows(GetProductGrid(Me))) - 2
                 SetCellValue(GetRowHeaderCell(GetRowAt(GetGridRows(GetProductGrid(Me)), i)), (i + 1).ToString())
@@ -34,7 +34,7 @@ Namespace DataEntry
         ''' <summary>
         ''' Renumbers the same way after a removal so the numbers stay in sequence.
         ''' </summary>
-        Private Sub OnGridRowsRemoved(e As Object, o As DataGridViewRowsRemovedEventArgs)
+        Private Sub OnGridRowsRemoved(e As Object, o As DataGridViewRowsRemovedEventArgs) Handles ProductGrid.RowsRemoved
             Dim i As Integer
             For i = 0 To GetRowCount(GetGridRows(GetProductGrid(Me))) - 2
                 SetCellValue(GetRowHeaderCell(GetRowAt(GetGridRows(GetProductGrid(Me)), i)), (i + 1).ToString())
@@ -45,7 +45,7 @@ Namespace DataEntry
         ''' If the selected row is the last row, the selection is cleared so that row does not stay
         ''' selected. Any exception, such as there being no selected row, is swallowed.
         ''' </summary>
-        Private Sub OnRecordValidated(e As Object, o As EventArgs)
+        Private Sub OnRecordValidated(e As Object, o As EventArgs) Handles ProductGrid.SelectionChanged
             Try
 
                 Dim Cenzuo As Boolean = GetBandIndex(GetSelectedRowAt(GetSelectedRows(GetProductGrid(Me)), 0)) = GetRowCount(GetGridRows(GetProductGrid(Me))) - 1
@@ -112,7 +112,7 @@ Namespace DataEntry
 
         End Sub
 
-        Private Sub ShowInfoMessage(e As Object, o As EventArgs)
+        Private Sub ShowInfoMessage(e As Object, o As EventArgs) Handles Button1.Click
             ShowMessageText(Me, GetResourceString(20902))
         End Sub
 
@@ -162,7 +162,7 @@ Namespace DataEntry
                     End Select
 
                     ' The button states below read pagesum after this call.
-                    _result = ak.DataLoader.cqp(args, pagenum, pagesum, recordsum, _commandParameters, CType(GetRecordSource(_connection), MySql.Data.MySqlClient.MySqlConnection))
+                    _result = DataAccess.DatabaseHelper.FetchPagedTable(args, pagenum, pagesum, recordsum, _commandParameters, CType(GetRecordSource(_connection), MySql.Data.MySqlClient.MySqlConnection))
 
                     ' An empty result or a single page disables all three buttons. Page 1 disables
                     ' only Button1, and the last page disables only Button3.
@@ -207,12 +207,71 @@ Namespace DataEntry
 
         End Sub
 
-        Private Sub ShowWarningMessage(e As Object, o As EventArgs)
+        Private Sub ShowWarningMessage(e As Object, o As EventArgs) Handles Button3.Click
             ShowMessageText(Me, GetResourceString(20910))
         End Sub
 
-        Private Sub ShowNotFoundMessage(e As Object, o As EventArgs)
+        Private Sub ShowNotFoundMessage(e As Object, o As EventArgs) Handles Button2.Click
             ShowMessageText(Me, GetResourceString(20932))
+        End Sub
+
+        Private Sub OnQueryClick(e As Object, o As MouseEventArgs) Handles CrystalButton1.MouseClick
+            SetWorkerReportsProgress(GetLoadWorker(Me), True)
+            SetWorkerSupportsCancellation(GetLoadWorker(Me), True)
+            ' A click while a load is running starts nothing new.
+            If Not IsWorkerBusy(GetLoadWorker(Me)) Then
+                SetControlVisible(GetLoadProgress(Me), True)
+                StartWorker(GetLoadWorker(Me))
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' Runs on the worker thread and always loads page 1; the table is bound on the UI thread.
+        ''' </summary>
+        Private Sub OnLoadWorkerDoWork(e As Object, o As System.ComponentModel.DoWorkEventArgs) Handles LoadWorker.DoWork
+            If Not IsReadyToSave(_connection) Then
+                IsSelectionValid(_connection)
+            End If
+            If IsReadyToSave(_connection) Then
+                _currentPage = 0
+                _loadState = 1
+                _retryCount = 0
+                _batchSize = ConvertToInt(1000)
+                InvokeOnControl(Me, New EventHandler(AddressOf BindDataSource), New Object() {DataAccess.DatabaseHelper.FetchPagedTable(_loadState, _batchSize, _retryCount, _currentPage, _commandParameters, CType(GetRecordSource(_connection), MySql.Data.MySqlClient.MySqlConnection)), EventArgs.Empty})
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' Runs on the UI thread after every load, also a failed one, and closes the store the
+        ''' worker opened so the next query can open it again.
+        ''' </summary>
+        Private Sub OnLoadWorkerCompleted(e As Object, o As System.ComponentModel.RunWorkerCompletedEventArgs) Handles LoadWorker.RunWorkerCompleted
+            Try
+                SetTextBoxText(GetTextBox1(Me), _loadState.ToString())
+                SetLabelText(GetLabel9(Me), _retryCount.ToString())
+                ' Same button rules as LoadRecords, judged by the grid's row count.
+                If GetRowCount(GetGridRows(GetProductGrid(Me))) = 0 OrElse _retryCount = 1 Then
+                    Call SetControlEnabled(GetButton1(Me), False)
+                    Call SetControlEnabled(GetButton2(Me), False)
+                    Call SetControlEnabled(GetButton3(Me), False)
+                ElseIf _loadState = 1 Then
+                    Call SetControlEnabled(GetButton1(Me), False)
+                    Call SetControlEnabled(GetButton2(Me), True)
+                    Call SetControlEnabled(GetButton3(Me), True)
+                ElseIf _loadState = _retryCount Then
+                    Call SetControlEnabled(GetButton1(Me), True)
+                    Call SetControlEnabled(GetButton2(Me), True)
+                    Call SetControlEnabled(GetButton3(Me), False)
+                Else
+                    Call SetControlEnabled(GetButton1(Me), True)
+                    Call SetControlEnabled(GetButton2(Me), True)
+                    Call SetControlEnabled(GetButton3(Me), True)
+                End If
+                SaveGridChanges()
+            Catch ex As Exception
+            End Try
+            SetControlVisible(GetLoadProgress(Me), False)
+            HasPendingChanges(_connection)
         End Sub
 
     End Class

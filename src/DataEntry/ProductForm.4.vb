@@ -11,7 +11,7 @@ Namespace DataEntry
     Partial Friend Class ProductForm
         Inherits Form
 
-        Private Sub OnCommandClick(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Private Sub OnCommandClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CrystalButton2.MouseClick
             ' The picker's date is turned into text with format 20684 and parsed back. Texts 20708
             ' and 20730 are appended to that base to build the two range bounds. Both bounds come
             ' from the same base date.
@@ -45,7 +45,7 @@ Namespace DataEntry
             SetCheckBoxChecked(GetCheckBox4(Me), False)
         End Sub
 
-        Private Sub OnFormShown(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub OnFormShown(ByVal sender As Object, ByVal e As EventArgs) Handles OpenProductUrlMenuItem.Click
             Dim path As String = ""
             Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(GetProductGrid(Me)))
             Try
@@ -68,7 +68,7 @@ Namespace DataEntry
             End If
         End Sub
 
-        Private Sub OnSyncWorkerDoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        Private Sub OnSyncWorkerDoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ExportWorker.DoWork
             ' When the first check fails, IsSelectionValid is called once and the check is
             ' repeated. If it still fails, the worker ends quietly and nothing is written.
             Dim ready As Boolean = Not IsReadyToSave(_dbConnection)
@@ -100,7 +100,7 @@ Namespace DataEntry
             CompareKeys(entry, CType(GetRecordSource(_dbConnection), MySqlConnection))
         End Sub
 
-        Private Sub OnSyncWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        Private Sub OnSyncWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ExportWorker.RunWorkerCompleted
             ' Exceptions from HasPendingChanges are swallowed, so completion never raises.
             Try
                 HasPendingChanges(_dbConnection)
@@ -108,7 +108,7 @@ Namespace DataEntry
             End Try
         End Sub
 
-        Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ProductGrid.MouseDoubleClick
             Dim path As String = ""
             Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(GetProductGrid(Me)))
             Try
@@ -186,7 +186,7 @@ Namespace DataEntry
             End Try
         End Sub
 
-        Private Sub OnRecordChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub OnRecordChanged(ByVal sender As Object, ByVal e As EventArgs) Handles AddFavoriteMenuItem.Click
             Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(GetProductGrid(Me)))
             ' A negative index means there is no current row.
             Dim hasRow As Boolean = rowIndex >= 0L
@@ -252,7 +252,7 @@ Namespace DataEntry
             End Try
         End Function
 
-        Private Sub OnTimerTick(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub OnTimerTick(ByVal sender As Object, ByVal e As EventArgs) Handles RefreshTimer.Tick
             Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(GetProductGrid(Me)))
             Dim hasRow As Boolean = rowIndex >= 0L
             If Not hasRow Then
@@ -294,7 +294,7 @@ Namespace DataEntry
             End If
         End Sub
 
-        Private Sub OnSaveWorkerDoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        Private Sub OnSaveWorkerDoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles RefreshWorker.DoWork
             Dim ready As Boolean = Not IsReadyToSave(_dbConnection)
             If ready Then
                 IsSelectionValid(_dbConnection)
@@ -312,6 +312,442 @@ Namespace DataEntry
                 Return
             End If
             _attemptCount = FindRecordId(_fromDate, _tempDatePicker, CType(SetupHelpers.Telemetry, TimeRecord).Label, CType(GetRecordSource(_dbConnection), MySqlConnection))
+        End Sub
+
+        Friend Shared Function GetResourceString(e As Integer) As Object
+            Return ResourceTable.ResourceStrings.jsj(e)
+        End Function
+
+        Friend Shared Sub ApplyRecord(e As Object, o As Object)
+            DirectCast(e, AppSettings.SettingsStore).Configure(CStr(o))
+        End Sub
+
+        Friend Shared Function IsReadyToSave(e As Object) As Boolean
+            Return DirectCast(e, AppSettings.SettingsStore).IsOpen()
+        End Function
+
+        Friend Shared Sub IsSelectionValid(e As Object)
+            DirectCast(e, AppSettings.SettingsStore).Open()
+        End Sub
+
+        Friend Shared Sub HasPendingChanges(e As Object)
+            DirectCast(e, AppSettings.SettingsStore).Close()
+        End Sub
+
+        Friend Shared Function GetRecordSource(e As Object) As Object
+            Return DirectCast(e, AppSettings.SettingsStore).GetStoreValue()
+        End Function
+
+        Friend Shared Function ValidateInput(e As Object) As Boolean
+            Return DirectCast(e, Form).IsHandleCreated
+        End Function
+
+        Friend Shared Sub ResetGridState(e As Object)
+            DirectCast(e, ProductForm).ApplyCaptions()
+        End Sub
+
+        ''' <summary>
+        ''' Before any data is bound the grid has only its captioned columns: one empty read-only
+        ''' row is added and stretched over the free height.
+        ''' </summary>
+        Friend Shared Sub RefreshRowLayout(e As Object)
+            Dim grid As DataGridView = DirectCast(e, ProductForm).ProductGrid
+            grid.Rows(grid.Rows.Add()).Height = grid.Height - grid.ColumnHeadersHeight
+        End Sub
+
+        Friend Shared Sub ShowMessageText(e As Object, o As Object)
+            DirectCast(e, ProductForm).LoadRecords(CStr(o))
+        End Sub
+
+        Friend Shared Function GetRowStatus(e As Object, o As Integer) As Object
+            Return DirectCast(e, ProductForm).ReadRecord(o)
+        End Function
+
+        Friend Shared Function CompareKeys(e As Object, o As Object) As Boolean
+            Return App.Data.RecordRepository.SaveRecord(e, o)
+        End Function
+
+        Friend Shared Function FindRecord(e As Object, o As Object, name As Object, db As Object) As Boolean
+            Return DataAccess.DatabaseHelper.TryReadRecord(e, o, name, db)
+        End Function
+
+        Friend Shared Function FindRecordId(e As Object, o As Object, name As Object, db As Object) As Long
+            Return DataAccess.DatabaseHelper.ReadFirstLong(e, o, name, db)
+        End Function
+
+        Friend Shared Function IsEmptyValue(e As Object) As Boolean
+            Return Global.Reporting.ReportQueries.InsertRecord(e)
+        End Function
+
+        Friend Shared Function IsValidEntry(e As Object) As Boolean
+            Return Global.Database.OleDbDataHelper.SaveRecord(e)
+        End Function
+
+        Friend Shared Function BuildReportText(e As Object) As Object
+            Return DirectCast(e, ProductForm).ExportWorker
+        End Function
+
+        Friend Shared Function BuildFooterText(e As Object) As Object
+            Return DirectCast(e, ProductForm).RefreshWorker
+        End Function
+
+        Friend Shared Function GetLoadWorker(e As Object) As Object
+            Return DirectCast(e, ProductForm).LoadWorker
+        End Function
+
+        Friend Shared Function GetLoadProgress(e As Object) As Object
+            Return DirectCast(e, ProductForm).LoadProgress
+        End Function
+
+        Friend Shared Function GetProductGrid(e As Object) As Object
+            Return DirectCast(e, ProductForm).ProductGrid
+        End Function
+
+        Friend Shared Function GetDateTimePicker1(e As Object) As Object
+            Return DirectCast(e, ProductForm).DateTimePicker1
+        End Function
+
+        Friend Shared Function GetDateTimePicker2(e As Object) As Object
+            Return DirectCast(e, ProductForm).DateTimePicker2
+        End Function
+
+        Friend Shared Function GetButton1(e As Object) As Object
+            Return DirectCast(e, ProductForm).Button1
+        End Function
+
+        Friend Shared Function GetButton2(e As Object) As Object
+            Return DirectCast(e, ProductForm).Button2
+        End Function
+
+        Friend Shared Function GetButton3(e As Object) As Object
+            Return DirectCast(e, ProductForm).Button3
+        End Function
+
+        Friend Shared Function GetTextBox1(e As Object) As Object
+            Return DirectCast(e, ProductForm).TextBox1
+        End Function
+
+        Friend Shared Function GetLabel9(e As Object) As Object
+            Return DirectCast(e, ProductForm).Label9
+        End Function
+
+        Friend Shared Function GetMyTextBox1(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox1
+        End Function
+
+        Friend Shared Function GetMyTextBox2(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox2
+        End Function
+
+        Friend Shared Function GetMyTextBox3(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox3
+        End Function
+
+        Friend Shared Function GetMyTextBox4(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox4
+        End Function
+
+        Friend Shared Function GetMyTextBox5(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox5
+        End Function
+
+        Friend Shared Function GetMyTextBox6(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox6
+        End Function
+
+        Friend Shared Function GetMyTextBox7(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox7
+        End Function
+
+        Friend Shared Function GetMyTextBox8(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox8
+        End Function
+
+        Friend Shared Function GetMyTextBox9(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox9
+        End Function
+
+        Friend Shared Function GetMyTextBox10(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox10
+        End Function
+
+        Friend Shared Function GetMyTextBox11(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox11
+        End Function
+
+        Friend Shared Function GetMyTextBox12(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox12
+        End Function
+
+        Friend Shared Function GetMyTextBox13(e As Object) As Object
+            Return DirectCast(e, ProductForm).MyTextBox13
+        End Function
+
+        Friend Shared Function GetCheckBox1(e As Object) As Object
+            Return DirectCast(e, ProductForm).CheckBox1
+        End Function
+
+        Friend Shared Function GetCheckBox2(e As Object) As Object
+            Return DirectCast(e, ProductForm).CheckBox2
+        End Function
+
+        Friend Shared Function GetCheckBox3(e As Object) As Object
+            Return DirectCast(e, ProductForm).CheckBox3
+        End Function
+
+        Friend Shared Function GetCheckBox4(e As Object) As Object
+            Return DirectCast(e, ProductForm).CheckBox4
+        End Function
+
+        Friend Shared Function GetColumnHeaderHeight(e As Object) As Integer
+            Return DirectCast(e, DataGridView).ColumnHeadersHeight
+        End Function
+
+        Friend Shared Function GetGridRowTemplate(e As Object) As Object
+            Return DirectCast(e, DataGridView).RowTemplate
+        End Function
+
+        Friend Shared Function GetRowHeight(e As Object) As Integer
+            Return DirectCast(e, DataGridViewRow).Height
+        End Function
+
+        Friend Shared Sub SetGridRowHeight(e As Object, o As Integer)
+            DirectCast(e, DataGridViewRow).Height = o
+        End Sub
+
+        Friend Shared Sub SetRowReadOnly(e As Object, o As Boolean)
+            DirectCast(e, DataGridViewRow).ReadOnly = o
+        End Sub
+
+        Friend Shared Function GetControlHeight(e As Object) As Integer
+            Return DirectCast(e, Control).Height
+        End Function
+
+        Friend Shared Function GetColumns(e As Object) As Object
+            Return DirectCast(e, DataGridView).Columns
+        End Function
+
+        Friend Shared Sub ClearColumns(e As Object)
+            DirectCast(e, DataGridViewColumnCollection).Clear()
+        End Sub
+
+        Friend Shared Sub AddGridColumn(e As Object, o As Object, header As Object)
+            DirectCast(e, DataGridViewColumnCollection).Add(CStr(o), CStr(header))
+        End Sub
+
+        Friend Shared Function GetGridDataSource(e As Object) As Object
+            Return DirectCast(e, DataGridView).DataSource
+        End Function
+
+        Friend Shared Sub SetGridDataSource(e As Object, o As Object)
+            DirectCast(e, DataGridView).DataSource = o
+        End Sub
+
+        Friend Shared Function GetGridRows(e As Object) As Object
+            Return DirectCast(e, DataGridView).Rows
+        End Function
+
+        Friend Shared Function GetRowCount(e As Object) As Integer
+            Return DirectCast(e, DataGridViewRowCollection).Count
+        End Function
+
+        Friend Shared Function GetGridRowCount(e As Object) As Integer
+            Return DirectCast(e, DataGridView).RowCount
+        End Function
+
+        Friend Shared Function GetRowAt(e As Object, o As Integer) As Object
+            Return DirectCast(e, DataGridViewRowCollection)(o)
+        End Function
+
+        Friend Shared Function GetRowHeaderCell(e As Object) As Object
+            Return DirectCast(e, DataGridViewRow).HeaderCell
+        End Function
+
+        Friend Shared Function GetRowCells(e As Object) As Object
+            Return DirectCast(e, DataGridViewRow).Cells
+        End Function
+
+        Friend Shared Function GetCellAt(e As Object, o As Integer) As Object
+            Return DirectCast(e, DataGridViewCellCollection)(o)
+        End Function
+
+        Friend Shared Function GetCellValue(e As Object) As Object
+            Return DirectCast(e, DataGridViewCell).Value
+        End Function
+
+        Friend Shared Sub SetCellValue(e As Object, o As Object)
+            DirectCast(e, DataGridViewCell).Value = o
+        End Sub
+
+        Friend Shared Function GetCurrentCell(e As Object) As Object
+            Return DirectCast(e, DataGridView).CurrentCell
+        End Function
+
+        Friend Shared Function GetCellRowIndex(e As Object) As Integer
+            Return DirectCast(e, DataGridViewCell).RowIndex
+        End Function
+
+        Friend Shared Function GetSelectedRows(e As Object) As Object
+            Return DirectCast(e, DataGridView).SelectedRows
+        End Function
+
+        Friend Shared Function GetSelectedRowAt(e As Object, o As Integer) As Object
+            Return DirectCast(e, DataGridViewSelectedRowCollection)(o)
+        End Function
+
+        Friend Shared Function GetBandIndex(e As Object) As Integer
+            Return DirectCast(e, DataGridViewBand).Index
+        End Function
+
+        Friend Shared Sub ClearGridSelection(e As Object)
+            DirectCast(e, DataGridView).ClearSelection()
+        End Sub
+
+        Friend Shared Function LateGetMember(e As Object, o As Type, name As String, args As Object(), names As String(), types As Type(), copyBack As Boolean()) As Object
+            Return Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateGet(e, o, name, args, names, types, copyBack)
+        End Function
+
+        Friend Shared Sub LateCallMember(e As Object, o As Type, name As String, args As Object(), names As String(), types As Type(), copyBack As Boolean(), ignoreReturn As Boolean)
+            Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateCall(e, o, name, args, names, types, copyBack, ignoreReturn)
+        End Sub
+
+        Friend Shared Function GetTableRows(e As Object) As Object
+            Return DirectCast(e, DataTable).Rows
+        End Function
+
+        Friend Shared Function GetTableRowCount(e As Object) As Integer
+            Return DirectCast(e, DataRowCollection).Count
+        End Function
+
+        Friend Shared Function GetTableView(e As Object) As Object
+            Return DirectCast(e, DataTable).DefaultView
+        End Function
+
+        Friend Shared Sub SetControlEnabled(e As Object, o As Boolean)
+            DirectCast(e, Control).Enabled = o
+        End Sub
+
+        Friend Shared Sub SetControlVisible(e As Object, o As Boolean)
+            DirectCast(e, Control).Visible = o
+        End Sub
+
+        Friend Shared Sub FocusControl(e As Object)
+            DirectCast(e, Control).Focus()
+        End Sub
+
+        Friend Shared Function GetTextBoxText(e As Object) As Object
+            Return DirectCast(e, TextBox).Text
+        End Function
+
+        Friend Shared Sub SetTextBoxText(e As Object, o As Object)
+            DirectCast(e, TextBox).Text = CStr(o)
+        End Sub
+
+        Friend Shared Function GetLabelText(e As Object) As Object
+            Return DirectCast(e, Label).Text
+        End Function
+
+        Friend Shared Sub SetLabelText(e As Object, o As Object)
+            DirectCast(e, Label).Text = CStr(o)
+        End Sub
+
+        Friend Shared Sub SetCheckBoxChecked(e As Object, o As Boolean)
+            DirectCast(e, CheckBox).Checked = o
+        End Sub
+
+        Friend Shared Function GetPickerDate(e As Object) As Date
+            Return DirectCast(e, DateTimePicker).Value
+        End Function
+
+        Friend Shared Sub SetPickerDate(e As Object, o As Date)
+            DirectCast(e, DateTimePicker).Value = o
+        End Sub
+
+        Friend Shared Function GetCurrentTime() As Date
+            Return Now
+        End Function
+
+        ''' <summary>
+        ''' CInt throws on text that is not a number; the callers' Catch takes it.
+        ''' </summary>
+        Friend Shared Function ParseInt(e As Object) As Integer
+            Return CInt(e)
+        End Function
+
+        Friend Shared Function ConvertToInt(e As Object) As Integer
+            Return Convert.ToInt32(e)
+        End Function
+
+        Friend Shared Function ConvertToDouble(e As Object) As Double
+            Return CDbl(e)
+        End Function
+
+        Friend Shared Function ConvertToDate(e As Object) As Date
+            Return CDate(e)
+        End Function
+
+        Friend Shared Function FormatAsText(e As Object) As String
+            Return CStr(e)
+        End Function
+
+        Friend Shared Function FormatInt(e As Integer) As Object
+            Return e.ToString()
+        End Function
+
+        Friend Shared Function FormatValue(e As Object, o As Object) As Object
+            Return Format(e, CStr(o))
+        End Function
+
+        ''' <summary>
+        ''' CStr leaves out a midnight time, so a day read back through FormatValue joins cleanly
+        ''' with a time of day.
+        ''' </summary>
+        Friend Shared Function FormatDate(e As Date) As Object
+            Return CStr(e)
+        End Function
+
+        Friend Shared Function ParseDate(e As Object) As Date
+            Return CDate(e)
+        End Function
+
+        Friend Shared Function JoinText(e As Object, o As Object) As Object
+            Return CStr(e) & CStr(o)
+        End Function
+
+        Friend Shared Function GetExceptionText(e As Object) As Object
+            Return DirectCast(e, Exception).Message
+        End Function
+
+        Friend Shared Function ShowModalDialog(e As Object) As DialogResult
+            Return DirectCast(e, Form).ShowDialog()
+        End Function
+
+        Friend Shared Sub OpenPath(e As Object)
+            Process.Start(CStr(e))
+        End Sub
+
+        Friend Shared Sub SetWorkerReportsProgress(e As Object, o As Boolean)
+            DirectCast(e, System.ComponentModel.BackgroundWorker).WorkerReportsProgress = o
+        End Sub
+
+        Friend Shared Sub SetWorkerSupportsCancellation(e As Object, o As Boolean)
+            DirectCast(e, System.ComponentModel.BackgroundWorker).WorkerSupportsCancellation = o
+        End Sub
+
+        Friend Shared Function IsWorkerBusy(e As Object) As Boolean
+            Return DirectCast(e, System.ComponentModel.BackgroundWorker).IsBusy
+        End Function
+
+        Friend Shared Sub StartWorker(e As Object)
+            DirectCast(e, System.ComponentModel.BackgroundWorker).RunWorkerAsync()
+        End Sub
+
+        ''' <summary>
+        ''' Runs the delegate on the control's UI thread; an EventHandler needs both of its
+        ''' arguments in the array (Mono does not fill in the second).
+        ''' </summary>
+        Friend Shared Sub InvokeOnControl(e As Object, o As Object, args As Object())
+            DirectCast(e, Control).Invoke(DirectCast(o, [Delegate]), args)
         End Sub
 
     End Class

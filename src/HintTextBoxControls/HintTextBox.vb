@@ -144,25 +144,25 @@ Partial Friend Class HintTextBox
         End If
     End Sub
     Private Sub CutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' The menu items work by sending the standard TextBox shortcuts as keystrokes to the
-        ' active window, so they act on whichever control has focus.
-        SendKeys.Send("^{X}")
+        ' The menu items act on this box through its own editing members (Mono's SendKeys refuses
+        ' "^{X}" and sends only to an active window).
+        Me.Cut()
     End Sub
 
     Private Sub SelectAllMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SendKeys.Send("^{A}")
+        Me.SelectAll()
     End Sub
 
     Private Sub UndoMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SendKeys.Send("^{Z}")
+        Me.Undo()
     End Sub
 
     Private Sub PasteMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SendKeys.Send("^{V}")
+        Me.Paste()
     End Sub
 
     Private Sub DeleteMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        SendKeys.Send("{DEL}")
+        Me.SelectedText = ""
     End Sub
     Private Sub HintTextBox_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         Me.m_isFocused = True

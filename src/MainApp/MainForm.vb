@@ -65,6 +65,8 @@ Partial Friend Class MainForm
             gj = xmlDoc.SelectNodes("//Information")
             ' A missing file, no Information node (Item(0) is Nothing) or invalid RTF all throw
             ' into the fallback.
+            ' Mono's RichTextBox takes text without the RTF header as plain text where .NET refuses it.
+            If Not gj.Item(0).InnerText.StartsWith("{\rtf", StringComparison.Ordinal) Then Throw New ArgumentException()
             RichTextBox1.Rtf = gj.Item(0).InnerText
 
         Catch ex As Exception

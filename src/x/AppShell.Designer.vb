@@ -145,6 +145,7 @@ Namespace x
             Me.MyPanel1.Controls.Add(Me.PngButton3)
             Me.MyPanel1.Controls.Add(Me.PngButton2)
             Me.MyPanel1.Controls.Add(Me.PngButton1)
+            Me.MyPanel1.ContextMenuStrip = Me.ContextMenuStrip1
             Me.MyPanel1.Dock = System.Windows.Forms.DockStyle.Top
             Me.MyPanel1.Location = New System.Drawing.Point(0, 0)
             Me.MyPanel1.Name = "MyPanel1"

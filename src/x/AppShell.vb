@@ -15,8 +15,8 @@ Namespace x
 
         ''' <summary>
         ''' Each view has a form, the tab page that holds it, and a flag. Once the flag is True, the
-        ''' view's buttons bring that tab forward instead of creating another form. Nothing in this
-        ''' class sets a flag back to False.
+        ''' view's buttons bring that tab forward instead of creating another form. The view's own
+        ''' FormClosing sets its flag back to False.
         ''' </summary>
         Public FormsView, FormsTabPage As Object
         Public FormsViewOpened As Boolean
@@ -84,6 +84,13 @@ Namespace x
             End If
         End Sub
 
+        ''' <summary>
+        ''' Shapes each tab's outline: its left edge slants from the bottom corner up to the top.
+        ''' </summary>
+        Private Sub awm(ByVal sender As Object, ByVal e As MdiTabControl.TabControl.GetTabRegionEventArgs)
+            e.Points(1) = New Point(e.TabHeight - 2, 0)
+        End Sub
+
         Private Sub DialogHost_Closed(ByVal code As Integer)
             ResetView()
         End Sub
@@ -112,6 +119,7 @@ Namespace x
                 ' This runs on a worker thread, so an exception is caught and counted as invalid
                 ' stores. StoresValid is read only after the worker has completed.
                 StoresValid = Maintenance.SetupHelpers.PrimaryWorker.ValidateStores()
+                If StoresValid Then Maintenance.SetupHelpers.LoadTelemetry()
             Catch ex As Exception
                 StoresValid = False
             End Try

@@ -141,6 +141,10 @@ Namespace System.Data.OleDb
             Return _inner.GetValue(index)
         End Function
 
+        Public Function GetInt32(ByVal index As Integer) As Integer
+            Return Convert.ToInt32(_inner.GetValue(index))
+        End Function
+
         Public Sub Close()
             _inner.Close()
         End Sub

@@ -5,12 +5,12 @@ Namespace App.DataMonitor
     Partial Friend Class MainForm
         Inherits System.Windows.Forms.Form
 
-        Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
-            ' Clears IsRunning on the shell form so it can tell this screen has closed.
-            CType(ReadOwnerForm(ReadSharedInstance()), x.AppShell).IsRunning = False
+        Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+            ' Clears the page's opened flag on the shell form so it can tell this screen has closed.
+            CType(ReadOwnerForm(ReadSharedInstance()), x.AppShell).DataMonitorViewOpened = False
         End Sub
 
-        Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             Dim startDate As DateTime
             ' This must run before any load, because RefreshData and the background fetch read
             ' _dbConnection.
@@ -47,7 +47,7 @@ Namespace App.DataMonitor
             AddColumn(ReadColumns(ReadGrid(Me)), CStr(11), LoadString(20878))
         End Sub
 
-        Private Sub HandleRowsAdded(ByVal sender As Object, ByVal e As DataGridViewRowsAddedEventArgs)
+        Private Sub HandleRowsAdded(ByVal sender As Object, ByVal e As DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
             Dim col As New DataGridViewTextBoxColumn
             Dim lastRow As Integer
             Dim number As Integer
@@ -59,7 +59,7 @@ Namespace App.DataMonitor
             Next
         End Sub
 
-        Private Sub HandleRowsRemoved(ByVal sender As Object, ByVal e As DataGridViewRowsRemovedEventArgs)
+        Private Sub HandleRowsRemoved(ByVal sender As Object, ByVal e As DataGridViewRowsRemovedEventArgs) Handles DataGridView1.RowsRemoved
             Dim col As New DataGridViewTextBoxColumn
             Dim number As Integer
             For i As Integer = 0 To ReadRowCount(ReadRows(ReadGrid(Me))) - 2
@@ -68,7 +68,7 @@ Namespace App.DataMonitor
             Next
         End Sub
 
-        Private Sub ValidatePageBounds(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub ValidatePageBounds(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.SelectionChanged
             Try
                 ' With nothing selected, reading selected row 0 throws, and the empty Catch
                 ' ignores it.
@@ -84,11 +84,11 @@ Namespace App.DataMonitor
             Dim rowHeight, headerHeight, lastIndex As Integer
             headerHeight = ReadColumnHeadersHeight(ReadGrid(Me))
             rowHeight = ReadRowHeight(ReadRowTemplate(ReadGrid(Me)))
-            ' The table is refreshed before lastIndex is read, so the fill math uses the row count
-            ' it ends with.
-            CallByName(CallByName(ReadGridDataSource(ReadGrid(Me)), CStr(LoadString(20890)), CallType.Get), CStr(LoadString(8810)), CallType.Method, Nothing, Nothing, "")
-            lastIndex = ReadRowTotal(ReadGrid(Me)) - 1
             Try
+                ' The table is refreshed before lastIndex is read, so the fill math uses the row
+                ' count it ends with. With no data source yet (at load) this throws into the Catch.
+                CallByName(CallByName(ReadGridDataSource(ReadGrid(Me)), CStr(LoadString(20890)), CallType.Get), CStr(LoadString(8810)), CallType.Method, Nothing, Nothing, "")
+                lastIndex = ReadRowTotal(ReadGrid(Me)) - 1
                 ' A single row fills all the space below the header. For example, height 400,
                 ' header 30 and one row gives 370.
                 Dim bFlag As Boolean = lastIndex = 0
@@ -121,7 +121,7 @@ Namespace App.DataMonitor
             SetGridDataSource(ReadGrid(Me), table)
         End Sub
 
-        Private Sub ShowStatusMessage(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub ShowStatusMessage(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
             InvokeApplyFilterText(Me, LoadString(20902))
         End Sub
 
@@ -163,7 +163,7 @@ Namespace App.DataMonitor
                     ElseIf command = CStr(LoadString(20932)) Then
                         page = CInt(ReadTextBoxText(ReadPageTextBox(Me)))
                     End If
-                    dt = ai.DataAccess2.QueryPage(page, pageSize, pageCount, itemIndex, _filterText, CType(ReadPanelKey(_dbConnection), MySqlConnection))
+                    dt = DataAccess.DatabaseHelper.FetchPagedTable(page, pageSize, pageCount, itemIndex, _filterText, CType(ReadPanelKey(_dbConnection), MySqlConnection))
                     ' No rows or one page disables all three buttons. The first page disables
                     ' Previous, and the last page disables Next.
                     If ReadDataRowCount(ReadTableRows(dt)) = 0 OrElse pageCount = 1 Then
@@ -198,15 +198,15 @@ Namespace App.DataMonitor
             End If
         End Sub
 
-        Private Sub ShowConnectionWarning(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub ShowConnectionWarning(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
             InvokeApplyFilterText(Me, LoadString(20910))
         End Sub
 
-        Private Sub ShowCompletionNotice(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub ShowCompletionNotice(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
             InvokeApplyFilterText(Me, LoadString(20932))
         End Sub
 
-        Private Sub BuildFilterFromSelection(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Private Sub BuildFilterFromSelection(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CrystalButton1.MouseClick
             Dim rtitle As MessageDialogs.MessageDialog
             Dim startDate As DateTime
             Dim bFlag As Boolean
@@ -244,7 +244,7 @@ Namespace App.DataMonitor
         ''' <summary>
         ''' Runs on the worker thread and always fetches page 1.
         ''' </summary>
-        Private Sub RunBackgroundFetch(ByVal sender As Object, ByVal e As DoWorkEventArgs)
+        Private Sub RunBackgroundFetch(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles _worker.DoWork
             Dim bFlag As Boolean
             bFlag = Not ReadPanelReady(_dbConnection)
             If bFlag Then
@@ -260,8 +260,285 @@ Namespace App.DataMonitor
             _intervalMs = ToIntValue(1000)
             ' The query runs on the worker thread. Only the binding goes through InvokeOnControl,
             ' which puts the grid change on the UI thread.
-            InvokeOnControl(Me, New EventHandler(AddressOf BindDataSource), New Object() {ai.DataAccess2.QueryPage(_currentPage, _intervalMs, _fetchedCount, _itemIndex, _filterText, CType(ReadPanelKey(_dbConnection), MySqlConnection))})
+            InvokeOnControl(Me, New EventHandler(AddressOf BindDataSource), New Object() {DataAccess.DatabaseHelper.FetchPagedTable(_currentPage, _intervalMs, _fetchedCount, _itemIndex, _filterText, CType(ReadPanelKey(_dbConnection), MySqlConnection)), EventArgs.Empty})
         End Sub
+
+        ''' <summary>
+        ''' Runs on the UI thread once the worker ends, also after a failed fetch. The store the
+        ''' worker opened is closed here, so the next query or page click can open it again.
+        ''' </summary>
+        Private Sub HandleWorkCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles _worker.RunWorkerCompleted
+            Try
+                SetTextBoxText(ReadPageTextBox(Me), _currentPage.ToString())
+                SetLabelText(ReadPageCountLabel(Me), _fetchedCount.ToString())
+                ' Same button rules as RefreshData, judged by the grid's row count.
+                If ReadRowCount(ReadRows(ReadGrid(Me))) = 0 OrElse _fetchedCount = 1 Then
+                    SetButtonEnabled(ReadPreviousButton(Me), False)
+                    SetButtonEnabled(ReadGoButton(Me), False)
+                    SetButtonEnabled(ReadNextButton(Me), False)
+                ElseIf _currentPage = 1 Then
+                    SetButtonEnabled(ReadPreviousButton(Me), False)
+                    SetButtonEnabled(ReadGoButton(Me), True)
+                    SetButtonEnabled(ReadNextButton(Me), True)
+                ElseIf _currentPage = _fetchedCount Then
+                    SetButtonEnabled(ReadPreviousButton(Me), True)
+                    SetButtonEnabled(ReadGoButton(Me), True)
+                    SetButtonEnabled(ReadNextButton(Me), False)
+                Else
+                    SetButtonEnabled(ReadPreviousButton(Me), True)
+                    SetButtonEnabled(ReadGoButton(Me), True)
+                    SetButtonEnabled(ReadNextButton(Me), True)
+                End If
+            Catch ex As Exception
+            End Try
+            InvokeRefreshFormState(Me)
+            SetIndicatorVisible(ReadBusyIndicator(Me), False)
+            ReadPanelLocked(_dbConnection)
+        End Sub
+
+        Friend Shared Function LoadString(e As Integer) As Object
+            Return ResourceTable.ResourceStrings.jsj(e)
+        End Function
+
+        Friend Shared Function ReadSharedInstance() As Object
+            Return My.Forms
+        End Function
+
+        Friend Shared Function ReadOwnerForm(e As Object) As Object
+            Return DirectCast(e, My.MyProject.MyForms).AppShell
+        End Function
+
+        Friend Shared Sub ApplyPanelItem(e As Object, o As Object)
+            DirectCast(e, AppSettings.SettingsStore).Configure(CStr(o))
+        End Sub
+
+        Friend Shared Function ReadPanelReady(e As Object) As Boolean
+            Return DirectCast(e, AppSettings.SettingsStore).IsOpen()
+        End Function
+
+        Friend Shared Sub ReadPanelActive(e As Object)
+            DirectCast(e, AppSettings.SettingsStore).Open()
+        End Sub
+
+        Friend Shared Sub ReadPanelLocked(e As Object)
+            DirectCast(e, AppSettings.SettingsStore).Close()
+        End Sub
+
+        Friend Shared Function ReadPanelKey(e As Object) As Object
+            Return DirectCast(e, AppSettings.SettingsStore).GetStoreValue()
+        End Function
+
+        Friend Shared Function InvokeIsFilterValid(e As Object) As Boolean
+            Return DirectCast(e, Form).IsHandleCreated
+        End Function
+
+        Friend Shared Sub InvokeInitializeFormState(e As Object)
+            DirectCast(e, MainForm).ConfigureGridHeaders()
+        End Sub
+
+        Friend Shared Sub InvokeRefreshFormState(e As Object)
+            DirectCast(e, MainForm).UpdateRowValues()
+        End Sub
+
+        Friend Shared Sub InvokeApplyFilterText(e As Object, o As Object)
+            DirectCast(e, MainForm).RefreshData(CStr(o))
+        End Sub
+
+        Friend Shared Function InvokeOnControl(e As Object, o As Object, args As Object) As Object
+            Return DirectCast(e, Control).Invoke(DirectCast(o, [Delegate]), DirectCast(args, Object()))
+        End Function
+
+        Friend Shared Function ShowFormDialog(e As Object) As DialogResult
+            Return DirectCast(e, Form).ShowDialog()
+        End Function
+
+        Friend Shared Function ToIntValue(e As Object) As Integer
+            Return Convert.ToInt32(e)
+        End Function
+
+        Friend Shared Function ReadGrid(e As Object) As Object
+            Return DirectCast(e, MainForm).DataGridView1
+        End Function
+
+        Friend Shared Function ReadDateTimePicker1(e As Object) As Object
+            Return DirectCast(e, MainForm).DateTimePicker1
+        End Function
+
+        Friend Shared Function ReadDateTimePicker2(e As Object) As Object
+            Return DirectCast(e, MainForm).DateTimePicker2
+        End Function
+
+        Friend Shared Function ReadPreviousButton(e As Object) As Object
+            Return DirectCast(e, MainForm).Button1
+        End Function
+
+        Friend Shared Function ReadGoButton(e As Object) As Object
+            Return DirectCast(e, MainForm).Button2
+        End Function
+
+        Friend Shared Function ReadNextButton(e As Object) As Object
+            Return DirectCast(e, MainForm).Button3
+        End Function
+
+        Friend Shared Function ReadPageTextBox(e As Object) As Object
+            Return DirectCast(e, MainForm).TextBox1
+        End Function
+
+        Friend Shared Function ReadPageCountLabel(e As Object) As Object
+            Return DirectCast(e, MainForm).Label9
+        End Function
+
+        Friend Shared Function ReadBusyIndicator(e As Object) As Object
+            Return DirectCast(e, MainForm).MyProgress1
+        End Function
+
+        Friend Shared Function ReadDesignerData(e As Object) As Object
+            Return DirectCast(e, MainForm)._worker
+        End Function
+
+        Friend Shared Sub SetWorkerReportsProgress(e As Object, o As Boolean)
+            DirectCast(e, BackgroundWorker).WorkerReportsProgress = o
+        End Sub
+
+        Friend Shared Sub SetWorkerSupportsCancellation(e As Object, o As Boolean)
+            DirectCast(e, BackgroundWorker).WorkerSupportsCancellation = o
+        End Sub
+
+        Friend Shared Function ReadWorkerIsBusy(e As Object) As Boolean
+            Return DirectCast(e, BackgroundWorker).IsBusy
+        End Function
+
+        Friend Shared Sub StartWorker(e As Object)
+            DirectCast(e, BackgroundWorker).RunWorkerAsync()
+        End Sub
+
+        Friend Shared Sub SetIndicatorVisible(e As Object, o As Boolean)
+            DirectCast(e, Control).Visible = o
+        End Sub
+
+        Friend Shared Sub SetButtonEnabled(e As Object, o As Boolean)
+            DirectCast(e, Control).Enabled = o
+        End Sub
+
+        Friend Shared Function ReadControlHeight(e As Object) As Integer
+            Return DirectCast(e, Control).Height
+        End Function
+
+        Friend Shared Function ReadTextBoxText(e As Object) As String
+            Return DirectCast(e, TextBox).Text
+        End Function
+
+        Friend Shared Sub SetTextBoxText(e As Object, o As String)
+            DirectCast(e, TextBox).Text = o
+        End Sub
+
+        Friend Shared Function ReadLabelText(e As Object) As String
+            Return DirectCast(e, Label).Text
+        End Function
+
+        Friend Shared Sub SetLabelText(e As Object, o As String)
+            DirectCast(e, Label).Text = o
+        End Sub
+
+        Friend Shared Function ReadPickerValue(e As Object) As DateTime
+            Return DirectCast(e, DateTimePicker).Value
+        End Function
+
+        Friend Shared Sub SetPickerValue(e As Object, o As DateTime)
+            DirectCast(e, DateTimePicker).Value = o
+        End Sub
+
+        Friend Shared Function ReadColumns(e As Object) As Object
+            Return DirectCast(e, DataGridView).Columns
+        End Function
+
+        Friend Shared Sub ClearColumns(e As Object)
+            DirectCast(e, DataGridViewColumnCollection).Clear()
+        End Sub
+
+        Friend Shared Sub AddColumn(e As Object, o As String, header As Object)
+            DirectCast(e, DataGridViewColumnCollection).Add(o, CStr(header))
+        End Sub
+
+        Friend Shared Function ReadGridDataSource(e As Object) As Object
+            Return DirectCast(e, DataGridView).DataSource
+        End Function
+
+        Friend Shared Sub SetGridDataSource(e As Object, o As Object)
+            DirectCast(e, DataGridView).DataSource = o
+        End Sub
+
+        Friend Shared Function ReadColumnHeadersHeight(e As Object) As Integer
+            Return DirectCast(e, DataGridView).ColumnHeadersHeight
+        End Function
+
+        Friend Shared Function ReadRowTemplate(e As Object) As Object
+            Return DirectCast(e, DataGridView).RowTemplate
+        End Function
+
+        Friend Shared Function ReadRowTotal(e As Object) As Integer
+            Return DirectCast(e, DataGridView).RowCount
+        End Function
+
+        Friend Shared Function ReadRows(e As Object) As Object
+            Return DirectCast(e, DataGridView).Rows
+        End Function
+
+        Friend Shared Function ReadRowCount(e As Object) As Integer
+            Return DirectCast(e, DataGridViewRowCollection).Count
+        End Function
+
+        Friend Shared Function ReadRowAt(e As Object, o As Integer) As Object
+            Return DirectCast(e, DataGridViewRowCollection)(o)
+        End Function
+
+        Friend Shared Function ReadRowHeight(e As Object) As Integer
+            Return DirectCast(e, DataGridViewRow).Height
+        End Function
+
+        Friend Shared Sub SetRowHeight(e As Object, o As Integer)
+            DirectCast(e, DataGridViewRow).Height = o
+        End Sub
+
+        Friend Shared Sub SetRowReadOnly(e As Object, o As Boolean)
+            DirectCast(e, DataGridViewRow).ReadOnly = o
+        End Sub
+
+        Friend Shared Function ReadHeaderCell(e As Object) As Object
+            Return DirectCast(e, DataGridViewRow).HeaderCell
+        End Function
+
+        Friend Shared Sub SetCellValue(e As Object, o As Object)
+            DirectCast(e, DataGridViewCell).Value = o
+        End Sub
+
+        Friend Shared Function ReadSelectedRows(e As Object) As Object
+            Return DirectCast(e, DataGridView).SelectedRows
+        End Function
+
+        Friend Shared Function ReadSelectedRowAt(e As Object, o As Integer) As Object
+            Return DirectCast(e, DataGridViewSelectedRowCollection)(o)
+        End Function
+
+        Friend Shared Function ReadBandIndex(e As Object) As Integer
+            Return DirectCast(e, DataGridViewBand).Index
+        End Function
+
+        Friend Shared Sub ClearGridSelection(e As Object)
+            DirectCast(e, DataGridView).ClearSelection()
+        End Sub
+
+        Friend Shared Function ReadTableRows(e As Object) As Object
+            Return DirectCast(e, DataTable).Rows
+        End Function
+
+        Friend Shared Function ReadDataRowCount(e As Object) As Integer
+            Return DirectCast(e, DataRowCollection).Count
+        End Function
+
+        Friend Shared Function ReadDefaultView(e As Object) As Object
+            Return DirectCast(e, DataTable).DefaultView
+        End Function
 
     End Class
 End Namespace

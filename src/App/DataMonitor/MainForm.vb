@@ -7,29 +7,6 @@ Partial Class MainForm
     Inherits System.Windows.Forms.Form
 
     Dim _disposableResource As Object
-    Friend WithEvents _progressBar As bq.ProgressControl
-    Friend WithEvents _resultsGrid As System.Windows.Forms.DataGridView
-    Friend WithEvents _filterPanel As bp.PanelControl
-    Friend WithEvents _bottomSplitter As System.Windows.Forms.Splitter
-    Friend WithEvents _refreshButton As DraggableImage.DraggableImageControl
-    Friend WithEvents _priceLabel As System.Windows.Forms.Label
-    Friend WithEvents _detailPanel As bp.PanelControl
-    Friend WithEvents _hintLabel As System.Windows.Forms.Label
-    Friend WithEvents _startButton As System.Windows.Forms.Button
-    Friend WithEvents _stopButton As System.Windows.Forms.Button
-    Friend WithEvents _urlTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents _browseButton As System.Windows.Forms.Button
-    Friend WithEvents _fromDatePicker As System.Windows.Forms.DateTimePicker
-    Friend WithEvents _urlLabel As System.Windows.Forms.Label
-    Friend WithEvents _priceTextBox As HintTextBoxControls.HintTextBox
-    Friend WithEvents _addButton As Buttons.CrystalButton
-    Friend WithEvents _titleLabel As System.Windows.Forms.Label
-    Friend WithEvents _toDatePicker As System.Windows.Forms.DateTimePicker
-    Friend WithEvents _topSplitter As System.Windows.Forms.Splitter
-    Friend WithEvents _summaryPanel As bp.PanelControl
-    Friend WithEvents _rowContextMenu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents _openProductMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _addFavoriteMenuItem As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
     ''' Field initializers run before the constructor body, so this store exists before
     ''' InitializeComponent creates the controls.

@@ -289,7 +289,7 @@ Namespace App.Favorites
         ''' The button's art is missing here: the image manager gives its blank placeholder.
         ''' </summary>
         Friend Shared Function GetProductService() As Image
-            Return DirectCast(Resources.ImageResources.ResourceManager.GetObject("", Nothing), Image)
+            Return DirectCast(Global.Resources.ImageResources.ResourceManager.GetObject("", Nothing), Image)
         End Function
 
         Friend Shared Function GetConfigValue() As Object

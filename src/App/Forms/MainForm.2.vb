@@ -40,6 +40,12 @@ Partial Class MainForm
 
 
     End Sub
+    Private Sub InitializeView()
+        ' Before any data is bound the grid holds only the read-only filler row.
+        Me.DataGridView1.Rows.Add()
+        Me.DataGridView1.Rows(0).Height = Me.DataGridView1.Height - _pageIndex
+        Me.DataGridView1.Rows(0).ReadOnly = True
+    End Sub
     Private Sub HandleRowsAdded(ByVal sender As System.Object, _
           ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
         Dim Column As DataGridViewTextBoxColumn
@@ -78,9 +84,9 @@ Partial Class MainForm
         Dim 末行 As Integer
         表头高 = Me.DataGridView1.ColumnHeadersHeight
         行高 = Me.DataGridView1.RowTemplate.Height
-        CallByName(CallByName(Me.DataGridView1.DataSource, LookupResource(20890), CallType.Get), LookupResource(8810), CallType.Method, Nothing, "")
-        末行 = Me.DataGridView1.RowCount - 1
         Try
+            CallByName(CallByName(Me.DataGridView1.DataSource, LookupResource(20890), CallType.Get), LookupResource(8810), CallType.Method, Nothing, "")
+            末行 = Me.DataGridView1.RowCount - 1
             Dim jd As Boolean = 末行 = 0
             If jd Then
                 ' The last row is a read-only filler stretched to the grid's free height. Example:

@@ -4,11 +4,11 @@ Namespace App.Forms2
     Partial Friend Class MainForm
         Inherits Form
 
-        Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
-            DirectCast(GetMainHostForm(GetAppHost()), Global.x.AppShell).avp = False
+        Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+            DirectCast(GetMainHostForm(GetAppHost()), Global.x.AppShell).Forms2ViewOpened = False
         End Sub
 
-        Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             Dim pickedDate As DateTime
             InvokeInitialLoad(Me)
             ' Keeps the header height and template row height from the initial layout.
@@ -37,7 +37,7 @@ Namespace App.Forms2
             AddColumn(GetColumns(GetDataGridView(Me)), IntToString(10), GetResourceString(20878))
         End Sub
 
-        Private Sub HandleRowsAdded(ByVal sender As Object, ByVal e As DataGridViewRowsAddedEventArgs)
+        Private Sub HandleRowsAdded(ByVal sender As Object, ByVal e As DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
             ' Numbers row headers from 1 but stops before the last row, which is the filler row
             ' sized by SaveRows. With zero or one row nothing is numbered.
             For i As Integer = 0 To GetRowCount(GetRows(GetDataGridView(Me))) - 2
@@ -45,14 +45,14 @@ Namespace App.Forms2
             Next
         End Sub
 
-        Private Sub HandleRowsRemoved(ByVal sender As Object, ByVal e As DataGridViewRowsRemovedEventArgs)
+        Private Sub HandleRowsRemoved(ByVal sender As Object, ByVal e As DataGridViewRowsRemovedEventArgs) Handles DataGridView1.RowsRemoved
             ' Same renumbering as after an add, so numbers stay in sequence once a row is deleted.
             For i As Integer = 0 To GetRowCount(GetRows(GetDataGridView(Me))) - 2
                 SetCellValue(GetHeaderCell(GetRowAt(GetRows(GetDataGridView(Me)), i)), (i + 1).ToString())
             Next
         End Sub
 
-        Private Sub RefreshGrid(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub RefreshGrid(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.SelectionChanged
             Try
                 ' Clears the selection when the selected row is the last row, which is the filler
                 ' row. Any exception, such as having no selected row, is swallowed and the
@@ -70,11 +70,11 @@ Namespace App.Forms2
             Dim lastIndex As Integer
             headerHeight = GetColumnHeadersHeight(GetDataGridView(Me))
             rowHeight = GetRowHeight(GetRowTemplate(GetDataGridView(Me)))
-            LateCallMember(LateGetMember(GetGridDataSource(GetDataGridView(Me)), Nothing, GetResourceString(20890), New Object() {}, Nothing, Nothing, Nothing), Nothing, GetResourceString(8810), New Object() {Nothing, ""}, Nothing, Nothing, Nothing, True)
-            ' The last grid row is a read-only filler that takes up the unused height below the
-            ' data rows.
-            lastIndex = GetGridRowCount(GetDataGridView(Me)) - 1
             Try
+                LateCallMember(LateGetMember(GetGridDataSource(GetDataGridView(Me)), Nothing, GetResourceString(20890), New Object() {}, Nothing, Nothing, Nothing), Nothing, GetResourceString(8810), New Object() {Nothing, ""}, Nothing, Nothing, Nothing, True)
+                ' The last grid row is a read-only filler that takes up the unused height below the
+                ' data rows.
+                lastIndex = GetGridRowCount(GetDataGridView(Me)) - 1
                 If lastIndex = 0 Then
                     ' Only the filler row exists. Example: height 300, header 25, one row gives
                     ' 300 - 25 - 0 = 275.
@@ -102,13 +102,17 @@ Namespace App.Forms2
             End Try
         End Sub
 
+        Private Sub OnDataSourceEvent(ByVal sender As Object, ByVal e As EventArgs)
+            BindDataTable(DirectCast(sender, DataTable), e)
+        End Sub
+
         Private Sub BindDataTable(ByVal table As DataTable, ByVal e As EventArgs)
             ' Old columns are removed before binding, so the new table's columns replace them.
             ClearColumns(GetColumns(GetDataGridView(Me)))
             SetGridDataSource(GetDataGridView(Me), table)
         End Sub
 
-        Private Sub ShowStartupNotice(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub ShowStartupNotice(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
             ' Sends the same string that FetchProduct treats as one page back.
             InvokeEbd(Me, GetResourceString(20902))
         End Sub
@@ -141,7 +145,7 @@ Namespace App.Forms2
                     page = ParseInt(GetTextBoxText(GetInputTextBox(Me)))
                 End If
 
-                table = Database.OleDbDataHelper.GetPagedTable(page, pageSize, totalPages, recordCount, _lastValue)
+                table = Global.Database.OleDbDataHelper.GetPagedTable(page, pageSize, totalPages, recordCount, _lastValue)
 
                 ' No rows or a single page disables all three buttons. Page 1 disables only the
                 ' first, and the last page disables only the third.
@@ -171,15 +175,15 @@ Namespace App.Forms2
             End Try
         End Sub
 
-        Private Sub ShowStatusNotice(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub ShowStatusNotice(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
             InvokeEbd(Me, GetResourceString(20910))
         End Sub
 
-        Private Sub ShowCompletionNotice(ByVal sender As Object, ByVal e As EventArgs)
+        Private Sub ShowCompletionNotice(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
             InvokeEbd(Me, GetResourceString(20932))
         End Sub
 
-        Private Sub BuildLookupParams(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Private Sub BuildLookupParams(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CrystalButton1.MouseClick
             _lastValue = ""
             _elapsedTicks = 0
             ' Builds the date-range filter from both pickers. It is rebuilt on every click, before
@@ -194,17 +198,17 @@ Namespace App.Forms2
             End If
         End Sub
 
-        Private Sub HandleDoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs)
+        Private Sub HandleDoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
             _processedCount = 0
             _currentPage = 1
             _pageIndex = 0
             _intervalMs = ToInt32Value(2000)
             ' Runs on the worker thread and always loads page 1. Binding is passed back to the
             ' control's thread through InvokeOnControl. _intervalMs is passed as the page size.
-            InvokeOnControl(Me, New EventHandler(AddressOf OnDataSourceEvent), New Object() {Database.OleDbDataHelper.GetPagedTable(_currentPage, _intervalMs, _pageIndex, _processedCount, _lastValue)})
+            InvokeOnControl(Me, New EventHandler(AddressOf OnDataSourceEvent), New Object() {Global.Database.OleDbDataHelper.GetPagedTable(_currentPage, _intervalMs, _pageIndex, _processedCount, _lastValue), EventArgs.Empty})
         End Sub
 
-        Private Sub HandleWorkCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
+        Private Sub HandleWorkCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
             Try
                 SetTextBoxText(GetInputTextBox(Me), _currentPage.ToString())
                 SetLabelText(GetFooterLabel(Me), _pageIndex.ToString())

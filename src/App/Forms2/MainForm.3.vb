@@ -15,7 +15,7 @@ Namespace App.Forms2
 Partial Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub ShowSaveDialog(sender As Object, e As MouseEventArgs)
+    Private Sub ShowSaveDialog(sender As Object, e As MouseEventArgs) Handles CrystalButton2.MouseClick
         ' The confirm text joins resource fragments around the start and end picker values, so it
         ' changes as the pickers change.
         Dim dialog As New ConfirmForm(CStr(GetResourceString(21392)) & CStr(GetDateTimePickerValue(GetStartDatePicker(Me))) & CStr(GetResourceString(21412)) & CStr(GetDateTimePickerValue(GetEndDatePicker(Me))) & CStr(GetResourceString(21422)), CStr(GetResourceString(10880)))
@@ -32,7 +32,7 @@ Partial Class MainForm
         End If
     End Sub
 
-    Private Sub HandleEnterKey(sender As Object, e As KeyPressEventArgs)
+    Private Sub HandleEnterKey(sender As Object, e As KeyPressEventArgs) Handles TextBoxControl.KeyPress
         ' ChrW(13) is the carriage return sent by Enter. The key is marked handled so the control
         ' does not process it further.
         If GetKeyChar(e) = ChrW(13) Then
@@ -41,7 +41,7 @@ Partial Class MainForm
         End If
     End Sub
 
-    Private Sub HandleMouseRefresh(sender As Object, e As MouseEventArgs)
+    Private Sub HandleMouseRefresh(sender As Object, e As MouseEventArgs) Handles PngButton.MouseClick
         ExecuteEbn(Me)
     End Sub
 
@@ -66,7 +66,7 @@ Partial Class MainForm
         End If
     End Sub
 
-    Private Sub UpdateProductPrice(sender As Object, e As EventArgs)
+    Private Sub UpdateProductPrice(sender As Object, e As EventArgs) Handles OpenProductMenuItem.Click
         Dim url As String = ""
         ' The row index is held as Long but narrowed with CInt when the row is fetched.
         Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(DataGridView1))
@@ -99,7 +99,7 @@ Partial Class MainForm
     ''' <summary>
     ''' Same body as UpdateProductPrice, taking mouse arguments instead. Keep the two in step.
     ''' </summary>
-    Private Sub UpdateProductPriceOnClick(sender As Object, e As MouseEventArgs)
+    Private Sub UpdateProductPriceOnClick(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseDoubleClick
         Dim url As String = ""
         Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(DataGridView1))
         Try
@@ -472,6 +472,325 @@ Partial Class MainForm
     Friend Shared Sub SetColumnHeadersBorderStyle(e As Object, o As DataGridViewHeaderBorderStyle)
         DirectCast(e, DataGridView).ColumnHeadersBorderStyle = o
     End Sub
+
+    Friend Shared Sub RegisterInstance(ByVal o As Object)
+    End Sub
+
+    Friend Shared Function GetProfileStore() As Image
+        Return Global.Resources.ImageResources.GetIcon1476()
+    End Function
+
+    Friend Shared Function GetAppHost() As Object
+        Return My.Forms
+    End Function
+
+    Friend Shared Function GetMainHostForm(e As Object) As Object
+        Return DirectCast(e, My.MyProject.MyForms).AppShell
+    End Function
+
+    Friend Shared Sub InvokeInitialLoad(e As Object)
+        DirectCast(e, MainForm).PopulateHeaders()
+    End Sub
+
+    Friend Shared Sub InvokeEbd(e As Object, o As Object)
+        DirectCast(e, MainForm).FetchProduct(CStr(o))
+    End Sub
+
+    Friend Shared Sub ExecuteEba(e As Object)
+        DirectCast(e, MainForm).SaveRows()
+    End Sub
+
+    Friend Shared Sub ExecuteEbn(e As Object)
+        DirectCast(e, MainForm).InitializeState()
+    End Sub
+
+    ''' <summary>
+    ''' Before any data is bound the grid holds only the read-only filler row, as tall as the grid
+    ''' below the header.
+    ''' </summary>
+    Friend Shared Sub ApplyRowLayout(e As Object)
+        With DirectCast(e, MainForm)
+            .DataGridView1.Rows.Add()
+            .DataGridView1.Rows(0).Height = .DataGridView1.Height - ._cursorIndex
+            .DataGridView1.Rows(0).ReadOnly = True
+        End With
+    End Sub
+
+    Friend Shared Function CheckValue(e As Object, o As Object) As Boolean
+        Return Global.Database.OleDbDataHelper.RemoveRecord(e, o)
+    End Function
+
+    Friend Shared Function GetHpqValue(e As Object) As Object
+        Return DirectCast(e, HintTextBox).GetDisplayedText()
+    End Function
+
+    Friend Shared Function InvokeOnControl(e As Object, o As Object, args As Object) As Object
+        Return DirectCast(e, Control).Invoke(DirectCast(o, [Delegate]), DirectCast(args, Object()))
+    End Function
+
+    Friend Shared Function LateGetMember(e As Object, o As Type, name As String, args As Object(), names As String(), typeArgs As Type(), copyBack As Boolean()) As Object
+        Return Global.Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateGet(e, o, name, args, names, typeArgs, copyBack)
+    End Function
+
+    Friend Shared Sub LateCallMember(e As Object, o As Type, name As String, args As Object(), names As String(), typeArgs As Type(), copyBack As Boolean(), ignoreReturn As Boolean)
+        Global.Microsoft.VisualBasic.CompilerServices.NewLateBinding.LateCall(e, o, name, args, names, typeArgs, copyBack, ignoreReturn)
+    End Sub
+
+    Friend Shared Function ShowFormDialog(e As Object) As DialogResult
+        Return DirectCast(e, Form).ShowDialog()
+    End Function
+
+    Friend Shared Function GetStartDatePicker(e As Object) As Object
+        Return DirectCast(e, MainForm).DateTimePicker1
+    End Function
+
+    Friend Shared Function GetEndDatePicker(e As Object) As Object
+        Return DirectCast(e, MainForm).DateTimePicker2
+    End Function
+
+    Friend Shared Function GetInputTextBox(e As Object) As Object
+        Return DirectCast(e, MainForm).TextBox1
+    End Function
+
+    Friend Shared Function GetFooterLabel(e As Object) As Object
+        Return DirectCast(e, MainForm).Label9
+    End Function
+
+    Friend Shared Function GetFirstButton(e As Object) As Object
+        Return DirectCast(e, MainForm).Button1
+    End Function
+
+    Friend Shared Function GetSecondButton(e As Object) As Object
+        Return DirectCast(e, MainForm).Button2
+    End Function
+
+    Friend Shared Function GetThirdButton(e As Object) As Object
+        Return DirectCast(e, MainForm).Button3
+    End Function
+
+    Friend Shared Function GetSourceValue(e As Object) As Object
+        Return DirectCast(e, MainForm).BackgroundWorker1
+    End Function
+
+    Friend Shared Function GetCustomTextBox(e As Object) As Object
+        Return DirectCast(e, MainForm).TextBoxControl
+    End Function
+
+    Friend Shared Sub SetControlEnabled(e As Object, o As Boolean)
+        DirectCast(e, Control).Enabled = o
+    End Sub
+
+    Friend Shared Function GetControlHeight(e As Object) As Integer
+        Return DirectCast(e, Control).Height
+    End Function
+
+    Friend Shared Function GetTextBoxText(e As Object) As String
+        Return DirectCast(e, TextBox).Text
+    End Function
+
+    Friend Shared Sub SetTextBoxText(e As Object, o As Object)
+        DirectCast(e, TextBox).Text = CStr(o)
+    End Sub
+
+    Friend Shared Function GetLabelText(e As Object) As String
+        Return DirectCast(e, Label).Text
+    End Function
+
+    Friend Shared Sub SetLabelText(e As Object, o As Object)
+        DirectCast(e, Label).Text = CStr(o)
+    End Sub
+
+    Friend Shared Function GetDateTimePickerValue(e As Object) As Date
+        Return DirectCast(e, DateTimePicker).Value
+    End Function
+
+    Friend Shared Sub SetPickerValue(e As Object, o As Date)
+        DirectCast(e, DateTimePicker).Value = o
+    End Sub
+
+    Friend Shared Function GetColumns(e As Object) As Object
+        Return DirectCast(e, DataGridView).Columns
+    End Function
+
+    Friend Shared Sub ClearColumns(e As Object)
+        DirectCast(e, DataGridViewColumnCollection).Clear()
+    End Sub
+
+    Friend Shared Sub AddColumn(e As Object, o As Object, header As Object)
+        DirectCast(e, DataGridViewColumnCollection).Add(CStr(o), CStr(header))
+    End Sub
+
+    Friend Shared Function GetRows(e As Object) As Object
+        Return DirectCast(e, DataGridView).Rows
+    End Function
+
+    Friend Shared Function GetRowCount(e As Object) As Integer
+        Return DirectCast(e, DataGridViewRowCollection).Count
+    End Function
+
+    Friend Shared Function GetRowAt(e As Object, o As Integer) As Object
+        Return DirectCast(e, DataGridViewRowCollection)(o)
+    End Function
+
+    Friend Shared Function GetGridRowCount(e As Object) As Integer
+        Return DirectCast(e, DataGridView).RowCount
+    End Function
+
+    Friend Shared Function GetRowTemplate(e As Object) As Object
+        Return DirectCast(e, DataGridView).RowTemplate
+    End Function
+
+    Friend Shared Function GetColumnHeadersHeight(e As Object) As Integer
+        Return DirectCast(e, DataGridView).ColumnHeadersHeight
+    End Function
+
+    Friend Shared Function GetRowHeight(e As Object) As Integer
+        Return DirectCast(e, DataGridViewRow).Height
+    End Function
+
+    Friend Shared Sub SetRowHeight(e As Object, o As Integer)
+        DirectCast(e, DataGridViewRow).Height = o
+    End Sub
+
+    Friend Shared Sub SetRowReadOnly(e As Object, o As Boolean)
+        DirectCast(e, DataGridViewRow).ReadOnly = o
+    End Sub
+
+    Friend Shared Function GetHeaderCell(e As Object) As Object
+        Return DirectCast(e, DataGridViewRow).HeaderCell
+    End Function
+
+    Friend Shared Function GetCells(e As Object) As Object
+        Return DirectCast(e, DataGridViewRow).Cells
+    End Function
+
+    Friend Shared Function GetCellAt(e As Object, o As Integer) As Object
+        Return DirectCast(e, DataGridViewCellCollection)(o)
+    End Function
+
+    Friend Shared Function GetCellValue(e As Object) As Object
+        Return DirectCast(e, DataGridViewCell).Value
+    End Function
+
+    Friend Shared Sub SetCellValue(e As Object, o As Object)
+        DirectCast(e, DataGridViewCell).Value = o
+    End Sub
+
+    Friend Shared Function GetCurrentCell(e As Object) As Object
+        Return DirectCast(e, DataGridView).CurrentCell
+    End Function
+
+    Friend Shared Function GetCellRowIndex(e As Object) As Integer
+        Return DirectCast(e, DataGridViewCell).RowIndex
+    End Function
+
+    Friend Shared Function GetSelectedRows(e As Object) As Object
+        Return DirectCast(e, DataGridView).SelectedRows
+    End Function
+
+    Friend Shared Function GetSelectedRowAt(e As Object, o As Integer) As Object
+        Return DirectCast(e, DataGridViewSelectedRowCollection)(o)
+    End Function
+
+    Friend Shared Function GetBandIndex(e As Object) As Integer
+        Return DirectCast(e, DataGridViewBand).Index
+    End Function
+
+    Friend Shared Sub ClearGridSelection(e As Object)
+        DirectCast(e, DataGridView).ClearSelection()
+    End Sub
+
+    Friend Shared Function GetGridDataSource(e As Object) As Object
+        Return DirectCast(e, DataGridView).DataSource
+    End Function
+
+    Friend Shared Sub SetGridDataSource(e As Object, o As Object)
+        DirectCast(e, DataGridView).DataSource = o
+    End Sub
+
+    Friend Shared Function GetTableRows(e As Object) As Object
+        Return DirectCast(e, DataTable).Rows
+    End Function
+
+    Friend Shared Function GetDataRowCount(e As Object) As Integer
+        Return DirectCast(e, DataRowCollection).Count
+    End Function
+
+    Friend Shared Function GetDefaultView(e As Object) As Object
+        Return DirectCast(e, DataTable).DefaultView
+    End Function
+
+    Friend Shared Sub SetWorkerReportsProgress(e As Object, o As Boolean)
+        DirectCast(e, BackgroundWorker).WorkerReportsProgress = o
+    End Sub
+
+    Friend Shared Sub SetWorkerSupportsCancellation(e As Object, o As Boolean)
+        DirectCast(e, BackgroundWorker).WorkerSupportsCancellation = o
+    End Sub
+
+    Friend Shared Function IsWorkerBusy(e As Object) As Boolean
+        Return DirectCast(e, BackgroundWorker).IsBusy
+    End Function
+
+    Friend Shared Sub RunWorker(e As Object)
+        DirectCast(e, BackgroundWorker).RunWorkerAsync()
+    End Sub
+
+    Friend Shared Function GetKeyChar(e As Object) As Char
+        Return DirectCast(e, KeyPressEventArgs).KeyChar
+    End Function
+
+    Friend Shared Sub SetKeyHandled(e As Object, o As Boolean)
+        DirectCast(e, KeyPressEventArgs).Handled = o
+    End Sub
+
+    Friend Shared Function FormatValue(e As Object, o As Object) As String
+        Return Format(e, CStr(o))
+    End Function
+
+    Friend Shared Function ToDateValue(e As Object) As Date
+        Return CDate(e)
+    End Function
+
+    Friend Shared Function ToStringValue(e As Object) As String
+        Return CStr(e)
+    End Function
+
+    Friend Shared Function ConcatStrings(e As Object, o As Object) As String
+        Return CStr(e) & CStr(o)
+    End Function
+
+    Friend Shared Function ConcatAll(e As String()) As String
+        Return String.Concat(e)
+    End Function
+
+    Friend Shared Function IntToString(e As Integer) As String
+        Return e.ToString()
+    End Function
+
+    Friend Shared Function ToInt32Value(e As Object) As Integer
+        Return CInt(e)
+    End Function
+
+    Friend Shared Function ParseInt(e As Object) As Integer
+        Return CInt(e)
+    End Function
+
+    Friend Shared Function CompareStrings(e As Object, o As Object, ignoreCase As Boolean) As Integer
+        Return Global.Microsoft.VisualBasic.CompilerServices.Operators.CompareString(CStr(e), CStr(o), ignoreCase)
+    End Function
+
+    Friend Shared Function CompareDates(e As Date, o As Date) As Integer
+        Return Date.Compare(e, o)
+    End Function
+
+    Friend Shared Sub StartProcess(e As Object)
+        Process.Start(CStr(e))
+    End Sub
+
+    Friend Shared Function GetExceptionText(e As Object) As String
+        Return DirectCast(e, Exception).Message
+    End Function
 
 End Class
 End Namespace

@@ -13,16 +13,16 @@ Partial Friend Class MainForm
     'Windows 窗体设计器所必需的
     Private _resourceHandle As Object
 
-    Friend WithEvents PngButtonLable6 As ImageCard
+    Friend WithEvents ImageButton6 As ImageCard
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     ''' <summary>
     ''' This is the Forms timer, so Tick runs on the UI thread and waits while that thread is busy.
     ''' </summary>
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents BackgroundWorker3 As System.ComponentModel.BackgroundWorker
-    Friend WithEvents PngButtonLable8 As ImageCard
-    Friend WithEvents PngButtonLable7 As ImageCard
-    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents ImageButton8 As ImageCard
+    Friend WithEvents ImageButton7 As ImageCard
+    Friend WithEvents FooterPanel As System.Windows.Forms.Panel
 
     Dim _isLoaded As Boolean = False
     ''' <summary>
@@ -58,6 +58,130 @@ Partial Friend Class MainForm
             MyBase.Dispose(disposing)
         End Try
     End Sub
+
+    Friend Shared Function GetCatalogItem(ByVal e As Integer) As Object
+        Return ResourceTable.ResourceStrings.jsj(e)
+    End Function
+
+    ''' <summary>
+    ''' The start page's art: its names are hidden and the art is not here, so each gives the
+    ''' image resources' blank placeholder.
+    ''' </summary>
+    Private Shared Function GetMissingArt() As Image
+        Return DirectCast(Resources.ImageResources.ResourceManager.GetObject("", Nothing), Image)
+    End Function
+
+    Friend Shared Function GetResourceOne() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetResourceTwo() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetResourceThree() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetResourceProvider() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetSourceItem() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedOz() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedPa() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedPb() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedPr() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedPs() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedPt() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedPu() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedQc() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedQd() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedQe() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedQg() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedQh() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedQi() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedQz() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedRa() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedRb() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedRs() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedRt() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedRu() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedRx() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedSz() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedTa() As Image
+        Return GetMissingArt()
+    End Function
+
+    Friend Shared Function GetProvidedTb() As Image
+        Return GetMissingArt()
+    End Function
 
 End Class
 End Namespace

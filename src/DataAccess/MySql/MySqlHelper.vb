@@ -42,8 +42,8 @@ Namespace DataAccess.MySql
         ''' Any exception from Open becomes False; on True the connection is left open.
         ''' </summary>
         Public Function TestConnection() As Boolean
-            Connection = New MySqlConnection(CStr(ConnectionString))
             Try
+                Connection = New MySqlConnection(CStr(ConnectionString))
                 CType(Connection, MySqlConnection).Open()
                 Return True
             Catch ex As Exception

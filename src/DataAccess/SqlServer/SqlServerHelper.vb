@@ -39,8 +39,8 @@ Namespace DataAccess.SqlServer
         ''' Any exception from Open becomes False; on True the connection is left open.
         ''' </summary>
         Public Function TestConnection() As Boolean
-            Connection = New SqlConnection(CStr(ConnectionString))
             Try
+                Connection = New SqlConnection(CStr(ConnectionString))
                 CType(Connection, SqlConnection).Open()
                 Return True
             Catch ex As Exception

@@ -217,8 +217,8 @@ Namespace DataEntry
             product.Rating = info.Offset
             product.Category = info.Footer
             product.Location = info.Header
-            product.Url = info.Prefix
-            product.Remark = info.Suffix
+            product.Remark = info.Prefix
+            product.Url = info.Suffix
             ' The outcome of IsValidEntry only chooses between dialog 21176 and dialog 21190.
             Dim valid As Boolean = IsValidEntry(product)
             If valid Then

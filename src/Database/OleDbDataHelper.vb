@@ -95,8 +95,8 @@ Namespace Database
                 temp.Rating = CDbl(reader.GetValue(8))
                 temp.Category = CStr(reader.GetValue(9))
                 temp.Location = CStr(reader.GetValue(10))
-                temp.Url = CStr(reader.GetValue(11))
-                temp.Remark = CStr(reader.GetValue(12))
+                temp.Remark = CStr(reader.GetValue(11))
+                temp.Url = CStr(reader.GetValue(12))
                 reader.Close()
                 rowdetail = temp
             Else
@@ -143,8 +143,8 @@ Namespace Database
                 paramarr(7).Value = .Rating
                 paramarr(8).Value = .Category
                 paramarr(9).Value = .Location
-                paramarr(10).Value = .Url
-                paramarr(11).Value = .Remark
+                paramarr(10).Value = .Remark
+                paramarr(11).Value = .Url
             End With
             If ole.ExecuteNonQuery() > 0 Then
                 erroflag = True
@@ -191,8 +191,8 @@ Namespace Database
                 paramarr(7).Value = .Rating
                 paramarr(8).Value = .Category
                 paramarr(9).Value = .Location
-                paramarr(10).Value = .Url
-                paramarr(11).Value = .Remark
+                paramarr(10).Value = .Remark
+                paramarr(11).Value = .Url
             End With
             If ole.ExecuteNonQuery() > 0 Then
                 erroflag = True

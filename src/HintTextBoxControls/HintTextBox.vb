@@ -131,6 +131,8 @@ Partial Friend Class HintTextBox
             Me.m_customMenu.Items.Add(Me.DeleteMenuItem)
             '
             Me.ContextMenuStrip = Me.m_customMenu
+            ' Mono gives a TextBox its own ContextMenu, which it shows before any ContextMenuStrip.
+            Me.ContextMenu = Nothing
         Else
             ' 解除事件
             RemoveHandler Me.CutMenuItem.Click, AddressOf Me.CutMenuItem_Click

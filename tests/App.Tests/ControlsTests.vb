@@ -82,6 +82,8 @@ Public Class ControlsTests
         Using f As Form = Host(box)
             Dim items As ToolStripItemCollection = box.ContextMenuStrip.Items
             Assert.Equal(5, items.Count)
+            ' Mono shows a control's ContextMenu field before its ContextMenuStrip.
+            Assert.Null(GetType(Control).GetField("context_menu", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
             box.Focus()
             box.Select(0, 0)
             items(1).PerformClick()                ' select all

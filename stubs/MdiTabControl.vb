@@ -92,6 +92,7 @@ Namespace MdiTabControl
                     page.Header.Invalidate()
                 Next
                 If value IsNot Nothing Then value.BringToFront()
+                _strip.Invalidate(True)
             End Set
         End Property
 
@@ -186,6 +187,7 @@ Namespace MdiTabControl
             form.FormBorderStyle = FormBorderStyle.None
             form.Dock = DockStyle.Fill
             Controls.Add(form)
+            Header.Size = New Size(80, owner.TabHeight)
             Header.Text = form.Text
             AddHandler form.FormClosed, Sub(s, e) _owner.Detach(Me)
             form.Show()

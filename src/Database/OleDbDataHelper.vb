@@ -322,7 +322,7 @@ Namespace Database
             Using reader As OleDbDataReader = ole.ExecuteReader()
                 While reader.Read()
                     If skipCount < 1 Then
-                        temp = temp & LookupString(6194) & CInt(reader.GetValue(0)).ToString() & ""
+                        temp = temp & LookupString(6194) & reader.GetInt32(0).ToString() & ""
                     End If
                     skipCount = skipCount - 1
                 End While

@@ -23,12 +23,13 @@ Friend Module TestSupport
         Raise(target, "OnKeyPress", New KeyPressEventArgs(key))
     End Sub
 
-    ''' <summary>Runs the action; every form of type T that opens meanwhile is closed once it shows, and they are returned.</summary>
+    ''' <summary>Runs the action; every form of type T that opens meanwhile is closed once it shows (forms open before are left), and they are returned.</summary>
     Public Function Closing(Of T As Form)(ByVal action As Action) As List(Of T)
         Dim seen As New List(Of T)
+        Dim before As List(Of T) = Application.OpenForms.OfType(Of T)().ToList()
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
-                                   For Each open As T In Application.OpenForms.OfType(Of T)().ToList()
+                                   For Each open As T In Application.OpenForms.OfType(Of T)().Except(before).ToList()
                                        If Not seen.Contains(open) Then seen.Add(open)
                                        open.Close()
                                    Next

@@ -59,6 +59,26 @@ Partial Friend Class MainForm
         End Try
     End Sub
 
+    Private Sub ImageButton7_Selected(ByVal sender As Object, ByVal e As EventArgs) Handles ImageButton7.Selected
+        My.Forms.AppShell.OpenFormsPage()
+    End Sub
+
+    Private Sub ImageButton4_Selected(ByVal sender As Object, ByVal e As EventArgs) Handles ImageButton4.Selected
+        My.Forms.AppShell.OpenForms2Page()
+    End Sub
+
+    Private Sub ImageButton8_Selected(ByVal sender As Object, ByVal e As EventArgs) Handles ImageButton8.Selected
+        My.Forms.AppShell.OpenProductPage()
+    End Sub
+
+    Private Sub ImageButton5_Selected(ByVal sender As Object, ByVal e As EventArgs) Handles ImageButton5.Selected
+        My.Forms.AppShell.OpenDataMonitorPage()
+    End Sub
+
+    Private Sub ImageButton3_Selected(ByVal sender As Object, ByVal e As EventArgs) Handles ImageButton3.Selected
+        My.Forms.AppShell.OpenFavoritesPage()
+    End Sub
+
     Friend Shared Function GetCatalogItem(ByVal e As Integer) As Object
         Return ResourceTable.ResourceStrings.jsj(e)
     End Function

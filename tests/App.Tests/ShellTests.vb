@@ -1,0 +1,123 @@
+Imports System.IO
+
+''' <summary>The main window's cards, tabs and start page, the language menu, the confirm dialog and the notice window.</summary>
+Public Class ShellTests
+
+    ''' <summary>The running shell, shown as the start shows it. Its closing ends the process, so it is never closed.</summary>
+    Private Shared Function Shell() As x.AppShell
+        Dim running As x.AppShell = My.MyProject.Forms.AppShell
+        If Not running.Visible Then
+            UseNewSettings()
+            running.Show()
+        End If
+        Application.DoEvents()
+        Return running
+    End Function
+
+    Private Shared Sub Pick(ByVal card As Control)
+        Raise(card, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Forms(ByVal shell As x.AppShell) As List(Of Form)
+        Return shell.TabControl1.TabPages.Select(Function(p) p.Form).ToList()
+    End Function
+
+    <Fact>
+    Public Sub CardOpensItsPageOnceAndASecondClickAddsNoTab()
+        Dim s As x.AppShell = Shell()
+        For Each pair In {Tuple.Create(Of Control, Type)(s.PngButtonLable1, GetType(App.Forms.MainForm)), Tuple.Create(Of Control, Type)(s.PngButtonLable2, GetType(App.Forms2.MainForm)), Tuple.Create(Of Control, Type)(s.PngButtonLable3, GetType(DataEntry.ProductForm))}
+            Pick(pair.Item1)
+            Dim count As Integer = s.TabControl1.TabPages.Count
+            Assert.Equal(1, Forms(s).Where(Function(f) f.GetType() Is pair.Item2).Count())
+            Pick(pair.Item1)
+            Assert.Equal(count, s.TabControl1.TabPages.Count)
+            Assert.Same(s.TabControl1.SelectedTab.Form, Forms(s).Single(Function(f) f.GetType() Is pair.Item2))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ClosingThePagesTabLetsTheNextClickOpenANewPage()
+        Dim s As x.AppShell = Shell()
+        Pick(s.PngButtonLable1)
+        Dim page As MdiTabControl.TabPage = s.TabControl1.SelectedTab
+        Dim first As Form = page.Form
+        Raise(page.Header, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, page.Header.Width - 11, page.Header.Height \ 2, 0))
+        Application.DoEvents()
+        Assert.False(s.FormsViewOpened)
+        Assert.DoesNotContain(first, Forms(s))
+        Pick(s.PngButtonLable1)
+        Assert.NotSame(first, s.TabControl1.SelectedTab.Form)
+        Assert.IsType(Of App.Forms.MainForm)(s.TabControl1.SelectedTab.Form)
+    End Sub
+
+    <Fact>
+    Public Sub EachStartPageTileOpensItsPage()
+        Dim s As x.AppShell = Shell()
+        Dim start As App.Forms3.MainForm = DirectCast(DirectCast(s.Forms3TabPage, MdiTabControl.TabPage).Form, App.Forms3.MainForm)
+        For Each pair In {Tuple.Create(Of Control, Type)(start.ImageButton7, GetType(App.Forms.MainForm)), Tuple.Create(Of Control, Type)(start.ImageButton4, GetType(App.Forms2.MainForm)), Tuple.Create(Of Control, Type)(start.ImageButton8, GetType(DataEntry.ProductForm)), Tuple.Create(Of Control, Type)(start.ImageButton5, GetType(App.DataMonitor.MainForm)), Tuple.Create(Of Control, Type)(start.ImageButton3, GetType(App.Favorites.MainForm))}
+            Pick(pair.Item1)
+            Assert.IsType(pair.Item2, s.TabControl1.SelectedTab.Form)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub LanguageChoiceIsSentAndReadBackByTheNextStringTable()
+        Dim s As x.AppShell = Shell()
+        UseNewSettings()
+        Maintenance.SetupHelpers.Notifier = New App.Text.StringTable
+        Dim sent As New List(Of String)
+        Dim note As New u.DialogHost.ResultCallback(AddressOf sent.Add)
+        Maintenance.SetupHelpers.Logger.AddResultCallback(note)
+        Try
+            s.英文ToolStripMenuItem.PerformClick()
+            Assert.Equal(2, New App.Text.StringTable().Mode)
+            s.简体中文ToolStripMenuItem.PerformClick()
+            Assert.Equal(1, New App.Text.StringTable().Mode)
+            Assert.Equal({"2", "1"}, sent)
+        Finally
+            Maintenance.SetupHelpers.Logger.RemoveResultCallback(note)
+        End Try
+    End Sub
+
+    ''' <summary>Shows a ConfirmForm modally and does the action to it once it shows.</summary>
+    Private Shared Function Answer(ByVal action As Action(Of ConfirmDialogs.ConfirmForm)) As DialogResult
+        Dim dialog As New ConfirmDialogs.ConfirmForm("t")
+        AddHandler dialog.Shown, Sub() action(dialog)
+        Return dialog.ShowDialog()
+    End Function
+
+    <Fact>
+    Public Sub ConfirmGivesOkOnlyFromButton1AndNoFromEveryOtherClose()
+        Assert.Equal(DialogResult.OK, Answer(Sub(d) Click(d.Button1)))
+        Assert.Equal(DialogResult.No, Answer(Sub(d) Click(d.Button2)))
+        Assert.Equal(DialogResult.No, Answer(Sub(d) Click(d.PngButton1)))
+        Assert.Equal(DialogResult.No, Answer(Sub(d) d.Close()))
+    End Sub
+
+    ''' <summary>Opens the notice window with Info.xml in the start folder holding text (Nothing: no file).</summary>
+    Private Shared Function Notice(ByVal text As String) As RichTextBox
+        Dim file As String = Path.Combine(Application.StartupPath, "Info.xml")
+        If text IsNot Nothing Then System.IO.File.WriteAllText(file, text)
+        Try
+            Dim window As New MainApp.MainForm
+            window.Show()
+            Application.DoEvents()
+            window.Close()
+            Return window.RichTextBox1
+        Finally
+            System.IO.File.Delete(file)
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub NoticeWindowShowsTheInformationRtfOrItsFallback()
+        Dim fallback As String = Notice(Nothing).Text
+        Assert.NotEqual("", fallback)
+        Assert.Equal(fallback, Notice("<Root><Other/></Root>").Text)
+        Assert.Equal(fallback, Notice("<Root><Information>not rtf</Information></Root>").Text)
+        Assert.Equal(fallback, Notice("not xml").Text)
+        Assert.Equal("Notice", Notice("<Root><Information>{\rtf1\ansi Notice}</Information></Root>").Text.Trim())
+    End Sub
+
+End Class

@@ -24,6 +24,21 @@ Public Class ShellTests
     End Function
 
     <Fact>
+    Public Sub ProgramStartsWithItsStartTabAndPassesTheStoreCheckWhileTheLicenceStillRefuses()
+        Dim s As x.AppShell = Shell()
+        Dim waited As Integer = 0
+        While s.BackgroundWorker1.IsBusy AndAlso waited < 200
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+            waited += 1
+        End While
+        Assert.True(s.StoresValid)
+        Assert.IsType(Of App.Forms3.MainForm)(DirectCast(s.Forms3TabPage, MdiTabControl.TabPage).Form)
+        Assert.IsType(Of App.Timing.TimeRecord)(Maintenance.SetupHelpers.Telemetry)
+        Assert.Equal(Date.MaxValue, Maintenance.SetupHelpers.LastRunTime)
+    End Sub
+
+    <Fact>
     Public Sub CardOpensItsPageOnceAndASecondClickAddsNoTab()
         Dim s As x.AppShell = Shell()
         For Each pair In {Tuple.Create(Of Control, Type)(s.PngButtonLable1, GetType(App.Forms.MainForm)), Tuple.Create(Of Control, Type)(s.PngButtonLable2, GetType(App.Forms2.MainForm)), Tuple.Create(Of Control, Type)(s.PngButtonLable3, GetType(DataEntry.ProductForm))}

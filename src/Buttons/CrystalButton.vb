@@ -141,7 +141,7 @@ Namespace Buttons
                 End Using
             End Using
             Dim offset As Integer = If(_pressed, 1, 0)
-            TextRenderer.DrawText(e.Graphics, _text, Font, New Rectangle(offset, offset, Width, Height), If(Enabled, _textColor, Color.LightGray), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            TextRenderer.DrawText(e.Graphics, _text, Font, New Rectangle(offset, offset, Width, Height), If(Enabled, _textColor, Color.LightGray), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine)
         End Sub
 
         Private Shared Function RoundedRectangle(ByVal area As Rectangle, ByVal radius As Integer) As GraphicsPath

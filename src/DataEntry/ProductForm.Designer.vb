@@ -731,6 +731,7 @@ Namespace DataEntry
             '
             'RefreshTimer
             '
+            Me.RefreshTimer.Enabled = True
             Me.RefreshTimer.Interval = 2500
             '
             'ProductForm

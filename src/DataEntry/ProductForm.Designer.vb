@@ -731,7 +731,6 @@ Namespace DataEntry
             '
             'RefreshTimer
             '
-            Me.RefreshTimer.Enabled = True
             Me.RefreshTimer.Interval = 2500
             '
             'ProductForm

@@ -253,26 +253,13 @@ Public Class ControlsTests
 
     <Fact>
     Public Sub FindFormRefusesAnEmptyText()
-        Dim shown As Integer = 0
-        Dim closer As New Timer With {.Interval = 200}
-        AddHandler closer.Tick, Sub(s, e)
-                                    For Each open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                        If Not TypeOf open Is TextFinder.FindForm Then shown += 1 : open.Close()
-                                    Next
-                                End Sub
-        closer.Start()
-        Try
-            Using find As New TextFinder.FindForm()
-                find.Show()
-                Application.DoEvents()
-                find.btnFind.PerformClick()
-                Assert.True(shown > 0)
-                Assert.Equal(DialogResult.None, find.DialogResult)
-                Assert.Equal("", find.GetSearchText())
-            End Using
-        Finally
-            closer.Stop()
-        End Try
+        Using find As New TextFinder.FindForm()
+            find.Show()
+            Application.DoEvents()
+            Assert.NotEmpty(Closing(Of Form)(Sub() find.btnFind.PerformClick()))
+            Assert.Equal(DialogResult.None, find.DialogResult)
+            Assert.Equal("", find.GetSearchText())
+        End Using
     End Sub
 
 End Class

@@ -44,7 +44,7 @@ Public Class CoreTests
     Public Sub StoreCheckIsTrueWithBothStoresUpAndFalseWithTheMySqlStoreUnreachable()
         Dim mysql = Maintenance.SetupHelpers.SecondaryWorker
         Assert.True(Maintenance.SetupHelpers.PrimaryWorker.ValidateStores())
-        mysql.Configure("Server=127.0.0.1;Port=1;Database=app;User Id=app;Password=app;SslMode=None;Connection Timeout=2")
+        mysql.Configure("Server=localhost;Port=1;Database=app;User Id=app;Password=app;SslMode=None;Connection Timeout=2")
         Try
             Assert.False(Maintenance.SetupHelpers.PrimaryWorker.ValidateStores())
         Finally

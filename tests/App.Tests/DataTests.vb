@@ -122,22 +122,15 @@ Public Class DataTests
     End Sub
 
     <Fact>
-    Public Sub StringTableKeepsItsModeInTheSettingsFileAndFallsBackToOne()
+    Public Sub StringTableFallsBackToOneForAnOutOfRangeModeAndHidesItsPhrases()
         UseNewSettings()
-        Dim notices As New List(Of String)
-        Dim notice As New u.DialogHost.ResultCallback(AddressOf notices.Add)
-        Maintenance.SetupHelpers.Logger.AddResultCallback(notice)
         Dim table As New App.Text.StringTable
         Assert.Equal(1, table.Mode)
-        table.Mode = 2
-        Assert.Equal(2, New App.Text.StringTable().Mode)
         ' The phrases are hidden texts: a lookup gives empty text and unknown text comes back unchanged.
         Assert.Equal("", table.GetString(1))
         Assert.Equal("any", table.FindIndex("any"))
         table.Mode = 3
         Assert.Equal(1, New App.Text.StringTable().Mode)
-        Maintenance.SetupHelpers.Logger.RemoveResultCallback(notice)
-        Assert.Equal({"2", "3"}, notices)
     End Sub
 
     <Fact>

@@ -78,6 +78,9 @@ Partial Class MainForm
         Me.MyProgress1.Location = New System.Drawing.Point(296, 134)
         Me.MyProgress1.Size = New System.Drawing.Size(380, 120)
         Me.MyProgress1.Visible = False
+        Me.DataGridView1.AllowUserToAddRows = False
+        Me.DataGridView1.AllowUserToDeleteRows = False
+        Me.DataGridView1.ReadOnly = True
         Me.DataGridView1.ContextMenuStrip = Me.ContextMenuStrip1
         Me.DataGridView1.Dock = System.Windows.Forms.DockStyle.Fill
         '

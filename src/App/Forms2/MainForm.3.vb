@@ -477,7 +477,7 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Function GetProfileStore() As Image
-        Return Global.Resources.ImageResources.GetIcon1476()
+        Return DirectCast(Global.Resources.ImageResources.ResourceManager.GetObject("", Nothing), Image)
     End Function
 
     Friend Shared Function GetAppHost() As Object

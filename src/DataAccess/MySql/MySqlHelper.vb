@@ -39,7 +39,7 @@ Namespace DataAccess.MySql
         End Sub
 
         ''' <summary>
-        ''' Any exception from Open becomes False; on True the connection is left open.
+        ''' Any exception from making or opening the connection becomes False; on True the connection is left open.
         ''' </summary>
         Public Function TestConnection() As Boolean
             Try

@@ -22,7 +22,8 @@ Namespace DataAccess.OleDb
 
         ''' <summary>
         ''' Call BuildConnectionString first; otherwise the string is unset and Open fails, giving
-        ''' False. Any exception from Open becomes False, and on True the connection is left open.
+        ''' False. Any exception from making or opening the connection becomes False, and on True
+        ''' the connection is left open.
         ''' </summary>
         Public Function TestConnection() As Boolean
             Try

@@ -213,6 +213,7 @@ Namespace MdiTabControl
         Friend Sub New(ByVal page As TabPage)
             _page = page
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.SupportsTransparentBackColor, True)
+            SetStyle(ControlStyles.Selectable, False)
             BackColor = Color.Transparent
             Margin = New Padding(0, 1, 2, 0)
         End Sub

@@ -45,6 +45,14 @@ Namespace DataEntry
             SetCheckBoxChecked(GetCheckBox4(Me), False)
         End Sub
 
+        Private Sub OnRangeCheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CheckBox1.CheckedChanged, CheckBox2.CheckedChanged, CheckBox3.CheckedChanged, CheckBox4.CheckedChanged
+            ' A ticked range box enables the group of min/max boxes beside it, the one of the same number.
+            GroupBox1.Enabled = CheckBox1.Checked
+            GroupBox2.Enabled = CheckBox2.Checked
+            GroupBox3.Enabled = CheckBox3.Checked
+            GroupBox4.Enabled = CheckBox4.Checked
+        End Sub
+
         Private Sub OnFormShown(ByVal sender As Object, ByVal e As EventArgs) Handles OpenProductUrlMenuItem.Click
             Dim path As String = ""
             Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(GetProductGrid(Me)))
@@ -584,7 +592,7 @@ Namespace DataEntry
         End Function
 
         Friend Shared Function GetCellRowIndex(e As Object) As Integer
-            Return DirectCast(e, DataGridViewCell).RowIndex
+            Return If(e Is Nothing, -1, DirectCast(e, DataGridViewCell).RowIndex)
         End Function
 
         Friend Shared Function GetSelectedRows(e As Object) As Object

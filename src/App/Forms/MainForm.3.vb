@@ -59,7 +59,7 @@ Namespace App.Forms
 
         Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles 打开商品网址ToolStripMenuItem.Click
             Dim url As String = ""
-            Dim rowIndex As Long = DataGridView1.CurrentCell.RowIndex
+            Dim rowIndex As Long = DataGridView1.CurrentCellAddress.Y
             Try
                 ' Column 10 holds the product URL. Any read failure leaves url empty, so nothing
                 ' opens and no dialog appears.
@@ -113,7 +113,7 @@ Namespace App.Forms
 
         Private Sub OnRefreshClick(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseDoubleClick
             Dim url As String = ""
-            Dim rowIndex As Long = DataGridView1.CurrentCell.RowIndex
+            Dim rowIndex As Long = DataGridView1.CurrentCellAddress.Y
             Try
                 url = CStr(DataGridView1.Rows(CInt(rowIndex)).Cells(10).Value)
             Catch ex As Exception
@@ -137,7 +137,7 @@ Namespace App.Forms
         End Sub
 
         Private Sub OnSubmitItem(sender As Object, e As EventArgs) Handles 添加收藏ToolStripMenuItem.Click
-            Dim rowIndex As Long = DataGridView1.CurrentCell.RowIndex
+            Dim rowIndex As Long = DataGridView1.CurrentCellAddress.Y
             If rowIndex >= 0 Then
                 Dim info As New ProductInfo()
                 info = ReadProductInfo(CInt(rowIndex))

@@ -681,7 +681,7 @@ Partial Class MainForm
     End Function
 
     Friend Shared Function GetCellRowIndex(e As Object) As Integer
-        Return DirectCast(e, DataGridViewCell).RowIndex
+        Return If(e Is Nothing, -1, DirectCast(e, DataGridViewCell).RowIndex)
     End Function
 
     Friend Shared Function GetSelectedRows(e As Object) As Object

@@ -39,11 +39,11 @@ Namespace DataAccess.MySql
         End Sub
 
         ''' <summary>
-        ''' Any exception from making or opening the connection becomes False; on True the connection is left open.
+        ''' Any exception from Open becomes False; on True the connection is left open.
         ''' </summary>
         Public Function TestConnection() As Boolean
+            Connection = New MySqlConnection(CStr(ConnectionString))
             Try
-                Connection = New MySqlConnection(CStr(ConnectionString))
                 CType(Connection, MySqlConnection).Open()
                 Return True
             Catch ex As Exception

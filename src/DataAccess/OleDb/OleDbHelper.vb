@@ -22,12 +22,11 @@ Namespace DataAccess.OleDb
 
         ''' <summary>
         ''' Call BuildConnectionString first; otherwise the string is unset and Open fails, giving
-        ''' False. Any exception from making or opening the connection becomes False, and on True
-        ''' the connection is left open.
+        ''' False. Any exception from Open becomes False, and on True the connection is left open.
         ''' </summary>
         Public Function TestConnection() As Boolean
+            Connection = New OleDbConnection(CStr(ConnectionString))
             Try
-                Connection = New OleDbConnection(CStr(ConnectionString))
                 CType(Connection, OleDbConnection).Open()
                 Return True
             Catch ex As Exception
@@ -42,8 +41,8 @@ Namespace DataAccess.OleDb
         Public Function OpenWithCredentials(ByVal 数据库文件 As String, ByVal 安全密码 As String) As Boolean
             Dim connectionText As String = ""
             connectionText = LookupString(5922) & 数据库文件 & LookupString(6016) & 安全密码 & LookupString(3920)
+            Connection = New OleDbConnection(connectionText)
             Try
-                Connection = New OleDbConnection(connectionText)
                 CType(Connection, OleDbConnection).Open()
                 Return True
             Catch ex As Exception

@@ -36,11 +36,11 @@ Namespace DataAccess.SqlServer
         End Sub
 
         ''' <summary>
-        ''' Any exception from making or opening the connection becomes False; on True the connection is left open.
+        ''' Any exception from Open becomes False; on True the connection is left open.
         ''' </summary>
         Public Function TestConnection() As Boolean
+            Connection = New SqlConnection(CStr(ConnectionString))
             Try
-                Connection = New SqlConnection(CStr(ConnectionString))
                 CType(Connection, SqlConnection).Open()
                 Return True
             Catch ex As Exception

@@ -9,26 +9,18 @@ Namespace MdiTabControl
     Public Class TabControl
         Inherits System.Windows.Forms.UserControl
 
+        ''' <summary>The designer sets only the value 2.</summary>
         Public Enum Weight
-            Soft = 1
-            Medium = 2
-            Strong = 3
-            Strongest = 4
+            Normal = 2
         End Enum
 
         Public Class GetTabRegionEventArgs
             Inherits EventArgs
             Public Points As Point()
-            Public ReadOnly TabIndex As Integer
-            Public ReadOnly TabWidth As Integer
             Public ReadOnly TabHeight As Integer
-            Public ReadOnly Selected As Boolean
-            Public Sub New(ByVal points As Point(), ByVal tabIndex As Integer, ByVal tabWidth As Integer, ByVal tabHeight As Integer, ByVal selected As Boolean)
+            Public Sub New(ByVal points As Point(), ByVal tabHeight As Integer)
                 Me.Points = points
-                Me.TabIndex = tabIndex
-                Me.TabWidth = tabWidth
                 Me.TabHeight = tabHeight
-                Me.Selected = selected
             End Sub
         End Class
 
@@ -164,9 +156,9 @@ Namespace MdiTabControl
         End Sub
 
         ''' <summary>Asks the GetTabRegion handlers for the outline of a tab.</summary>
-        Friend Function TabRegion(ByVal page As TabPage, ByVal width As Integer) As Point()
+        Friend Function TabRegion(ByVal width As Integer) As Point()
             Dim points As Point() = {New Point(0, TabHeight), New Point(0, 0), New Point(width, 0), New Point(width, TabHeight)}
-            Dim e As New GetTabRegionEventArgs(points, _pages.IndexOf(page), width, TabHeight, page Is _selected)
+            Dim e As New GetTabRegionEventArgs(points, TabHeight)
             RaiseEvent GetTabRegion(Me, e)
             Return e.Points
         End Function
@@ -237,7 +229,7 @@ Namespace MdiTabControl
             Dim selected As Boolean = owner.SelectedTab Is _page
             e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
             Using path As New GraphicsPath()
-                path.AddPolygon(owner.TabRegion(_page, Width - 1))
+                path.AddPolygon(owner.TabRegion(Width - 1))
                 Using fill As New SolidBrush(If(selected, owner.TabBackHighColor, owner.TabBackLowColorDisabled))
                     e.Graphics.FillPath(fill, path)
                 End Using

@@ -10,12 +10,10 @@ Namespace AppSettings
     ''' </summary>
     Friend Class SettingsStore
 
-        Private ReadOnly _mode As q.df.LoadMode
         Private _settings As String = ""
         Private _connection As Object
 
         Public Sub New(ByVal mode As q.df.LoadMode)
-            _mode = mode
         End Sub
 
         ''' <summary>Takes new settings; the next use connects with them.</summary>

@@ -13,20 +13,15 @@ Namespace System.Data.OleDb
     End Enum
 
     Public NotInheritable Class OleDbConnection
-        Implements IDisposable
-
         Friend ReadOnly Inner As SqliteConnection
 
         Public Sub New(ByVal connectionString As String)
-            Me.ConnectionString = connectionString
             Dim builder As New DbConnectionStringBuilder()
             builder.ConnectionString = connectionString
             Dim file As Object = Nothing
             builder.TryGetValue("Data Source", file)
             Inner = New SqliteConnection("Data Source=" & CStr(file))
         End Sub
-
-        Public ReadOnly Property ConnectionString As String
 
         Public ReadOnly Property State As ConnectionState
             Get
@@ -41,20 +36,13 @@ Namespace System.Data.OleDb
         Public Sub Close()
             Inner.Close()
         End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Inner.Dispose()
-        End Sub
     End Class
 
+    ''' <summary>Bound by position, so its name and type are not kept.</summary>
     Public NotInheritable Class OleDbParameter
         Public Sub New(ByVal name As String, ByVal type As OleDbType)
-            ParameterName = name
-            OleDbType = type
         End Sub
 
-        Public Property ParameterName As String
-        Public Property OleDbType As OleDbType
         Public Property Value As Object
     End Class
 
@@ -69,11 +57,6 @@ Namespace System.Data.OleDb
     End Class
 
     Public NotInheritable Class OleDbCommand
-        Implements IDisposable
-
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal commandText As String, ByVal connection As OleDbConnection)
             Me.CommandText = commandText
             Me.Connection = connection
@@ -107,9 +90,6 @@ Namespace System.Data.OleDb
         Public Function ExecuteReader() As OleDbDataReader
             Return New OleDbDataReader(Build().ExecuteReader())
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
     End Class
 
     Public NotInheritable Class OleDbDataReader
@@ -124,18 +104,6 @@ Namespace System.Data.OleDb
         Public Function Read() As Boolean
             Return _inner.Read()
         End Function
-
-        Default Public ReadOnly Property Item(ByVal index As Integer) As Object
-            Get
-                Return _inner.GetValue(index)
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal name As String) As Object
-            Get
-                Return _inner(name)
-            End Get
-        End Property
 
         Public Function GetValue(ByVal index As Integer) As Object
             Return _inner.GetValue(index)

@@ -3,7 +3,6 @@
 # no display).
 set -eu
 cd "$(dirname "$0")/.."
-export MONO_IOMAP=all
 bash scripts/db.sh
 dotnet build src/App.vbproj -nologo -v q
 if [ -n "${DISPLAY:-}" ]; then

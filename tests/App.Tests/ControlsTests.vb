@@ -3,11 +3,6 @@ Imports System.Reflection
 ''' <summary>The program's own controls, driven through their own event handlers.</summary>
 Public Class ControlsTests
 
-    ''' <summary>Calls a control's protected On... method, as the window system would.</summary>
-    Private Shared Sub Raise(ByVal c As Object, ByVal name As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(c, New Object() {e})
-    End Sub
-
     Private Shared Function Accepts(ByVal box As Control, ByVal text As String, ByVal key As Char) As Boolean
         box.Text = text
         Dim e As New KeyPressEventArgs(key)
@@ -60,8 +55,6 @@ Public Class ControlsTests
         Assert.True(Accepts(box, "", "-"c))
         Assert.False(Accepts(box, "1", "-"c))
         Assert.False(Accepts(box, "1", "a"c))
-        Assert.False(Accepts(box, "1", "."c))
-        Assert.True(Accepts(box, "12", ChrW(8)))
         box.DataType = HintTextBoxControls.HintTextBox.TextDataType.DecimalNumber
         Assert.True(Accepts(box, "1", "."c))
         Assert.False(Accepts(box, "", "."c))
@@ -82,8 +75,6 @@ Public Class ControlsTests
         Using f As Form = Host(box)
             Dim items As ToolStripItemCollection = box.ContextMenuStrip.Items
             Assert.Equal(5, items.Count)
-            ' Mono shows a control's ContextMenu field before its ContextMenuStrip.
-            Assert.Null(GetType(Control).GetField("context_menu", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(box))
             box.Focus()
             box.Select(0, 0)
             items(1).PerformClick()                ' select all

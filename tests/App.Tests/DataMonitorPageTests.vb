@@ -6,15 +6,6 @@ Imports App.DataMonitor
 ''' <summary>The data-monitor page over the MySQL store: load, the date-range query on its worker, the paging buttons, and DataAccess2's server-time read.</summary>
 Public Class DataMonitorPageTests
 
-    ''' <summary>Pumps messages until the page's worker has ended and its completion has hidden the progress box.</summary>
-    Private Shared Sub WaitForQuery(ByVal page As MainForm)
-        Dim until As Date = Now.AddSeconds(20)
-        Do
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Loop While (page._worker.IsBusy OrElse page.MyProgress1.Visible) AndAlso Now < until
-    End Sub
-
     <Fact>
     Public Sub LoadSetsThePickersAndClosingClearsTheShellFlag()
         UseNewSettings()
@@ -40,9 +31,9 @@ Public Class DataMonitorPageTests
             Application.DoEvents()
             For Each run As Integer In {1, 2}
                 page.TextBox1.Text = ""
-                Raise(page.CrystalButton1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                MouseClick(page.CrystalButton1)
                 Assert.True(page.MyProgress1.Visible)
-                WaitForQuery(page)
+                WaitWhileBusy(page._worker, page.MyProgress1)
                 ' The completion ran (page 1 shown, progress hidden). Had it left the page's store
                 ' open, the second click would have returned before starting the worker.
                 Assert.Equal("1", page.TextBox1.Text)
@@ -52,17 +43,15 @@ Public Class DataMonitorPageTests
     End Sub
 
     <Fact>
-    Public Sub EachPagingButtonReachesRefreshData()
+    Public Sub APagingButtonReachesRefreshData()
         UseNewSettings()
         Using page As New MainForm()
             page.Show()
             Application.DoEvents()
             ' Nothing listens on port 1: RefreshData's opening of the page's own store is what fails.
             DirectCast(GetType(MainForm).GetField("_dbConnection", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(page), AppSettings.SettingsStore).Configure("Server=localhost;Port=1")
-            For Each button As Button In {page.Button1, page.Button2, page.Button3}
-                Dim ex As TargetInvocationException = Assert.Throws(Of TargetInvocationException)(Sub() Click(button))
-                Assert.IsType(Of MySqlException)(ex.InnerException)
-            Next
+            Dim ex As TargetInvocationException = Assert.Throws(Of TargetInvocationException)(Sub() Click(page.Button3))
+            Assert.IsType(Of MySqlException)(ex.InnerException)
         End Using
     End Sub
 

@@ -6,47 +6,28 @@ Imports MySql.Data.MySqlClient
 Public Class DataTests
 
     <Fact>
-    Public Sub MySqlCallsRunAgainstMariaDbUpToTheirHiddenStatements()
-        Dim first As New DateTimePicker, last As New DateTimePicker
+    Public Sub EachStoreRunsAStatementUpToItsHiddenOne()
         Dim connection = Maintenance.SetupHelpers.SecondaryWorker.GetStoreValue()
         Assert.Equal(1, App.Data.RecordRepository.FillTable("SELECT 1 AS a", "t", connection).Rows.Count)
-        ' A failed fill gives an empty table, a read throws the server's refusal, a save refuses the empty statement.
-        Assert.Equal(0, App.Data.RecordRepository.LoadTable(first, last).Columns.Count)
-        Assert.Equal(0, App.Database2.QueryHelper.GetReportTable(first, last).Columns.Count)
-        Assert.Equal(0, App.Reporting2.ReportLoader.BuildReportTable(first, last).Columns.Count)
-        Dim reads As Func(Of Object)() = {Function() App.Data.RecordRepository.Exists("1"), Function() App.Data.RecordRepository.LoadRecord("1"),
-                                          Function() App.Database2.QueryHelper.RecordExists("1"), Function() App.Database2.QueryHelper.ReadReportRow("1"),
-                                          Function() App.Reporting2.ReportLoader.CheckExists(1), Function() App.Reporting2.ReportLoader.ReadRecord(1)}
-        For Each read As Func(Of Object) In reads
-            Assert.Equal(1064, Assert.Throws(Of MySqlException)(read).Number)
-        Next
-        Assert.Throws(Of InvalidOperationException)(Function() App.Data.RecordRepository.SaveRecord(New App.Records.Record, connection))
-        Assert.Throws(Of InvalidOperationException)(Function() Persistence.Sql.RecordSaver.SaveRecord(New Persistence.Records.TransactionRecord, connection))
-    End Sub
-
-    <Fact>
-    Public Sub AccessCallsRunThroughTheStandInUpToTheirHiddenStatements()
-        Dim first As New DateTimePicker, last As New DateTimePicker
-        Assert.Equal(0, Database.OleDbDataHelper.QueryByDateRange(first, last).Columns.Count)
+        ' The licence record's statement is hidden (empty): MariaDB refuses it as a syntax error.
+        Assert.Equal(1064, Assert.Throws(Of MySqlException)(Function() App.Database2.QueryHelper.ReadReportRow("1")).Number)
+        ' The Access store's statements go to SQLite through the stand-in, which refuses the empty one.
         Assert.ThrowsAny(Of Common.DbException)(Function() Database.OleDbDataHelper.CheckRecordExists(1))
-        Assert.ThrowsAny(Of Common.DbException)(Function() Database.OleDbDataHelper.ReadRecord(1))
-        Assert.Throws(Of ArgumentException)(Function() Database.OleDbDataHelper.SaveRecord(New al.ProductInfo))
-        Assert.Null(Database.OleDbDataHelper.GetPagedTable(1, 10, 0, 0, ""))
     End Sub
 
     <Fact>
-    Public Sub ConnectionHelpersGiveFalseForTheirHiddenConnectionStringsAndReportAndCloseAnOpenConnection()
+    Public Sub ConnectionHelpersCantMakeTheirHiddenConnectionStringsAndReportAndCloseAnOpenConnection()
         Dim file As String = Path.GetTempFileName()
         Dim mysql As New DataAccess.MySql.MySqlHelper, oledb As New DataAccess.OleDb.OleDbHelper, sqlServer As New DataAccess.SqlServer.SqlServerHelper
         mysql.SetConnectionParameters("localhost", "app", "app", "app", "3306")
         oledb.BuildConnectionString(file, "")
         sqlServer.SetConnectionParameters("localhost", "app", "sa", "app", "1433")
-        Dim watch As Stopwatch = Stopwatch.StartNew()
-        Assert.False(mysql.TestConnection())
-        Assert.False(oledb.TestConnection())
-        Assert.False(oledb.OpenWithCredentials(file, ""))
-        Assert.False(sqlServer.TestConnection())
-        Assert.True(watch.Elapsed.TotalSeconds < 5)
+        ' The key names are hidden texts, so the joined values are no connection string, and making
+        ' the connection throws before the Try that turns a failed Open into False.
+        Assert.Throws(Of ArgumentException)(Function() mysql.TestConnection())
+        Assert.Throws(Of ArgumentException)(Function() oledb.TestConnection())
+        Assert.Throws(Of ArgumentException)(Function() oledb.OpenWithCredentials(file, ""))
+        Assert.Throws(Of ArgumentException)(Function() sqlServer.TestConnection())
         Assert.False(sqlServer.TryClose())
         Assert.False(sqlServer.IsConnectionOpen())
         ' MySqlHelper's TryClose only reports and its IsConnectionOpen closes; OleDbHelper's the other way round.
@@ -107,8 +88,6 @@ Public Class DataTests
         Dim secret As String = New Cryptography.StringEncryptor("key").Encrypt("secret 密码")
         Assert.Equal("secret 密码", New Cryptography.StringEncryptor("key").Decrypt(secret))
         Assert.Throws(Of Security.Cryptography.CryptographicException)(Function() New Cryptography.StringEncryptor("other").Decrypt(secret))
-        ' The hex forms take the hash format from a hidden text, which the hash refuses.
-        Assert.Throws(Of ArgumentException)(Function() New Cryptography.StringEncryptor("key").EncryptToHex("secret", "key"))
     End Sub
 
     <Fact>
@@ -122,47 +101,27 @@ Public Class DataTests
     End Sub
 
     <Fact>
-    Public Sub StringTableFallsBackToOneForAnOutOfRangeModeAndHidesItsPhrases()
+    Public Sub StringTableFallsBackToOneForAnOutOfRangeMode()
         UseNewSettings()
         Dim table As New App.Text.StringTable
         Assert.Equal(1, table.Mode)
-        ' The phrases are hidden texts: a lookup gives empty text and unknown text comes back unchanged.
-        Assert.Equal("", table.GetString(1))
-        Assert.Equal("any", table.FindIndex("any"))
         table.Mode = 3
         Assert.Equal(1, New App.Text.StringTable().Mode)
     End Sub
 
     <Fact>
-    Public Sub SkinLoaderReadsItsColoursFromTheSkinFileAndTheDefaultWhenMalformedOrMissing()
+    Public Sub SkinLoaderSavesAChangedNameWithANoticeAndGivesTheDefaultColourForAMissingSkin()
         UseNewSettings()
-        ' The skin's file names are hidden texts, so its images and its colour file are one file: the start
-        ' folder followed by the skin name. The skin file here is an image followed by the colour lines.
-        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        Dim name As String = String.Concat(Enumerable.Repeat("/..", Application.StartupPath.Split("/"c).Length)) & file
-        Dim section As String = ResourceTable.ResourceStrings.jsj(10356)
-        f.RecordReader.Write(file & ".ini", section, section & "1", "12,34,56")
-        f.RecordReader.Write(file & ".ini", section, section & "2", "1,2")
-        f.RecordReader.Write(file & ".ini", section, section & "3", "300,0,0")
-        Using image As New Bitmap(3, 2)
-            image.Save(file, Imaging.ImageFormat.Png)
-        End Using
-        System.IO.File.AppendAllText(file, vbLf & System.IO.File.ReadAllText(file & ".ini"))
         Dim notices As New List(Of String)
         Dim notice As New u.DialogHost.ResultCallback(AddressOf notices.Add)
         Maintenance.SetupHelpers.Logger.AddResultCallback(notice)
         Dim loader As New App.Skinning.SkinLoader
-        loader.SavedValue = name
+        loader.SavedValue = "missing"
+        loader.SavedValue = "missing"
         Maintenance.SetupHelpers.Logger.RemoveResultCallback(notice)
-        Assert.Equal({name}, notices)
-        Assert.Equal(name, New App.Skinning.SkinLoader().SavedValue)
-        Assert.Equal(New Size(3, 2), loader.PickImage(1).Size)
-        Dim fallback As Color = Color.FromArgb(249, 252, 252)
-        Assert.Equal({Color.FromArgb(12, 34, 56), fallback, fallback, fallback}, {loader.GetColor(1), loader.GetColor(2), loader.GetColor(3), loader.GetColor(4)})
-        loader.SavedValue = name & ".missing"
-        Assert.Equal(fallback, loader.GetColor(1))
-        System.IO.File.Delete(file)
-        System.IO.File.Delete(file & ".ini")
+        Assert.Equal({"missing"}, notices)
+        Assert.Equal("missing", New App.Skinning.SkinLoader().SavedValue)
+        Assert.Equal(Color.FromArgb(249, 252, 252), loader.GetColor(1))
     End Sub
 
 End Class

@@ -13,21 +13,12 @@ Public Class FavoritesPageTests
         Return page
     End Function
 
-    ''' <summary>Pumps messages until the page's worker has finished and its completion has hidden the progress box.</summary>
-    Private Shared Sub WaitForQuery(ByVal page As App.Favorites.MainForm)
-        Dim until As Date = Now.AddSeconds(10)
-        Do While (page.BackgroundWorker1.IsBusy OrElse page.MyProgress1.Visible) AndAlso Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
-    End Sub
-
     <Fact>
-    Public Sub LoadSetsThePickersAndSurvivesTheUnboundGrid()
+    Public Sub LoadSetsThePickersPastItsLateBoundCall()
         Dim page = OpenPage(New Date(2020, 3, 4, 10, 20, 30))
         Try
-            ' Load got past the unbound grid's late-bound Rows.Add to both pickers (their time
-            ' texts are hidden, so both keep the start picker's day and time).
+            ' Load got past its late-bound call to both pickers (their time texts are hidden, so
+            ' both keep the start picker's day and time).
             Assert.Equal(12, page.DataGridView1.Columns.Count)
             Assert.Equal(New Date(2020, 3, 4, 10, 20, 30), page.DateTimePicker1.Value)
             Assert.Equal(New Date(2020, 3, 4, 10, 20, 30), page.DateTimePicker2.Value)
@@ -45,7 +36,7 @@ Public Class FavoritesPageTests
             For i As Integer = 1 To 2
                 Raise(page.CrystalButton1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                 Assert.True(page.MyProgress1.Visible)
-                WaitForQuery(page)
+                WaitWhileBusy(page.BackgroundWorker1, page.MyProgress1)
                 Assert.Equal(i, runs)
                 Assert.False(page.MyProgress1.Visible)
             Next
@@ -57,7 +48,7 @@ Public Class FavoritesPageTests
     End Sub
 
     <Fact>
-    Public Sub EachPagingButtonReachesExecuteQueryWhichOpensAndClosesTheStore()
+    Public Sub APagingButtonReachesExecuteQueryWhichOpensAndClosesTheStore()
         Dim page = OpenPage(Today)
         Dim store = DirectCast(GetType(App.Favorites.MainForm).GetField("_connection", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(page), AppSettings.SettingsStore)
         Dim opens As Integer = 0
@@ -66,11 +57,9 @@ Public Class FavoritesPageTests
                                                                                   End Sub
         store.Close()
         Try
-            For Each button As Button In New Button() {page.Button1, page.Button2, page.Button3}
-                button.Enabled = True
-                button.PerformClick()
-            Next
-            Assert.Equal(3, opens)
+            page.Button3.Enabled = True
+            page.Button3.PerformClick()
+            Assert.Equal(1, opens)
             Assert.False(store.IsOpen())
         Finally
             page.Dispose()

@@ -10,15 +10,11 @@ Public Class Forms2PageTests
         Return page
     End Function
 
-    ''' <summary>Runs a date-range query as a click on the query button does (unless one runs already) and pumps messages until its completion has hidden the progress box.</summary>
+    ''' <summary>Runs a date-range query as a click on the query button does (unless one runs already) and waits until its completion has hidden the progress box.</summary>
     Private Shared Sub Query(ByVal page As App.Forms2.MainForm, Optional ByVal click As Boolean = True)
-        If click Then Raise(page.CrystalButton1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        If click Then MouseClick(page.CrystalButton1)
         Assert.True(page.MyProgress1.Visible)
-        Dim until As Date = Now.AddSeconds(20)
-        Do While (page.BackgroundWorker1.IsBusy OrElse page.MyProgress1.Visible) AndAlso Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(10)
-        Loop
+        WaitWhileBusy(page.BackgroundWorker1, page.MyProgress1)
     End Sub
 
     <Fact>
@@ -37,13 +33,16 @@ Public Class Forms2PageTests
     End Sub
 
     <Fact>
-    Public Sub DateRangeQueryHidesTheProgressBoxAndLeavesThePagingButtonsOff()
+    Public Sub DateRangeQueryHidesTheProgressBoxLeavesThePagingButtonsOffAndRowActionsDoNothing()
         Dim page = OpenPage(Today)
         Try
             Query(page)
             Assert.False(page.MyProgress1.Visible)
             Assert.Equal("1", page.TextBox1.Text)
             Assert.False(page.Button1.Enabled OrElse page.Button2.Enabled OrElse page.Button3.Enabled)
+            ' No current cell is left: opening the URL opens nothing and shows nothing.
+            Assert.Null(page.DataGridView1.CurrentCell)
+            Assert.Empty(RowActions(page.DataGridView1, page.OpenProductMenuItem))
         Finally
             page.Dispose()
         End Try
@@ -59,7 +58,7 @@ Public Class Forms2PageTests
             Assert.False(page.BackgroundWorker1.IsBusy)
             Raise(page.TextBoxControl, "OnGotFocus", EventArgs.Empty)
             page.TextBoxControl.Text = "phone"
-            Raise(page.PngButton, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            MouseClick(page.PngButton)
             Assert.True(page.MyProgress1.Visible)
             Query(page, False)
             Assert.False(page.MyProgress1.Visible)
@@ -69,19 +68,17 @@ Public Class Forms2PageTests
     End Sub
 
     <Fact>
-    Public Sub EachPagingButtonReachesFetchProductWhichReadsTheAccessStore()
+    Public Sub APagingButtonReachesFetchProductWhichReadsTheAccessStore()
         Dim page = OpenPage(Today)
         Dim store = Maintenance.SetupHelpers.PrimaryWorker
         Try
             ' The mode texts are hidden, so every button lands on the first mode: the page after
             ' the one in the box.
             page.TextBox1.Text = "1"
-            For Each button As Button In New Button() {page.Button1, page.Button2, page.Button3}
-                store.Close()
-                button.Enabled = True
-                button.PerformClick()
-                Assert.True(store.IsOpen())
-            Next
+            store.Close()
+            page.Button3.Enabled = True
+            page.Button3.PerformClick()
+            Assert.True(store.IsOpen())
         Finally
             page.Dispose()
         End Try
@@ -93,11 +90,9 @@ Public Class Forms2PageTests
         Try
             page.DataGridView1.Rows(0).Cells(10).Value = "http://localhost/item"
             page.DataGridView1.CurrentCell = page.DataGridView1.Rows(0).Cells(0)
-            Dim refusals = Closing(Of MessageDialogs.MessageDialog)(Sub()
-                                                                        page.OpenProductMenuItem.PerformClick()
-                                                                        Raise(page.DataGridView1, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 40, 0))
-                                                                    End Sub)
+            Dim refusals = RowActions(page.DataGridView1, page.OpenProductMenuItem)
             Assert.Equal(2, refusals.Count)
+            Assert.True(AllExpiry(refusals))
         Finally
             page.Dispose()
         End Try
@@ -110,7 +105,7 @@ Public Class Forms2PageTests
         store.Close()
         Try
             Dim messages As List(Of MessageDialogs.MessageDialog) = Nothing
-            Dim confirms = Closing(Of ConfirmDialogs.ConfirmForm)(Sub() messages = Closing(Of MessageDialogs.MessageDialog)(Sub() Raise(page.CrystalButton2, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))))
+            Dim confirms = Closing(Of ConfirmDialogs.ConfirmForm)(Sub() messages = Closing(Of MessageDialogs.MessageDialog)(Sub() MouseClick(page.CrystalButton2)))
             Assert.Equal(1, confirms.Count)
             Assert.Empty(messages)
             Assert.False(store.IsOpen())

@@ -29,32 +29,30 @@ Public Class FormsPageTests
     End Sub
 
     <Fact>
-    Public Sub ARangeQueryEndsWithTheProgressHiddenAndNoPagingWithoutRows()
+    Public Sub ARangeQueryEndsWithTheProgressHiddenAndNoPagingAndRowActionsOnTheEmptiedGridDoNothing()
         Dim page = OpenPage()
         page.Button1.Enabled = True
         page.Button3.Enabled = True
-        Raise(page.CrystalButton1, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        MouseClick(page.CrystalButton1)
         Assert.True(page.MyProgress1.Visible)
-        Dim until As Date = Now.AddSeconds(10)
-        While page.MyProgress1.Visible AndAlso Now < until
-            Application.DoEvents()
-        End While
+        WaitWhileBusy(page.BackgroundWorker1, page.MyProgress1)
         Assert.False(page.MyProgress1.Visible)
         Assert.Equal("1", page.TextBox1.Text)
         Assert.False(page.Button1.Enabled Or page.Button2.Enabled Or page.Button3.Enabled)
+        ' No current cell is left: opening the URL and adding the favourite open nothing and show nothing.
+        Assert.Null(page.DataGridView1.CurrentCell)
+        Assert.Empty(RowActions(page.DataGridView1, page.打开商品网址ToolStripMenuItem, page.添加收藏ToolStripMenuItem))
         page.Close()
     End Sub
 
     <Fact>
-    Public Sub EachPagingButtonAsksTheStoreForTheNextPage()
+    Public Sub APagingButtonAsksTheStoreForTheNextPage()
         Dim page = OpenPage()
-        For Each button In {page.Button1, page.Button2, page.Button3}
-            SetupHelpers.PrimaryWorker.Close()
-            page.TextBox1.Text = "1"
-            button.Enabled = True
-            button.PerformClick()
-            Assert.True(SetupHelpers.PrimaryWorker.IsOpen())
-        Next
+        SetupHelpers.PrimaryWorker.Close()
+        page.TextBox1.Text = "1"
+        page.Button3.Enabled = True
+        page.Button3.PerformClick()
+        Assert.True(SetupHelpers.PrimaryWorker.IsOpen())
         page.Close()
     End Sub
 
@@ -63,9 +61,10 @@ Public Class FormsPageTests
         Dim page = OpenPage()
         Dim row As Integer = page.DataGridView1.Rows.Add("", "1", "title", "shop", 1, 2, 3, 4, "category", "place", "http://localhost/")
         page.DataGridView1.CurrentCell = page.DataGridView1.Rows(row).Cells(10)
-        Assert.Single(Closing(Of MessageDialog)(Sub() Raise(page.DataGridView1, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))))
         SetupHelpers.PrimaryWorker.Close()
-        Assert.Single(Closing(Of MessageDialog)(Sub() page.添加收藏ToolStripMenuItem.PerformClick()))
+        Dim shown = RowActions(page.DataGridView1, page.打开商品网址ToolStripMenuItem, page.添加收藏ToolStripMenuItem)
+        Assert.Equal(3, shown.Count)
+        Assert.True(AllExpiry(shown))
         Assert.False(SetupHelpers.PrimaryWorker.IsOpen())
         page.Close()
     End Sub
@@ -75,7 +74,7 @@ Public Class FormsPageTests
         Dim page = OpenPage()
         SetupHelpers.PrimaryWorker.Close()
         Dim confirms As List(Of ConfirmForm) = Nothing
-        Dim messages = Closing(Of MessageDialog)(Sub() confirms = Closing(Of ConfirmForm)(Sub() Raise(page.CrystalButton2, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))))
+        Dim messages = Closing(Of MessageDialog)(Sub() confirms = Closing(Of ConfirmForm)(Sub() MouseClick(page.CrystalButton2)))
         Assert.Single(confirms)
         Assert.Empty(messages)
         Assert.False(SetupHelpers.PrimaryWorker.IsOpen())

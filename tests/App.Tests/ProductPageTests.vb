@@ -10,10 +10,6 @@ Public Class ProductPageTests
         Return page
     End Function
 
-    Private Shared Sub ClickMouse(ByVal target As Control)
-        Raise(target, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-    End Sub
-
     <Fact>
     Public Sub LoadPutsTheStartPickerThreeDaysBeforeTheEndAndAddsTheFillerRow()
         Dim page = OpenPage()
@@ -28,40 +24,37 @@ Public Class ProductPageTests
     End Sub
 
     <Fact>
-    Public Sub ResetEmptiesTheCriteriaBoxesAndUnticksTheRangeBoxes()
+    Public Sub ATickedRangeEnablesItsGroupAndResetEmptiesTheCriteriaAndDisablesTheRangesAgain()
         Dim page = OpenPage()
         Try
             page.MyTextBox2.Text = "shoe"
             page.MyTextBox6.Text = "north"
             page.MyTextBox7.Text = "5"
-            page.CheckBox1.Checked = True
-            page.CheckBox4.Checked = True
-            ClickMouse(page.CrystalButton2)
+            Click(page.CheckBox1)
+            Click(page.CheckBox4)
+            Assert.Equal({True, False, False, True}, {page.GroupBox1.Enabled, page.GroupBox2.Enabled, page.GroupBox3.Enabled, page.GroupBox4.Enabled})
+            MouseClick(page.CrystalButton2)
             Assert.Equal("", page.MyTextBox2.Text)
             Assert.Equal("", page.MyTextBox6.Text)
             ' Its reset value is a hidden text, empty here.
             Assert.Equal("", page.MyTextBox7.Text)
-            Assert.False(page.CheckBox1.Checked)
-            Assert.False(page.CheckBox4.Checked)
+            Assert.False(page.CheckBox1.Checked Or page.CheckBox4.Checked)
+            Assert.False(page.GroupBox1.Enabled Or page.GroupBox4.Enabled)
         Finally
             page.Dispose()
         End Try
     End Sub
 
     <Fact>
-    Public Sub TwoQueriesInARowBothRunAndEachClosesTheStore()
+    Public Sub TwoQueriesInARowBothRunEachClosesTheStoreAndRowActionsOnTheEmptiedGridDoNothing()
         Dim page = OpenPage()
         Dim store = DirectCast(GetType(DataEntry.ProductForm).GetField("_connection", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(page), AppSettings.SettingsStore)
         Try
             For i As Integer = 1 To 2
                 page.ProductGrid.Columns.Add("marker", "marker")
-                ClickMouse(page.CrystalButton1)
+                MouseClick(page.CrystalButton1)
                 Assert.True(page.LoadProgress.Visible)
-                Dim until As Date = Now.AddSeconds(20)
-                Do While (page.LoadWorker.IsBusy OrElse page.LoadProgress.Visible) AndAlso Now < until
-                    Application.DoEvents()
-                    Threading.Thread.Sleep(10)
-                Loop
+                WaitWhileBusy(page.LoadWorker, page.LoadProgress)
                 Assert.False(page.LoadProgress.Visible)
                 ' The hidden statement fails: the empty result is bound (its columns replace the
                 ' marker), page 1 of 0 is shown and the paging buttons stay off.
@@ -71,6 +64,10 @@ Public Class ProductPageTests
                 Assert.False(page.Button3.Enabled)
                 Assert.False(store.IsOpen())
             Next
+            ' No current cell is left: the row actions and the timed check open nothing and show nothing.
+            Assert.Null(page.ProductGrid.CurrentCell)
+            Assert.Empty(RowActions(page.ProductGrid, page.OpenProductUrlMenuItem, page.AddFavoriteMenuItem))
+            Raise(page.RefreshTimer, "OnTick", EventArgs.Empty)
         Finally
             page.Dispose()
         End Try
@@ -82,14 +79,10 @@ Public Class ProductPageTests
         Try
             page.ProductGrid.Rows.Insert(0, Today, "1001", "Shoe", "Shop", 9.5, 3, 2, 4.5, "Cat", "Here", "http://localhost/item")
             page.ProductGrid.CurrentCell = page.ProductGrid.Rows(0).Cells(1)
-            Dim shown = Closing(Of MessageDialogs.MessageDialog)(Sub()
-                                                                    page.OpenProductUrlMenuItem.PerformClick()
-                                                                    page.AddFavoriteMenuItem.PerformClick()
-                                                                End Sub)
-            ' Each ends in the expiry message (a hidden text, so empty), not in an opened link
-            ' or a save.
-            Assert.Equal(2, shown.Count)
-            Assert.All(shown, Sub(dialog) Assert.Equal("", dialog.Label1.Text))
+            ' Each ends in the expiry message, not in an opened link or a save.
+            Dim shown = RowActions(page.ProductGrid, page.OpenProductUrlMenuItem, page.AddFavoriteMenuItem)
+            Assert.Equal(3, shown.Count)
+            Assert.True(AllExpiry(shown))
         Finally
             page.Dispose()
         End Try

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 
 ''' <summary>The main window's cards, tabs and start page, the language menu, the confirm dialog and the notice window.</summary>
 Public Class ShellTests
@@ -22,6 +23,16 @@ Public Class ShellTests
     Private Shared Function Forms(ByVal shell As x.AppShell) As List(Of Form)
         Return shell.TabControl1.TabPages.Select(Function(p) p.Form).ToList()
     End Function
+
+    ''' <summary>Clicks the tab's close box as the mouse does: a button down, which focuses what can take the focus, then up.</summary>
+    Private Shared Sub CloseTab(ByVal page As MdiTabControl.TabPage)
+        Dim header As Control = page.Header
+        Dim at As New IntPtr(((header.Height \ 2) << 16) Or (header.Width - 11))
+        Dim wndProc As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic)
+        wndProc.Invoke(header, New Object() {Message.Create(header.Handle, &H201, New IntPtr(1), at)})
+        wndProc.Invoke(header, New Object() {Message.Create(header.Handle, &H202, IntPtr.Zero, at)})
+        Application.DoEvents()
+    End Sub
 
     <Fact>
     Public Sub ProgramStartsWithItsStartTabAndPassesTheStoreCheckWhileTheLicenceStillRefuses()
@@ -57,8 +68,7 @@ Public Class ShellTests
         Pick(s.PngButtonLable1)
         Dim page As MdiTabControl.TabPage = s.TabControl1.SelectedTab
         Dim first As Form = page.Form
-        Raise(page.Header, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, page.Header.Width - 11, page.Header.Height \ 2, 0))
-        Application.DoEvents()
+        CloseTab(page)
         Assert.False(s.FormsViewOpened)
         Assert.DoesNotContain(first, Forms(s))
         Pick(s.PngButtonLable1)
@@ -67,12 +77,23 @@ Public Class ShellTests
     End Sub
 
     <Fact>
-    Public Sub EachStartPageTileOpensItsPage()
+    Public Sub EachStartPageTileOpensItsPageAndTheCardsStillOpenPagesOnceTheLastTabIsClosed()
         Dim s As x.AppShell = Shell()
         Dim start As App.Forms3.MainForm = DirectCast(DirectCast(s.Forms3TabPage, MdiTabControl.TabPage).Form, App.Forms3.MainForm)
         For Each pair In {Tuple.Create(Of Control, Type)(start.ImageButton7, GetType(App.Forms.MainForm)), Tuple.Create(Of Control, Type)(start.ImageButton4, GetType(App.Forms2.MainForm)), Tuple.Create(Of Control, Type)(start.ImageButton8, GetType(DataEntry.ProductForm)), Tuple.Create(Of Control, Type)(start.ImageButton5, GetType(App.DataMonitor.MainForm)), Tuple.Create(Of Control, Type)(start.ImageButton3, GetType(App.Favorites.MainForm))}
             Pick(pair.Item1)
             Assert.IsType(pair.Item2, s.TabControl1.SelectedTab.Form)
+        Next
+        ' Every tab closed, the start tab last while it is the only one: the cards still open pages,
+        ' and a page's tab closes as the last one too.
+        Do While s.TabControl1.TabPages.Count > 0
+            CloseTab(s.TabControl1.TabPages.Last())
+        Loop
+        For i As Integer = 1 To 2
+            Pick(s.PngButtonLable2)
+            Assert.IsType(Of App.Forms2.MainForm)(s.TabControl1.TabPages.Single().Form)
+            CloseTab(s.TabControl1.SelectedTab)
+            Assert.Empty(s.TabControl1.TabPages)
         Next
     End Sub
 
@@ -93,6 +114,49 @@ Public Class ShellTests
         Finally
             Maintenance.SetupHelpers.Logger.RemoveResultCallback(note)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheCloseButtonAsksFirstAndNoKeepsTheWindow()
+        Dim s As x.AppShell = Shell()
+        Assert.Single(Closing(Of ConfirmDialogs.ConfirmForm)(Sub() Pick(s.PngButton3)))
+        Assert.True(s.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub TheAboutWindowsLinkOpensTheNoticeWindow()
+        Dim s As x.AppShell = Shell()
+        Dim notices As List(Of MainApp.MainForm) = Nothing
+        Dim abouts = Closing(Of App.MainForm)(Sub() Pick(s.PngButtonLable9),
+                                              Sub(about)
+                                                  notices = Closing(Of MainApp.MainForm)(Sub() Raise(about.LinkLabel2, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(New LinkLabel.Link())))
+                                                  about.Close()
+                                              End Sub)
+        Assert.Single(abouts)
+        Assert.Single(notices)
+    End Sub
+
+    <Fact>
+    Public Sub AStoredLockFlagShowsTheLockScreenAtTheStartUntilThePasswordIsTyped()
+        Dim s As x.AppShell = Shell()
+        UseNewSettings()
+        Maintenance.SetupHelpers.WriteSecondaryRegistryValue("1")
+        Maintenance.SetupHelpers.WriteTertiaryRegistryValue(Maintenance.SetupHelpers.InvokeValue("secret", ResourceTable.ResourceStrings.GetString(5744)))
+        Dim locks = Closing(Of App.Login2.LoginForm)(Sub()
+                                                         ' The start again: Load reads the flag and starts Timer3, whose tick turns it off and shows the lock screen.
+                                                         Raise(s, "OnLoad", EventArgs.Empty)
+                                                         Assert.True(s.Timer3.Enabled)
+                                                         Dim until As Date = Now.AddSeconds(10)
+                                                         Do While s.Timer3.Enabled AndAlso Now < until
+                                                             Application.DoEvents()
+                                                         Loop
+                                                     End Sub,
+                                                     Sub(lock)
+                                                         lock.MyTextBox1.Text = "secret"
+                                                         Press(lock.MyTextBox1, ControlChars.Cr)
+                                                     End Sub)
+        Assert.Single(locks)
+        Assert.Equal("", Maintenance.SetupHelpers.ReadSecondaryRegistryValue())
     End Sub
 
     ''' <summary>Shows a ConfirmForm modally and does the action to it once it shows.</summary>

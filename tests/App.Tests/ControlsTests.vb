@@ -172,7 +172,7 @@ Public Class ControlsTests
             Assert.Same(hover, tile.BackgroundImage)
             Raise(tile, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
             Assert.Same(pressed, tile.BackgroundImage)
-            Raise(tile, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+            MouseClick(tile)
             Raise(tile.Label1, "OnClick", EventArgs.Empty)
             Assert.Equal(2, selected)
             Assert.Equal("tile", tile.Label1.Text)

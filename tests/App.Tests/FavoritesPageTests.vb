@@ -17,8 +17,8 @@ Public Class FavoritesPageTests
     Public Sub LoadSetsThePickersPastItsLateBoundCall()
         Dim page = OpenPage(New Date(2020, 3, 4, 10, 20, 30))
         Try
-            ' Load got past its late-bound call to both pickers (their time texts are hidden, so
-            ' both keep the start picker's day and time).
+            ' Load got past its late-bound call and set both pickers (their time texts are hidden,
+            ' so both keep the start picker's day and time).
             Assert.Equal(12, page.DataGridView1.Columns.Count)
             Assert.Equal(New Date(2020, 3, 4, 10, 20, 30), page.DateTimePicker1.Value)
             Assert.Equal(New Date(2020, 3, 4, 10, 20, 30), page.DateTimePicker2.Value)

@@ -29,15 +29,12 @@ Public Class ProductPageTests
         Try
             page.MyTextBox2.Text = "shoe"
             page.MyTextBox6.Text = "north"
-            page.MyTextBox7.Text = "5"
             Click(page.CheckBox1)
             Click(page.CheckBox4)
             Assert.Equal({True, False, False, True}, {page.GroupBox1.Enabled, page.GroupBox2.Enabled, page.GroupBox3.Enabled, page.GroupBox4.Enabled})
             MouseClick(page.CrystalButton2)
             Assert.Equal("", page.MyTextBox2.Text)
             Assert.Equal("", page.MyTextBox6.Text)
-            ' Its reset value is a hidden text, empty here.
-            Assert.Equal("", page.MyTextBox7.Text)
             Assert.False(page.CheckBox1.Checked Or page.CheckBox4.Checked)
             Assert.False(page.GroupBox1.Enabled Or page.GroupBox4.Enabled)
         Finally

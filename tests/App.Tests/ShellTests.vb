@@ -1,7 +1,7 @@
 Imports System.IO
 Imports System.Reflection
 
-''' <summary>The main window's cards, tabs and start page, the language menu, the confirm dialog and the notice window.</summary>
+''' <summary>The main window's cards, tabs and start page, its close button, the lock flag at the start, the language menu, the confirm dialog, the About window and the notice window.</summary>
 Public Class ShellTests
 
     ''' <summary>The running shell, shown as the start shows it. Its closing ends the process, so it is never closed.</summary>
@@ -16,7 +16,7 @@ Public Class ShellTests
     End Function
 
     Private Shared Sub Pick(ByVal card As Control)
-        Raise(card, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        MouseClick(card)
         Application.DoEvents()
     End Sub
 

@@ -125,7 +125,7 @@ Partial Class MainForm
     ''' <summary>
     ''' The shared helpers below take Object and cast with DirectCast. A wrong type throws
     ''' InvalidCastException. Nothing passes the cast, but the member access then throws
-    ''' NullReferenceException.
+    ''' NullReferenceException; GetCellRowIndex instead gives -1 for Nothing (no current cell).
     ''' </summary>
     Friend Shared Sub AddFormClosingHandler(e As Object, o As Object)
         AddHandler DirectCast(e, Form).FormClosing, DirectCast(o, FormClosingEventHandler)

@@ -116,8 +116,11 @@ Friend Class DatabaseHelper
         mycmd = New MySqlCommand(ssql, mydb)
         myreader = mycmd.ExecuteReader
         If (myreader.Read) Then
-            myid = myreader.GetValue(0)
-            myreader.Close()
+            Try
+                myid = myreader.GetValue(0)
+            Finally
+                myreader.Close()
+            End Try
             Return myid
         Else
             myreader.Close()
@@ -140,23 +143,26 @@ Friend Class DatabaseHelper
         queryString = ResourceStrings.jsj(12976) & CStr(recordKey) & ResourceStrings.jsj(3920)
         mycmd = New MySqlCommand(queryString, mydb)
         myreader = mycmd.ExecuteReader
-        If myreader.Read Then
-            goodsinfo.Counter = myreader.GetValue(0)
-            goodsinfo.Timestamp = myreader.GetValue(1)
-            goodsinfo.Label = myreader.GetValue(2)
-            goodsinfo.Title = myreader.GetValue(3)
-            goodsinfo.Summary = myreader.GetValue(4)
-            goodsinfo.Width = myreader.GetValue(5)
-            goodsinfo.Height = myreader.GetValue(6)
-            goodsinfo.Weight = myreader.GetValue(7)
-            goodsinfo.Ratio = myreader.GetValue(8)
-            goodsinfo.Notes = myreader.GetValue(9)
-            goodsinfo.Source = myreader.GetValue(10)
-            goodsinfo.Origin = myreader.GetValue(11)
-            goodsinfo.Category = myreader.GetValue(12)
-            goodsinfo.Details = myreader.GetValue(13)
-        End If
-        myreader.Close()
+        Try
+            If myreader.Read Then
+                goodsinfo.Counter = myreader.GetValue(0)
+                goodsinfo.Timestamp = myreader.GetValue(1)
+                goodsinfo.Label = myreader.GetValue(2)
+                goodsinfo.Title = myreader.GetValue(3)
+                goodsinfo.Summary = myreader.GetValue(4)
+                goodsinfo.Width = myreader.GetValue(5)
+                goodsinfo.Height = myreader.GetValue(6)
+                goodsinfo.Weight = myreader.GetValue(7)
+                goodsinfo.Ratio = myreader.GetValue(8)
+                goodsinfo.Notes = myreader.GetValue(9)
+                goodsinfo.Source = myreader.GetValue(10)
+                goodsinfo.Origin = myreader.GetValue(11)
+                goodsinfo.Category = myreader.GetValue(12)
+                goodsinfo.Details = myreader.GetValue(13)
+            End If
+        Finally
+            myreader.Close()
+        End Try
         Return goodsinfo
     End Function
 

@@ -16,6 +16,19 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub RecordRepositoryReadsANullTextColumnAsEmptyAndClosesItsReaderWhenAConversionFails()
+        ' The key is joined between two hidden (empty) texts, so here it is the whole statement.
+        Dim record As App.Records.Record = App.Data.RecordRepository.LoadRecord("SELECT 7, NOW(), 'pen', 'p1', NULL, 1, 2, 3, 4, NULL, 'r', 'd', 'ref', 's'")
+        Assert.Equal(7L, record.Id)
+        Assert.Equal("pen", record.Name)
+        Assert.Equal("", record.Notes)
+        Assert.Equal("", record.Comment)
+        Assert.Throws(Of InvalidCastException)(Function() App.Data.RecordRepository.LoadRecord("SELECT 7, NOW(), 'pen', 'p1', 'n', NULL, 2, 3, 4, 'c', 'r', 'd', 'ref', 's'"))
+        ' The shared connection still runs the next statement.
+        Assert.Equal(1, App.Data.RecordRepository.FillTable("SELECT 1 AS a", "t", Maintenance.SetupHelpers.SecondaryWorker.GetStoreValue()).Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub ConnectionHelpersCantMakeTheirHiddenConnectionStringsAndReportAndCloseAnOpenConnection()
         Dim file As String = Path.GetTempFileName()
         Dim mysql As New DataAccess.MySql.MySqlHelper, oledb As New DataAccess.OleDb.OleDbHelper, sqlServer As New DataAccess.SqlServer.SqlServerHelper
@@ -30,13 +43,13 @@ Public Class DataTests
         Assert.Throws(Of ArgumentException)(Function() sqlServer.TestConnection())
         Assert.False(sqlServer.TryClose())
         Assert.False(sqlServer.IsConnectionOpen())
-        ' MySqlHelper's TryClose only reports and its IsConnectionOpen closes; OleDbHelper's the other way round.
+        ' IsConnectionOpen only reports; TryClose closes.
         Dim mysqlStore As New AppSettings.SettingsStore(q.df.LoadMode.Database), accessStore As New AppSettings.SettingsStore(q.df.LoadMode.Database)
         mysqlStore.Configure(Maintenance.SetupHelpers.SessionCache)
         accessStore.Configure("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & file)
         mysql.Connection = mysqlStore.GetStoreValue()
         oledb.Connection = accessStore.GetStoreValue()
-        Assert.Equal({True, True, False}, {mysql.TryClose(), mysql.IsConnectionOpen(), mysql.TryClose()})
+        Assert.Equal({True, True, False}, {mysql.IsConnectionOpen(), mysql.TryClose(), mysql.IsConnectionOpen()})
         Assert.Equal({True, True, False}, {oledb.IsConnectionOpen(), oledb.TryClose(), oledb.IsConnectionOpen()})
         System.IO.File.Delete(file)
     End Sub

@@ -61,23 +61,28 @@ Class RecordRepository
         sqlstr = ResourceTable.ResourceStrings.jsj(19328) & CStr(sql) & ResourceTable.ResourceStrings.jsj(3920)
         ksc = New MySql.Data.MySqlClient.MySqlCommand(sqlstr, cnn)
         kdr = ksc.ExecuteReader
-        If kdr.Read Then
-            kds.Id = CLng(kdr.GetValue(0))
-            kds.CreatedAt = CDate(kdr.GetValue(1))
-            kds.Name = CStr(kdr.GetValue(2))
-            kds.Code = CStr(kdr.GetValue(3))
-            kds.Notes = CStr(kdr.GetValue(4))
-            kds.Weight = CDbl(kdr.GetValue(5))
-            kds.Price = CDbl(kdr.GetValue(6))
-            kds.Discount = CDbl(kdr.GetValue(7))
-            kds.Tax = CDbl(kdr.GetValue(8))
-            kds.Comment = CStr(kdr.GetValue(9))
-            kds.Remarks = CStr(kdr.GetValue(10))
-            kds.Description = CStr(kdr.GetValue(11))
-            kds.Reference = CStr(kdr.GetValue(12))
-            kds.Status = CStr(kdr.GetValue(13))
-        End If
-        kdr.Close()
+        ' A NULL text column reads as "", as in a new Record; the reader is closed even when a
+        ' conversion throws, so the shared connection can run the next command.
+        Try
+            If kdr.Read Then
+                kds.Id = CLng(kdr.GetValue(0))
+                kds.CreatedAt = CDate(kdr.GetValue(1))
+                kds.Name = kdr.GetValue(2).ToString()
+                kds.Code = kdr.GetValue(3).ToString()
+                kds.Notes = kdr.GetValue(4).ToString()
+                kds.Weight = CDbl(kdr.GetValue(5))
+                kds.Price = CDbl(kdr.GetValue(6))
+                kds.Discount = CDbl(kdr.GetValue(7))
+                kds.Tax = CDbl(kdr.GetValue(8))
+                kds.Comment = kdr.GetValue(9).ToString()
+                kds.Remarks = kdr.GetValue(10).ToString()
+                kds.Description = kdr.GetValue(11).ToString()
+                kds.Reference = kdr.GetValue(12).ToString()
+                kds.Status = kdr.GetValue(13).ToString()
+            End If
+        Finally
+            kdr.Close()
+        End Try
         Return kds
     End Function
     Public Shared Function SaveRecord(ditl, cnn) As Boolean

@@ -132,12 +132,17 @@ Partial Class DataAccess2
         cmd = New MySqlCommand(wcsql, conn)
         rz = cmd.ExecuteReader
         If rz.Read Then
-            值.Id = CLng(rz.GetValue(0))
-            值.Timestamp = CDate(rz.GetValue(1))
-            值.Title = CStr(rz.GetValue(2))
-            值.Author = CStr(rz.GetValue(3))
-            值.Notes = CStr(rz.GetValue(4))
-            rz.Close()
+            ' The reader is closed even when a conversion throws (a NULL column), so the shared
+            ' connection can run the next command.
+            Try
+                值.Id = CLng(rz.GetValue(0))
+                值.Timestamp = CDate(rz.GetValue(1))
+                值.Title = CStr(rz.GetValue(2))
+                值.Author = CStr(rz.GetValue(3))
+                值.Notes = CStr(rz.GetValue(4))
+            Finally
+                rz.Close()
+            End Try
             Return 值
         End If
         rz.Close()
@@ -156,19 +161,22 @@ Partial Class DataAccess2
         cmd = New MySqlCommand(wcsql, conn)
         rz = cmd.ExecuteReader
         If rz.Read Then
-            值.Id = CLng(rz.GetValue(0))
-            值.Timestamp = CDate(rz.GetValue(1))
-            值.Title = CStr(rz.GetValue(2))
-            ' If reading column 3 fails, Author keeps the empty string set in New. Failures on any
-            ' other column still propagate.
             Try
-                值.Author = CStr(rz.GetValue(3))
-            Catch ex As Exception
+                值.Id = CLng(rz.GetValue(0))
+                值.Timestamp = CDate(rz.GetValue(1))
+                值.Title = CStr(rz.GetValue(2))
+                ' If reading column 3 fails, Author keeps the empty string set in New. Failures on
+                ' any other column still propagate, after the reader is closed.
+                Try
+                    值.Author = CStr(rz.GetValue(3))
+                Catch ex As Exception
 
+                End Try
+
+                值.Notes = CStr(rz.GetValue(4))
+            Finally
+                rz.Close()
             End Try
-
-            值.Notes = CStr(rz.GetValue(4))
-            rz.Close()
             Return 值
         End If
         rz.Close()

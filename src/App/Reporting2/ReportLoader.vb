@@ -54,10 +54,11 @@ Friend Class ReportLoader
         conn = SetupHelpers.SecondaryWorker.GetStoreValue()
 
         Dim sql_str As String
-        sql_str = ResourceTable.ResourceStrings.GetString(24990) & CStr(goods_id) & ResourceTable.ResourceStrings.GetString(3920)
+        sql_str = ResourceTable.ResourceStrings.GetString(24990) & "@goods_id" & ResourceTable.ResourceStrings.GetString(3920)
 
         Dim cmd As MySqlCommand
         cmd = New MySqlCommand(sql_str, conn)
+        cmd.Parameters.AddWithValue("@goods_id", goods_id)
 
         Dim reader As MySqlDataReader
         reader = cmd.ExecuteReader()
@@ -79,19 +80,23 @@ Friend Class ReportLoader
         conn = SetupHelpers.SecondaryWorker.GetStoreValue()
 
         Dim sql_str As String
-        sql_str = ResourceTable.ResourceStrings.GetString(25054) & CStr(goods_id) & ResourceTable.ResourceStrings.GetString(3920)
+        sql_str = ResourceTable.ResourceStrings.GetString(25054) & "@goods_id" & ResourceTable.ResourceStrings.GetString(3920)
 
         Dim cmd As MySqlCommand
         cmd = New MySqlCommand(sql_str, conn)
+        cmd.Parameters.AddWithValue("@goods_id", goods_id)
 
         Dim reader As MySqlDataReader
         reader = cmd.ExecuteReader()
 
         If reader.Read() Then
-            record.goods_id = CLng(reader.GetValue(0))
-            record.user = CStr(reader.GetValue(1))
-            record.remark = CStr(reader.GetValue(2))
-            reader.Close()
+            Try
+                record.goods_id = CLng(reader.GetValue(0))
+                record.user = CStr(reader.GetValue(1))
+                record.remark = CStr(reader.GetValue(2))
+            Finally
+                reader.Close()
+            End Try
             ReadRecord = record
         Else
             reader.Close()

@@ -39,9 +39,11 @@ Namespace DataAccess.MySql
         End Sub
 
         ''' <summary>
-        ''' Any exception from Open becomes False; on True the connection is left open.
+        ''' Any exception from Open becomes False; on True the connection is left open. A connection
+        ''' an earlier call left open is closed first.
         ''' </summary>
         Public Function TestConnection() As Boolean
+            TryClose()
             Connection = New MySqlConnection(CStr(ConnectionString))
             Try
                 CType(Connection, MySqlConnection).Open()
@@ -52,13 +54,11 @@ Namespace DataAccess.MySql
         End Function
 
         ''' <summary>
-        ''' Closes Connection when it is open and returns True only in that case; False when none
-        ''' exists or it is already closed.
+        ''' Only reports whether Connection is open; it never closes it.
         ''' </summary>
         Public Function IsConnectionOpen() As Boolean
             If Not Connection Is Nothing Then
                 If CType(Connection, MySqlConnection).State = ConnectionState.Open Then
-                    CType(Connection, MySqlConnection).Close()
                     Return True
                 Else
                     Return False
@@ -69,11 +69,13 @@ Namespace DataAccess.MySql
         End Function
 
         ''' <summary>
-        ''' Only reports whether Connection is open; it never closes it.
+        ''' Closes Connection when it is open and returns True only in that case; False when none
+        ''' exists or it is already closed.
         ''' </summary>
         Public Function TryClose() As Boolean
             If Not Connection Is Nothing Then
                 If CType(Connection, MySqlConnection).State = ConnectionState.Open Then
+                    CType(Connection, MySqlConnection).Close()
                     Return True
                 Else
                     Return False

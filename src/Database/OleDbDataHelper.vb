@@ -56,8 +56,9 @@ Namespace Database
             Dim sql As String
             Dim reso As Boolean
             conn = CType(Maintenance.SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
-            sql = LookupString(17752) & CStr(recordId) & LookupString(3920)
+            sql = LookupString(17752) & "?" & LookupString(3920)
             ole = New OleDbCommand(sql, conn)
+            ole.Parameters.AddWithValue("?", recordId)
             reader = ole.ExecuteReader()
             reso = reader.Read()
             If reso Then
@@ -79,25 +80,29 @@ Namespace Database
             Dim reso As Boolean
             temp = New al.ProductInfo()
             conn = CType(Maintenance.SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
-            sql = LookupString(17816) & CStr(recordId) & LookupString(3920)
+            sql = LookupString(17816) & "?" & LookupString(3920)
             ole = New OleDbCommand(sql, conn)
+            ole.Parameters.AddWithValue("?", recordId)
             reader = ole.ExecuteReader()
             reso = reader.Read()
             If reso Then
-                temp.Id = CLng(reader.GetValue(0))
-                temp.RecordDate = CDate(reader.GetValue(1))
-                temp.ItemId = CStr(reader.GetValue(2))
-                temp.Title = CStr(reader.GetValue(3))
-                temp.ShopName = CStr(reader.GetValue(4))
-                temp.Price = CDbl(reader.GetValue(5))
-                temp.Sales = CDbl(reader.GetValue(6))
-                temp.ReviewCount = CDbl(reader.GetValue(7))
-                temp.Rating = CDbl(reader.GetValue(8))
-                temp.Category = CStr(reader.GetValue(9))
-                temp.Location = CStr(reader.GetValue(10))
-                temp.Remark = CStr(reader.GetValue(11))
-                temp.Url = CStr(reader.GetValue(12))
-                reader.Close()
+                Try
+                    temp.Id = CLng(reader.GetValue(0))
+                    temp.RecordDate = CDate(reader.GetValue(1))
+                    temp.ItemId = CStr(reader.GetValue(2))
+                    temp.Title = CStr(reader.GetValue(3))
+                    temp.ShopName = CStr(reader.GetValue(4))
+                    temp.Price = CDbl(reader.GetValue(5))
+                    temp.Sales = CDbl(reader.GetValue(6))
+                    temp.ReviewCount = CDbl(reader.GetValue(7))
+                    temp.Rating = CDbl(reader.GetValue(8))
+                    temp.Category = CStr(reader.GetValue(9))
+                    temp.Location = CStr(reader.GetValue(10))
+                    temp.Remark = CStr(reader.GetValue(11))
+                    temp.Url = CStr(reader.GetValue(12))
+                Finally
+                    reader.Close()
+                End Try
                 rowdetail = temp
             Else
                 reader.Close()
@@ -208,13 +213,16 @@ Namespace Database
             Dim sql As String
             Dim strsql(4) As String
             strsql(0) = LookupString(18628)
-            strsql(1) = CStr(beforeDate)
+            strsql(1) = "?"
             strsql(2) = LookupString(15606)
-            strsql(3) = CStr(filterText)
+            strsql(3) = "?"
             strsql(4) = LookupString(3920)
             sql = String.Concat(strsql)
             conn = CType(Maintenance.SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
             ole = New OleDbCommand(sql, conn)
+            ' The date and the filter text go as parameters, in the order of their places.
+            ole.Parameters.AddWithValue("?", beforeDate)
+            ole.Parameters.AddWithValue("?", filterText)
             If ole.ExecuteNonQuery() > 0 Then
                 Return True
             End If

@@ -86,20 +86,23 @@ Friend Class ReportQueries
         objcmd = New OleDbCommand(sqlstring, conn)
         dr = objcmd.ExecuteReader()
         If dr.Read() Then
-            state.Ticks = CLng(dr.GetValue(0))
-            state.LastUpdated = CDate(dr.GetValue(1))
-            state.Label = CStr(dr.GetValue(2))
-            state.Caption = CStr(dr.GetValue(3))
-            state.Notes = CStr(dr.GetValue(4))
-            state.Weight = CDbl(dr.GetValue(5))
-            state.Scale = CDbl(dr.GetValue(6))
-            state.Offset = CDbl(dr.GetValue(7))
-            state.Total = CDbl(dr.GetValue(8))
-            state.Owner = CStr(dr.GetValue(9))
-            state.Title = CStr(dr.GetValue(10))
-            state.Location = CStr(dr.GetValue(11))
-            state.Remark = CStr(dr.GetValue(12))
-            dr.Close()
+            Try
+                state.Ticks = CLng(dr.GetValue(0))
+                state.LastUpdated = CDate(dr.GetValue(1))
+                state.Label = CStr(dr.GetValue(2))
+                state.Caption = CStr(dr.GetValue(3))
+                state.Notes = CStr(dr.GetValue(4))
+                state.Weight = CDbl(dr.GetValue(5))
+                state.Scale = CDbl(dr.GetValue(6))
+                state.Offset = CDbl(dr.GetValue(7))
+                state.Total = CDbl(dr.GetValue(8))
+                state.Owner = CStr(dr.GetValue(9))
+                state.Title = CStr(dr.GetValue(10))
+                state.Location = CStr(dr.GetValue(11))
+                state.Remark = CStr(dr.GetValue(12))
+            Finally
+                dr.Close()
+            End Try
             Return state
         Else
             dr.Close()
@@ -209,13 +212,15 @@ Friend Class ReportQueries
 
         sqlparts = New String(4) {}
         sqlparts(0) = GetResourceString(15544)
-        sqlparts(1) = CStr(cutoff)
+        sqlparts(1) = "?"
         sqlparts(2) = GetResourceString(15606)
         sqlparts(3) = QuoteText(name)
         sqlparts(4) = GetResourceString(3920)
         sqlstring = String.Concat(sqlparts)
         conn = DirectCast(SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
         objcmd = New OleDbCommand(sqlstring, conn)
+        ' The cutoff goes as a date parameter, not as text in the machine's date format.
+        objcmd.Parameters.AddWithValue("?", cutoff)
         If objcmd.ExecuteNonQuery() > 0 Then
             Return True
         End If

@@ -54,6 +54,12 @@ Namespace System.Data.OleDb
                 Add(p)
             Next
         End Sub
+
+        Public Function AddWithValue(ByVal name As String, ByVal value As Object) As OleDbParameter
+            Dim p As New OleDbParameter(name, OleDbType.VarChar) With {.Value = value}
+            Add(p)
+            Return p
+        End Function
     End Class
 
     Public NotInheritable Class OleDbCommand

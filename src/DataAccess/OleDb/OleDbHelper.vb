@@ -23,8 +23,10 @@ Namespace DataAccess.OleDb
         ''' <summary>
         ''' Call BuildConnectionString first; otherwise the string is unset and Open fails, giving
         ''' False. Any exception from Open becomes False, and on True the connection is left open.
+        ''' A connection an earlier call left open is closed first.
         ''' </summary>
         Public Function TestConnection() As Boolean
+            TryClose()
             Connection = New OleDbConnection(CStr(ConnectionString))
             Try
                 CType(Connection, OleDbConnection).Open()
@@ -36,11 +38,12 @@ Namespace DataAccess.OleDb
 
         ''' <summary>
         ''' Builds the same string as BuildConnectionString but does not change the stored file,
-        ''' password or string.
+        ''' password or string. A connection an earlier call left open is closed first.
         ''' </summary>
         Public Function OpenWithCredentials(ByVal 数据库文件 As String, ByVal 安全密码 As String) As Boolean
             Dim connectionText As String = ""
             connectionText = LookupString(5922) & 数据库文件 & LookupString(6016) & 安全密码 & LookupString(3920)
+            TryClose()
             Connection = New OleDbConnection(connectionText)
             Try
                 CType(Connection, OleDbConnection).Open()

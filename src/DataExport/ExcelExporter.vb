@@ -130,11 +130,15 @@ Friend Class ExcelExporter
 
         ' FileMode.Create truncates and overwrites an existing file.
         fs = New FileStream(CStr(FileName), FileMode.Create, FileAccess.Write)
-        data = CType(oStream, MemoryStream).ToArray()
-        fs.Write(data, 0, data.Length)
-        fs.Flush()
-        fs.Close()
-        fs.Dispose()
+        ' The file is closed even when Write or Flush throws.
+        Try
+            data = CType(oStream, MemoryStream).ToArray()
+            fs.Write(data, 0, data.Length)
+            fs.Flush()
+        Finally
+            fs.Close()
+            fs.Dispose()
+        End Try
         data = Nothing
         Res = True
 

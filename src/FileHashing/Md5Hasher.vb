@@ -5,9 +5,13 @@ Class Md5Hasher
         Try
             Dim file As New IO.FileStream(DirectCast(fileName, String), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
             Dim retVal(file.Length - 1) As Byte
-            file.Read(retVal, 0, CInt(file.Length))
-            file.Close()
-            file.Dispose()
+            ' The file is closed even when the read throws.
+            Try
+                file.Read(retVal, 0, CInt(file.Length))
+            Finally
+                file.Close()
+                file.Dispose()
+            End Try
             Dim md5 As New System.Security.Cryptography.MD5CryptoServiceProvider
             Dim md5Data As Byte()
             md5Data = md5.ComputeHash(retVal)

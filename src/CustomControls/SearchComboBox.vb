@@ -114,9 +114,9 @@ Partial Friend Class SearchComboBox
     End Sub
 
     Private Sub SearchComboBox_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles Me.GotFocus
-        ' The hint is cleared only while it is showing; text the user typed before leaving the box
-        ' is kept.
-        If _hintEnabled AndAlso _hintActive AndAlso Not _hasText Then
+        ' The hint is cleared only while it is showing; text the user typed before leaving the box,
+        ' or that code set, is kept.
+        If _hintEnabled AndAlso _hintActive AndAlso Not _hasText AndAlso Text = _hintText Then
             Text = ""
             ForeColor = Color.Black
         End If
@@ -139,11 +139,12 @@ Partial Friend Class SearchComboBox
 
     ''' <summary>
     ''' The hint is first shown when the handle is created, so HintEnabled and HintText must be set
-    ''' before then. A later HintText change only appears at the next focus loss on an empty box.
+    ''' before then, and only over an empty box: text already there is kept. A later HintText
+    ''' change only appears at the next focus loss on an empty box.
     ''' </summary>
     Private Sub SearchComboBox_HandleCreated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.HandleCreated
         If _hintEnabled Then
-            If Len(_hintText) > 0 Then
+            If Len(_hintText) > 0 AndAlso (Len(Text) = 0 OrElse Text = _hintText) Then
                 Text = _hintText
                 ForeColor = Color.Silver
                 _hintActive = True

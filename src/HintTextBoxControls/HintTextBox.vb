@@ -72,9 +72,9 @@ Partial Friend Class HintTextBox
 
     Public Function GetDisplayedText() As String
         Dim result As String
-        ' While the hint is on screen, Text holds the hint string, so callers get "" instead.
-        ' m_hasText is only updated on LostFocus, so it reflects the text at the last focus loss.
-        If Not Me.m_hasText And Not Me.m_isFocused Then
+        ' While the hint is on screen, Text holds the hint string, so callers get "" instead. With
+        ' the hint off, or any other text in the box, Text is the user's.
+        If Me.m_showHint And Not Me.m_hasText And Not Me.m_isFocused And Me.Text = Me.m_hintText Then
             result = ""
         Else
             result = Me.Text
@@ -174,7 +174,7 @@ Partial Friend Class HintTextBox
         End If
         If Me.m_hintActive Then
             '=== 清除提示文本
-            If Not Me.m_hasText Then
+            If Not Me.m_hasText And Me.Text = Me.m_hintText Then
                 Me.Text = ""
                 Me.ForeColor = Color.Black
             End If
@@ -206,12 +206,13 @@ Partial Friend Class HintTextBox
             Exit Sub
         End If
         '
-        If Len(Me.m_hintText) > 0 Then
+        ' The hint only takes an empty box (or one that shows it already); existing text is kept.
+        If Len(Me.m_hintText) > 0 And (Len(Me.Text) = 0 Or Me.Text = Me.m_hintText) Then
             Me.Text = Me.m_hintText
             Me.ForeColor = Color.Silver
             Me.m_hintActive = True
         Else
-            ' With an empty hint, the existing text is kept and shown in black.
+            ' With an empty hint, or text already in the box, that text is kept and shown in black.
             Me.Text = Me.Text
             Me.ForeColor = Color.Black
         End If

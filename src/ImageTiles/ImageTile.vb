@@ -134,11 +134,10 @@ Partial Friend Class ImageTile
     Private Sub win_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown, Panel1.MouseDown, Label1.MouseDown
         Me.BackgroundImage = PressedImage
         Panel1.BackgroundImage = PanelPressedImage
-        ' Stores the screen position of the origin of the control that got the press, because e is
-        ' relative to the sender. For example, a cursor at (500, 300) with e at (20, 40) gives
-        ' (480, 260).
-        moveip.X = System.Windows.Forms.Cursor.Position.X - e.X
-        moveip.Y = System.Windows.Forms.Cursor.Position.Y - e.Y
+        ' Stores the screen position of the tile's origin, whichever of its parts got the press (e
+        ' is relative to that part).
+        moveip.X = Me.PointToScreen(Point.Empty).X
+        moveip.Y = Me.PointToScreen(Point.Empty).Y
     End Sub
 
     Private Sub win_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.MouseEnter, Panel1.MouseEnter, Label1.MouseEnter

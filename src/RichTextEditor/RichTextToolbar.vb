@@ -36,6 +36,7 @@ Friend Class RichTextToolbar
          ToolStripComboBox1.Items.Add(I枚举字体.Name)
       Next
       ToolStripComboBox1.EndUpdate()
+      c枚举.Dispose()
       For I As Integer = 6 To 24
          ToolStripTextBox1.Items.Add(CStr(I))
       Next

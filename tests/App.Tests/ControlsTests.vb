@@ -47,6 +47,30 @@ Public Class ControlsTests
     End Sub
 
     <Fact>
+    Public Sub HintTextBoxKeepsTextThatIsNotTheHint()
+        Dim other As New TextBox()
+        Dim plain As New HintTextBoxControls.HintTextBox()
+        Dim filled As New HintTextBoxControls.HintTextBox With {.ShowHint = True, .HintText = "hint", .Text = "given"}
+        Dim hinted As New HintTextBoxControls.HintTextBox With {.ShowHint = True, .HintText = "hint"}
+        Using f As Form = Host(other, plain, filled, hinted)
+            ' Hint off: what the user typed is the text once the box is left.
+            Raise(plain, "OnGotFocus", EventArgs.Empty)
+            plain.Text = "typed"
+            Raise(plain, "OnLostFocus", EventArgs.Empty)
+            Assert.Equal("typed", plain.GetDisplayedText())
+            ' Text that was there before the handle, or that code sets over the hint, stays through focus.
+            Assert.Equal("given", filled.Text)
+            Assert.Equal("given", filled.GetDisplayedText())
+            Raise(filled, "OnGotFocus", EventArgs.Empty)
+            Assert.Equal("given", filled.Text)
+            hinted.Text = "set"
+            Assert.Equal("set", hinted.GetDisplayedText())
+            Raise(hinted, "OnGotFocus", EventArgs.Empty)
+            Assert.Equal("set", hinted.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub HintTextBoxDataTypesAcceptAndRefuseKeys()
         Dim box As New HintTextBoxControls.HintTextBox()
         Assert.True(Accepts(box, "x", "a"c))
@@ -118,23 +142,48 @@ Public Class ControlsTests
     End Sub
 
     <Fact>
+    Public Sub SearchComboBoxShowsItsHintOnlyOverAnEmptyBoxAndClearsOnlyTheHint()
+        Dim empty As New CustomControls.SearchComboBox With {.HintEnabled = True, .HintText = "Search"}
+        Dim given As New CustomControls.SearchComboBox With {.HintEnabled = True, .HintText = "Search", .Text = "given"}
+        Using f As Form = Host(New TextBox(), empty, given)
+            Assert.Equal("given", given.Text)
+            Assert.Equal("Search", empty.Text)
+            Raise(empty, "OnGotFocus", EventArgs.Empty)
+            Assert.Equal("", empty.Text)
+            Raise(empty, "OnLostFocus", EventArgs.Empty)
+            Assert.Equal("Search", empty.Text)
+            ' A value code sets over the hint is not the hint: focus keeps it.
+            empty.Text = "apple"
+            Raise(empty, "OnGotFocus", EventArgs.Empty)
+            Assert.Equal("apple", empty.Text)
+        End Using
+    End Sub
+
+    ''' <summary>Points at the label, presses the left button, drags and releases.</summary>
+    Private Shared Sub Drag(ByVal label As Control, ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer)
+        Raise(label, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, x1, y1, 0))
+        Raise(label, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x1, y1, 0))
+        Raise(label, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, x2, y2, 0))
+        Raise(label, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, x2, y2, 0))
+    End Sub
+
+    <Fact>
     Public Sub DragResizeLabelMovesAndResizesByTheMouse()
         Dim label As New Widgets.Drag.DragResizeLabel With {.Location = New Point(50, 40)}
         Using f As Form = Host(label)
-            Raise(label, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 20, 10, 0))
-            Raise(label, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 20, 10, 0))
-            Raise(label, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 35, 17, 0))
-            Raise(label, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 35, 17, 0))
+            Drag(label, 20, 10, 35, 17)
             Assert.Equal(New Point(65, 47), label.Location)
             Assert.Equal(New Size(130, 25), label.Size)
             Raise(label, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 127, 22, 0))
             Assert.Equal(Widgets.Drag.GripZone.BottomRight, label.Grip)
-            Raise(label, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 127, 22, 0))
-            Raise(label, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 147, 32, 0))
-            Raise(label, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 147, 32, 0))
+            Drag(label, 127, 22, 147, 32)
             Assert.Equal(New Size(150, 35), label.Size)
             Assert.Equal(New Point(65, 47), label.Location)
             Assert.Equal(Widgets.Drag.GripZone.None, label.Grip)
+            ' A resize dragged inward past the corner's band stays a resize.
+            Drag(label, 147, 32, 120, 20)
+            Assert.Equal(New Size(123, 23), label.Size)
+            Assert.Equal(New Point(65, 47), label.Location)
         End Using
     End Sub
 

@@ -123,10 +123,10 @@ Namespace App.Widgets
 
         Private Sub myLable_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, Label1.MouseDown
             Me.BackgroundImage = Me.PressedImage
-            ' Saves the screen position of the pressed control's top-left corner. For example,
-            ' cursor at (500, 300) with e at (20, 10) gives (480, 290).
-            prePosition.X = System.Windows.Forms.Cursor.Position.X - e.X
-            prePosition.Y = System.Windows.Forms.Cursor.Position.Y - e.Y
+            ' Saves the screen position of the card's top-left corner, also when the press is on the
+            ' caption label (e is relative to the label then).
+            prePosition.X = Me.PointToScreen(Point.Empty).X
+            prePosition.Y = Me.PointToScreen(Point.Empty).Y
         End Sub
         Private Sub myLable_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles Me.MouseEnter, Label1.MouseEnter
             ' If HoverImage was never set, the card shows no background while hovered.

@@ -35,6 +35,7 @@ Friend Class OwnerDrawComboBox
 
     Private Sub ComboBox_MeasureItem(sender As Object, e As MeasureItemEventArgs)
         Dim g As Graphics = Me.CreateGraphics()
+        g.Dispose()
     End Sub
 
     Private Sub ComboBox_DrawItem(sender As Object, e As DrawItemEventArgs)

@@ -188,10 +188,10 @@ Partial Class SelectableCard : Inherits System.Windows.Forms.UserControl
     ''' </summary>
     Private Sub myButton_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseDown, TableLayoutPanel1.MouseDown, Panel1.MouseDown, Label1.MouseDown, Panel2.MouseDown
         BackgroundImage = OverlayImage
-        ' Saves the screen point of the pressed control's top-left corner. e.X is relative to the
-        ' control under the cursor, so with the cursor at X 500 and e.X 10 this stores 490.
-        btnOffset.X = System.Windows.Forms.Cursor.Position.X - e.X
-        btnOffset.Y = System.Windows.Forms.Cursor.Position.Y - e.Y
+        ' Saves the screen point of the card's top-left corner, whichever of its parts got the press
+        ' (e is relative to that part).
+        btnOffset.X = PointToScreen(Point.Empty).X
+        btnOffset.Y = PointToScreen(Point.Empty).Y
     End Sub
 
 #End Region

@@ -69,7 +69,9 @@ Namespace Widgets.Drag
 
         Private Sub ReSizeGripDemo_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Me.MouseMove
             ' Only the bottom-right corner starts a resize; the other corners and edges keep the current grip.
-            If e.Location.X < 6 And e.Location.Y < 6 Then
+            ' A drag in progress keeps its grip, so a resize stays a resize when the pointer leaves the corner.
+            If e.Button = System.Windows.Forms.MouseButtons.Left Then
+            ElseIf e.Location.X < 6 And e.Location.Y < 6 Then
             ElseIf e.Location.X < 6 And e.Location.Y > Me.Height - 6 Then
             ElseIf e.Location.X > Me.Width - 6 And e.Location.Y > Me.Height - 6 Then
                 Me.Grip = GripZone.BottomRight

@@ -45,6 +45,7 @@ Namespace App
             Dim qq As New Global.MainApp.MainForm
             ' Modal: this window stays blocked until the contact window closes.
             qq.ShowDialog()
+            qq.Dispose()
         End Sub
         Private Sub PngButton1_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PngButton1.MouseClick
             Me.Close()

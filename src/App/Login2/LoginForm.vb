@@ -21,6 +21,7 @@ Namespace App.Login2
             Dim changeForm As New App.Login.LoginForm()
 
             changeForm.ShowDialog()
+            changeForm.Dispose()
         End Sub
 
         Private Sub MyTextBox1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles MyTextBox1.KeyPress

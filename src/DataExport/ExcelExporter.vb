@@ -59,7 +59,7 @@ Friend Class ExcelExporter
         ' 3514 is the same resource string the loader uses for its HSSF branch; any other ending
         ' is refused.
         If sFileExpandName = GetMessage(3514) Or sFileExpandName = GetMessage(3526) Then
-            ' The workbook is written as HSSF whichever of the two accepted endings was chosen.
+            ' BuildXlsTable picks the workbook format from the file's extension.
             openExcel = BuildXlsTable(CType(senderObj, DataGridView).DataSource, fName)
         Else
             Return False
@@ -79,22 +79,24 @@ Friend Class ExcelExporter
 
     ''' <summary>
     ''' 保存文件到磁盘，用于xls文件扩展名
+    ''' A file whose extension is the one the loader reads as XSSF is written as XSSF, any other as
+    ''' HSSF, so the loader opens what was written.
     ''' </summary>
     Public Shared Function BuildXlsTable(ByVal senderObj As Object, ByVal sFileName As Object) As Boolean
         '将DataTable数据按照excel格式存储到流中
-        Dim xlsapp As HSSFWorkbook       '声明excel文件
-        Dim xlsSheet As HSSFSheet        '声名工作薄
-        Dim xlsRow As HSSFRow            '声名工作薄的行
+        Dim xlsapp As NPOI.SS.UserModel.IWorkbook       '声明excel文件
+        Dim xlsSheet As NPOI.SS.UserModel.ISheet        '声名工作薄
+        Dim xlsRow As NPOI.SS.UserModel.IRow            '声名工作薄的行
         Dim j As Integer                 '列数
         Dim i As Integer                 '行数
-        Dim xlsDataRow As HSSFRow        '数据行
+        Dim xlsDataRow As NPOI.SS.UserModel.IRow        '数据行
         Dim k As Integer                 '数据列数
 
-        xlsapp = New HSSFWorkbook()
-        xlsSheet = CType(xlsapp.CreateSheet(GetMessage(3538)), HSSFSheet)                  '建立工作薄
+        If Path.GetExtension(CStr(sFileName)) = GetMessage(3550) Then xlsapp = New XSSFWorkbook() Else xlsapp = New HSSFWorkbook()
+        xlsSheet = xlsapp.CreateSheet(GetMessage(3538))                  '建立工作薄
 
         '第一行输出标题
-        xlsRow = CType(xlsSheet.CreateRow(0), HSSFRow)
+        xlsRow = xlsSheet.CreateRow(0)
         For j = 0 To CType(senderObj, DataTable).Columns.Count - 1
             xlsRow.CreateCell(j).SetCellValue(CType(senderObj, DataTable).Columns(j).ColumnName)       '设置第一行的列名
         Next
@@ -102,7 +104,7 @@ Friend Class ExcelExporter
         For i = 0 To CType(senderObj, DataTable).Rows.Count - 1     '控制行数
             ' Sheet row 0 holds the column names, so table row i goes to sheet row i + 1, e.g.
             ' table row 0 goes to sheet row 1.
-            xlsDataRow = CType(xlsSheet.CreateRow(i + 1), HSSFRow)       '创建一行
+            xlsDataRow = xlsSheet.CreateRow(i + 1)       '创建一行
             For k = 0 To CType(senderObj, DataTable).Columns.Count - 1     '控制列数
                 ' Every value is stored as a text cell; DBNull.ToString gives an empty string.
                 xlsDataRow.CreateCell(k).SetCellValue(CType(senderObj, DataTable).Rows(i)(k).ToString())        '设置单元格的值

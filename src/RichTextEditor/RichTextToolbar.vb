@@ -5,6 +5,7 @@ Friend Class RichTextToolbar
    ''' </summary>
    Friend Event Changed As EventHandler
    Private _RichTextBox As RichTextBox
+   Private _Refreshing As Boolean
    Public Sub New()
 
       ' 此调用是 Windows 窗体设计器所必需的。
@@ -179,6 +180,7 @@ Friend Class RichTextToolbar
    End Sub
 
    Private Sub ToolStripTextBox1_TextChanged(sender As Object, e As EventArgs) Handles ToolStripTextBox1.TextChanged
+      If _Refreshing Then Return
       Try
          ' Fires on every keystroke, so typing "12" applies 1 and then 12. Non-numeric text gives
          ' 0, which no Font accepts, so the selection is left unchanged.
@@ -209,6 +211,7 @@ Friend Class RichTextToolbar
    End Sub
 
    Private Sub ToolStripComboBox1_TextChanged(sender As Object, e As EventArgs) Handles ToolStripComboBox1.TextChanged
+      If _Refreshing Then Return
       Try
          '设置字体
          SetFontName(Trim(ToolStripComboBox1.Text))
@@ -254,13 +257,15 @@ Friend Class RichTextToolbar
          If lb = True Then
             ToolStripLabel4.BackColor = _RichTextBox.SelectionColor
             Lrich = CType(_RichTextBox.SelectionFont, Font)
-            ' Setting these texts fires their TextChanged handlers, which re-apply size and name
-            ' to the selection and raise Changed. A 10.5 pt font shows "10.5", which CInt rounds
-            ' to 10.
+            ' Only shows the selection's size and name: while _Refreshing is set their TextChanged
+            ' handlers apply nothing to the selection and raise no Changed.
+            _Refreshing = True
             ToolStripTextBox1.Text = CStr(Lrich.Size)
             ToolStripComboBox1.Text = Lrich.Name
          End If
       Catch ex As Exception
+      Finally
+         _Refreshing = False
       End Try
    End Sub
 

@@ -270,6 +270,11 @@ Public Class ControlsTests
             Assert.Equal(16.0F, editor.SelectionFont.Size)
             editor.Select(0, 3)
             Assert.NotEqual(16.0F, editor.SelectionFont.Size)
+            editor.Select(4, 3)
+            editor.SelectionFont = New Font(editor.SelectionFont.FontFamily, 10.5F, FontStyle.Bold)
+            bar.RefreshToolbar()
+            Assert.True(editor.SelectionFont.Bold)
+            Assert.Equal(10.5F, editor.SelectionFont.Size)
         End Using
     End Sub
 

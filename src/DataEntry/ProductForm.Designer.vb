@@ -69,7 +69,7 @@ Namespace DataEntry
             Me.DateTimePicker2 = New System.Windows.Forms.DateTimePicker()
             Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker()
             Me.Label1 = New System.Windows.Forms.Label()
-            Me.ExportWorker = New System.ComponentModel.BackgroundWorker()
+            Me.SyncWorker = New System.ComponentModel.BackgroundWorker()
             Me.RefreshTimer = New System.Windows.Forms.Timer(Me._pendingState)
             Me.ProductContextMenu.SuspendLayout()
             Me.FilterPanel.SuspendLayout()

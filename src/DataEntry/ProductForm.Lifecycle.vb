@@ -7,7 +7,7 @@ Namespace DataEntry
 Partial Friend Class ProductForm
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents ExportWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents SyncWorker As System.ComponentModel.BackgroundWorker
     Friend WithEvents RefreshWorker As System.ComponentModel.BackgroundWorker
     Friend WithEvents RefreshTimer As System.Windows.Forms.Timer
 

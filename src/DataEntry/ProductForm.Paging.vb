@@ -45,12 +45,12 @@ Namespace DataEntry
         ''' If the selected row is the last row, the selection is cleared so that row does not stay
         ''' selected. Any exception, such as there being no selected row, is swallowed.
         ''' </summary>
-        Private Sub OnRecordValidated(e As Object, o As EventArgs) Handles ProductGrid.SelectionChanged
+        Private Sub OnGridSelectionChanged(e As Object, o As EventArgs) Handles ProductGrid.SelectionChanged
             Try
 
-                Dim Cenzuo As Boolean = GetBandIndex(GetSelectedRowAt(GetSelectedRows(GetProductGrid(Me)), 0)) = GetRowCount(GetGridRows(GetProductGrid(Me))) - 1
+                Dim isLastRow As Boolean = GetBandIndex(GetSelectedRowAt(GetSelectedRows(GetProductGrid(Me)), 0)) = GetRowCount(GetGridRows(GetProductGrid(Me))) - 1
 
-                If Cenzuo Then
+                If isLastRow Then
                     Call ClearGridSelection(GetProductGrid(Me))
                 End If
 
@@ -64,7 +64,7 @@ Namespace DataEntry
         ''' The last row fills the grid's leftover height and is read-only. The row before it goes
         ''' back to the template height and becomes editable again.
         ''' </summary>
-        Private Sub SaveGridChanges()
+        Private Sub FitLastRow()
 
             Dim pagenum As Int32
             Dim pagejustnum As Int32
@@ -112,8 +112,8 @@ Namespace DataEntry
 
         End Sub
 
-        Private Sub ShowInfoMessage(e As Object, o As EventArgs) Handles Button1.Click
-            ShowMessageText(Me, GetResourceString(20902))
+        Private Sub OnPreviousPageClick(e As Object, o As EventArgs) Handles Button1.Click
+            InvokeLoadRecords(Me, GetResourceString(20902))
         End Sub
 
         ''' <summary>
@@ -128,7 +128,7 @@ Namespace DataEntry
             Dim args As Int32
             Dim pagenum As Int32
 
-            If Not ValidateInput(Me) Then
+            If Not HasHandle(Me) Then
                 Return
             End If
 
@@ -207,12 +207,12 @@ Namespace DataEntry
 
         End Sub
 
-        Private Sub ShowWarningMessage(e As Object, o As EventArgs) Handles Button3.Click
-            ShowMessageText(Me, GetResourceString(20910))
+        Private Sub OnNextPageClick(e As Object, o As EventArgs) Handles Button3.Click
+            InvokeLoadRecords(Me, GetResourceString(20910))
         End Sub
 
-        Private Sub ShowNotFoundMessage(e As Object, o As EventArgs) Handles Button2.Click
-            ShowMessageText(Me, GetResourceString(20932))
+        Private Sub OnGoToPageClick(e As Object, o As EventArgs) Handles Button2.Click
+            InvokeLoadRecords(Me, GetResourceString(20932))
         End Sub
 
         Private Sub OnQueryClick(e As Object, o As MouseEventArgs) Handles CrystalButton1.MouseClick
@@ -267,7 +267,7 @@ Namespace DataEntry
                     Call SetControlEnabled(GetButton2(Me), True)
                     Call SetControlEnabled(GetButton3(Me), True)
                 End If
-                SaveGridChanges()
+                FitLastRow()
             Catch ex As Exception
             End Try
             SetControlVisible(GetLoadProgress(Me), False)

@@ -11,7 +11,7 @@ Namespace DataEntry
     Partial Friend Class ProductForm
         Inherits Form
 
-        Private Sub OnCommandClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CrystalButton2.MouseClick
+        Private Sub OnResetClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CrystalButton2.MouseClick
             ' The picker's date is turned into text with format 20684 and parsed back. Texts 20708
             ' and 20730 are appended to that base to build the two range bounds. Both bounds come
             ' from the same base date.
@@ -53,7 +53,7 @@ Namespace DataEntry
             GroupBox4.Enabled = CheckBox4.Checked
         End Sub
 
-        Private Sub OnFormShown(ByVal sender As Object, ByVal e As EventArgs) Handles OpenProductUrlMenuItem.Click
+        Private Sub OnOpenProductUrlClick(ByVal sender As Object, ByVal e As EventArgs) Handles OpenProductUrlMenuItem.Click
             Dim path As String = ""
             Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(GetProductGrid(Me)))
             Try
@@ -76,7 +76,7 @@ Namespace DataEntry
             End If
         End Sub
 
-        Private Sub OnSyncWorkerDoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles ExportWorker.DoWork
+        Private Sub OnSyncWorkerDoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorker.DoWork
             ' When the first check fails, IsSelectionValid is called once and the check is
             ' repeated. If it still fails, the worker ends quietly and nothing is written.
             Dim ready As Boolean = Not IsReadyToSave(_dbConnection)
@@ -105,10 +105,10 @@ Namespace DataEntry
             entry.Description = CType(_currentRecord, SessionInfo).Prefix
             entry.Reference = CType(_currentRecord, SessionInfo).Suffix
             entry.Status = CType(SetupHelpers.Telemetry, TimeRecord).Label
-            CompareKeys(entry, CType(GetRecordSource(_dbConnection), MySqlConnection))
+            SaveRecord(entry, CType(GetRecordSource(_dbConnection), MySqlConnection))
         End Sub
 
-        Private Sub OnSyncWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ExportWorker.RunWorkerCompleted
+        Private Sub OnSyncWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles SyncWorker.RunWorkerCompleted
             ' Exceptions from HasPendingChanges are swallowed, so completion never raises.
             Try
                 HasPendingChanges(_dbConnection)
@@ -116,7 +116,7 @@ Namespace DataEntry
             End Try
         End Sub
 
-        Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ProductGrid.MouseDoubleClick
+        Private Sub OnProductGridDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ProductGrid.MouseDoubleClick
             Dim path As String = ""
             Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(GetProductGrid(Me)))
             Try
@@ -142,7 +142,7 @@ Namespace DataEntry
                 OpenPath(path)
                 Dim info As SessionInfo = New SessionInfo()
                 ' The SessionInfo created on the line above is replaced here.
-                info = CType(GetRowStatus(Me, CInt(rowIndex)), SessionInfo)
+                info = CType(InvokeReadRecord(Me, CInt(rowIndex)), SessionInfo)
                 Dim proceed As Boolean = info.Title <> ""
                 If proceed Then
                     Dim state As ScheduleState = New ScheduleState()
@@ -160,7 +160,7 @@ Namespace DataEntry
                     state.Title = info.Header
                     state.Location = info.Prefix
                     state.Remark = info.Suffix
-                    IsEmptyValue(state)
+                    InsertRecord(state)
                     proceed = IsReadyToSave(_dbConnection)
                     If proceed Then
                         Return
@@ -174,17 +174,17 @@ Namespace DataEntry
                     Catch ex As Exception
                     End Try
                     ' The range pickers are rebuilt from the sync date in the same way as in
-                    ' OnCommandClick.
+                    ' OnResetClick.
                     baseDate = ParseDate(FormatValue(_lastSyncDate, GetResourceString(20684)))
                     SetPickerDate(_fromDate, ParseDate(JoinText(FormatDate(baseDate), GetResourceString(20708))))
                     SetPickerDate(_tempDatePicker, ParseDate(JoinText(FormatDate(baseDate), GetResourceString(20730))))
                     ' This must be assigned before StartWorker, because DoWork reads it.
                     _currentRecord = info
-                    SetWorkerReportsProgress(BuildReportText(Me), True)
-                    SetWorkerSupportsCancellation(BuildReportText(Me), True)
+                    SetWorkerReportsProgress(GetSyncWorker(Me), True)
+                    SetWorkerSupportsCancellation(GetSyncWorker(Me), True)
                     ' If the worker is already running, the request is dropped rather than queued.
-                    proceed = Not IsWorkerBusy(BuildReportText(Me))
-                    If proceed Then StartWorker(BuildReportText(Me))
+                    proceed = Not IsWorkerBusy(GetSyncWorker(Me))
+                    If proceed Then StartWorker(GetSyncWorker(Me))
                 End If
             Catch ex As Exception
                 ' Any exception in this method ends up here. Its text is appended to message
@@ -194,7 +194,7 @@ Namespace DataEntry
             End Try
         End Sub
 
-        Private Sub OnRecordChanged(ByVal sender As Object, ByVal e As EventArgs) Handles AddFavoriteMenuItem.Click
+        Private Sub OnAddFavoriteClick(ByVal sender As Object, ByVal e As EventArgs) Handles AddFavoriteMenuItem.Click
             Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(GetProductGrid(Me)))
             ' A negative index means there is no current row.
             Dim hasRow As Boolean = rowIndex >= 0L
@@ -202,7 +202,7 @@ Namespace DataEntry
                 Return
             End If
             Dim info As SessionInfo = New SessionInfo()
-            info = CType(GetRowStatus(Me, CInt(rowIndex)), SessionInfo)
+            info = CType(InvokeReadRecord(Me, CInt(rowIndex)), SessionInfo)
             hasRow = info.Title <> ""
             If Not hasRow Then
                 Return
@@ -227,8 +227,8 @@ Namespace DataEntry
             product.Location = info.Header
             product.Remark = info.Prefix
             product.Url = info.Suffix
-            ' The outcome of IsValidEntry only chooses between dialog 21176 and dialog 21190.
-            Dim valid As Boolean = IsValidEntry(product)
+            ' The outcome of SaveProduct only chooses between dialog 21176 and dialog 21190.
+            Dim valid As Boolean = SaveProduct(product)
             If valid Then
                 Dim savedDialog As MessageDialog = New MessageDialog(GetResourceString(21176), GetResourceString(3438))
                 ShowModalDialog(savedDialog)
@@ -268,7 +268,7 @@ Namespace DataEntry
             End If
             ' _currentRecord is replaced before the checks below. It changes even when this tick
             ' returns early.
-            _currentRecord = GetRowStatus(Me, CInt(rowIndex))
+            _currentRecord = InvokeReadRecord(Me, CInt(rowIndex))
             hasRow = CType(_currentRecord, SessionInfo).Title <> ""
             If Not hasRow Then
                 Return
@@ -293,16 +293,16 @@ Namespace DataEntry
             Dim baseDate As DateTime = ParseDate(FormatValue(_lastSyncDate, GetResourceString(20684)))
             SetPickerDate(_fromDate, ParseDate(JoinText(FormatDate(baseDate), GetResourceString(20708))))
             SetPickerDate(_tempDatePicker, ParseDate(JoinText(FormatDate(baseDate), GetResourceString(20730))))
-            SetWorkerReportsProgress(BuildFooterText(Me), True)
-            SetWorkerSupportsCancellation(BuildFooterText(Me), True)
+            SetWorkerReportsProgress(GetRefreshWorker(Me), True)
+            SetWorkerSupportsCancellation(GetRefreshWorker(Me), True)
             ' A tick that arrives while the worker is still busy is skipped.
-            proceed = Not IsWorkerBusy(BuildFooterText(Me))
+            proceed = Not IsWorkerBusy(GetRefreshWorker(Me))
             If proceed Then
-                StartWorker(BuildFooterText(Me))
+                StartWorker(GetRefreshWorker(Me))
             End If
         End Sub
 
-        Private Sub OnSaveWorkerDoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles RefreshWorker.DoWork
+        Private Sub OnRefreshWorkerDoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles RefreshWorker.DoWork
             Dim ready As Boolean = Not IsReadyToSave(_dbConnection)
             If ready Then
                 IsSelectionValid(_dbConnection)
@@ -346,7 +346,7 @@ Namespace DataEntry
             Return DirectCast(e, AppSettings.SettingsStore).GetStoreValue()
         End Function
 
-        Friend Shared Function ValidateInput(e As Object) As Boolean
+        Friend Shared Function HasHandle(e As Object) As Boolean
             Return DirectCast(e, Form).IsHandleCreated
         End Function
 
@@ -363,15 +363,15 @@ Namespace DataEntry
             grid.Rows(grid.Rows.Add()).Height = grid.Height - grid.ColumnHeadersHeight
         End Sub
 
-        Friend Shared Sub ShowMessageText(e As Object, o As Object)
+        Friend Shared Sub InvokeLoadRecords(e As Object, o As Object)
             DirectCast(e, ProductForm).LoadRecords(CStr(o))
         End Sub
 
-        Friend Shared Function GetRowStatus(e As Object, o As Integer) As Object
+        Friend Shared Function InvokeReadRecord(e As Object, o As Integer) As Object
             Return DirectCast(e, ProductForm).ReadRecord(o)
         End Function
 
-        Friend Shared Function CompareKeys(e As Object, o As Object) As Boolean
+        Friend Shared Function SaveRecord(e As Object, o As Object) As Boolean
             Return App.Data.RecordRepository.SaveRecord(e, o)
         End Function
 
@@ -383,19 +383,19 @@ Namespace DataEntry
             Return DataAccess.DatabaseHelper.ReadFirstLong(e, o, name, db)
         End Function
 
-        Friend Shared Function IsEmptyValue(e As Object) As Boolean
+        Friend Shared Function InsertRecord(e As Object) As Boolean
             Return Global.Reporting.ReportQueries.InsertRecord(e)
         End Function
 
-        Friend Shared Function IsValidEntry(e As Object) As Boolean
+        Friend Shared Function SaveProduct(e As Object) As Boolean
             Return Global.Database.OleDbDataHelper.SaveRecord(e)
         End Function
 
-        Friend Shared Function BuildReportText(e As Object) As Object
-            Return DirectCast(e, ProductForm).ExportWorker
+        Friend Shared Function GetSyncWorker(e As Object) As Object
+            Return DirectCast(e, ProductForm).SyncWorker
         End Function
 
-        Friend Shared Function BuildFooterText(e As Object) As Object
+        Friend Shared Function GetRefreshWorker(e As Object) As Object
             Return DirectCast(e, ProductForm).RefreshWorker
         End Function
 

@@ -22,10 +22,10 @@ Partial Friend Class ProductForm
         ApplyRecord(_connection, Maintenance.SetupHelpers.SessionCache)
         ApplyRecord(_dbConnection, Maintenance.SetupHelpers.SessionCache)
         ResetGridState(Me)
-        ' _pageIndex and _pageSize hold the grid's header height and template row height as they
+        ' _headerHeight and _rowHeight keep the grid's header and template row heights as they
         ' stand after ResetGridState.
-        _pageIndex = GetColumnHeaderHeight(GetProductGrid(Me))
-        _pageSize = GetRowHeight(GetGridRowTemplate(GetProductGrid(Me)))
+        _headerHeight = GetColumnHeaderHeight(GetProductGrid(Me))
+        _rowHeight = GetRowHeight(GetGridRowTemplate(GetProductGrid(Me)))
         RefreshRowLayout(Me)
         baseDate = ParseDate(FormatValue(GetPickerDate(GetDateTimePicker1(Me)), GetResourceString(20684)))
         ' The range starts three days before baseDate and ends on it: a base of day 10 puts

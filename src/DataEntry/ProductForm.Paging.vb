@@ -162,7 +162,7 @@ Namespace DataEntry
                     End Select
 
                     ' The button states below read pagesum after this call.
-                    _result = DataAccess.DatabaseHelper.FetchPagedTable(args, pagenum, pagesum, recordsum, _commandParameters, CType(GetRecordSource(_connection), MySql.Data.MySqlClient.MySqlConnection))
+                    _result = DataAccess.DatabaseHelper.FetchPagedTable(args, pagenum, pagesum, recordsum, _filterText, CType(GetRecordSource(_connection), MySql.Data.MySqlClient.MySqlConnection))
 
                     ' An empty result or a single page disables all three buttons. Page 1 disables
                     ' only Button1, and the last page disables only Button3.
@@ -233,11 +233,11 @@ Namespace DataEntry
                 IsSelectionValid(_connection)
             End If
             If IsReadyToSave(_connection) Then
-                _currentPage = 0
-                _loadState = 1
-                _retryCount = 0
-                _batchSize = ConvertToInt(1000)
-                InvokeOnControl(Me, New EventHandler(AddressOf BindDataSource), New Object() {DataAccess.DatabaseHelper.FetchPagedTable(_loadState, _batchSize, _retryCount, _currentPage, _commandParameters, CType(GetRecordSource(_connection), MySql.Data.MySqlClient.MySqlConnection)), EventArgs.Empty})
+                _recordCount = 0
+                _currentPage = 1
+                _pageCount = 0
+                _pageSize = ConvertToInt(1000)
+                InvokeOnControl(Me, New EventHandler(AddressOf BindDataSource), New Object() {DataAccess.DatabaseHelper.FetchPagedTable(_currentPage, _pageSize, _pageCount, _recordCount, _filterText, CType(GetRecordSource(_connection), MySql.Data.MySqlClient.MySqlConnection)), EventArgs.Empty})
             End If
         End Sub
 
@@ -247,18 +247,18 @@ Namespace DataEntry
         ''' </summary>
         Private Sub OnLoadWorkerCompleted(e As Object, o As System.ComponentModel.RunWorkerCompletedEventArgs) Handles LoadWorker.RunWorkerCompleted
             Try
-                SetTextBoxText(GetTextBox1(Me), _loadState.ToString())
-                SetLabelText(GetLabel9(Me), _retryCount.ToString())
+                SetTextBoxText(GetTextBox1(Me), _currentPage.ToString())
+                SetLabelText(GetLabel9(Me), _pageCount.ToString())
                 ' Same button rules as LoadRecords, judged by the grid's row count.
-                If GetRowCount(GetGridRows(GetProductGrid(Me))) = 0 OrElse _retryCount = 1 Then
+                If GetRowCount(GetGridRows(GetProductGrid(Me))) = 0 OrElse _pageCount = 1 Then
                     Call SetControlEnabled(GetButton1(Me), False)
                     Call SetControlEnabled(GetButton2(Me), False)
                     Call SetControlEnabled(GetButton3(Me), False)
-                ElseIf _loadState = 1 Then
+                ElseIf _currentPage = 1 Then
                     Call SetControlEnabled(GetButton1(Me), False)
                     Call SetControlEnabled(GetButton2(Me), True)
                     Call SetControlEnabled(GetButton3(Me), True)
-                ElseIf _loadState = _retryCount Then
+                ElseIf _currentPage = _pageCount Then
                     Call SetControlEnabled(GetButton1(Me), True)
                     Call SetControlEnabled(GetButton2(Me), True)
                     Call SetControlEnabled(GetButton3(Me), False)

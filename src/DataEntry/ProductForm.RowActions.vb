@@ -312,10 +312,10 @@ Namespace DataEntry
                 Return
             End If
             ' The pickers and _currentRecord were set by the UI thread before the worker started.
-            _isBusy = FindRecord(_fromDate, _tempDatePicker, CType(_currentRecord, SessionInfo).Suffix, CType(GetRecordSource(_dbConnection), MySqlConnection))
+            _recordFound = FindRecord(_fromDate, _tempDatePicker, CType(_currentRecord, SessionInfo).Suffix, CType(GetRecordSource(_dbConnection), MySqlConnection))
             ' When FindRecord returns True, the id lookup is skipped and _attemptCount keeps its
             ' previous value.
-            ready = Not _isBusy
+            ready = Not _recordFound
             If Not ready Then
                 Return
             End If

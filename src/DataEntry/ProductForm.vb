@@ -21,14 +21,14 @@ Partial Friend Class ProductForm
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
 
         ' Base Dispose sits in Finally so the form's own components are still released even if
-        ' disposing _pendingState throws.
+        ' disposing components throws.
         Try
             ' Runs only on explicit disposal. When disposing is False, other managed objects may
             ' already be finalized and must not be touched.
-            If (disposing AndAlso (Me._pendingState IsNot Nothing)) Then
+            If (disposing AndAlso (Me.components IsNot Nothing)) Then
                 ' The field is typed Object, so this call binds at run time; whatever is stored
                 ' there must expose a Dispose method or the call throws.
-                Me._pendingState.Dispose()
+                Me.components.Dispose()
             End If
 
         Finally
@@ -38,7 +38,7 @@ Partial Friend Class ProductForm
     End Sub
 
     'Windows 窗体设计器所需的
-    Private _pendingState As Object
+    Private components As Object
 
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents MyTextBox6 As HintTextBoxControls.HintTextBox
@@ -71,21 +71,21 @@ Partial Friend Class ProductForm
     Dim _dbConnection As Object = New AppSettings.SettingsStore(q.df.LoadMode.Cached)
 
     ''' <summary>
-    ''' With no initializer, this and _pageSize start at 0.
+    ''' With no initializer, this and _rowHeight start at 0.
     ''' </summary>
-    Dim _pageIndex As Integer
-    Dim _pageSize As Integer
+    Dim _headerHeight As Integer
+    Dim _rowHeight As Integer
 
-    Dim _commandParameters As Object = ""
-    Dim _currentPage As Integer = 0
-    Dim _loadState As Integer = 1
-    Dim _retryCount As Integer = 0
-    Dim _batchSize As Integer = 1000
+    Dim _filterText As Object = ""
+    Dim _recordCount As Integer = 0
+    Dim _currentPage As Integer = 1
+    Dim _pageCount As Integer = 0
+    Dim _pageSize As Integer = 1000
     Dim _offset As Long = 0
     Dim _currentRecord As Object = New App.Session.SessionInfo()
     Dim _attemptCount As Long = 0
 
-    Dim _isBusy As Boolean = False
+    Dim _recordFound As Boolean = False
 
     Dim _fromDate As Object = New System.Windows.Forms.DateTimePicker()
     Dim _tempDatePicker As Object = New System.Windows.Forms.DateTimePicker()

@@ -4,11 +4,11 @@ Partial Class MainForm
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me._disposableResource = New System.ComponentModel.Container()
+        Me.components = New System.ComponentModel.Container()
         Me._worker = New System.ComponentModel.BackgroundWorker()
-        Me._hintTips = New System.Windows.Forms.ToolTip(Me._disposableResource)
-        Me._refreshTimer = New System.Windows.Forms.Timer(Me._disposableResource)
-        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me._disposableResource)
+        Me._hintTips = New System.Windows.Forms.ToolTip(Me.components)
+        Me._refreshTimer = New System.Windows.Forms.Timer(Me.components)
+        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.打开商品网址ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.添加收藏ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MyPanel1 = New bp.PanelControl()

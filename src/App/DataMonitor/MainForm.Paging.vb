@@ -7,7 +7,7 @@ Namespace App.DataMonitor
 
         Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
             ' Clears the page's opened flag on the shell form so it can tell this screen has closed.
-            CType(ReadOwnerForm(ReadSharedInstance()), x.AppShell).DataMonitorViewOpened = False
+            CType(ReadOwnerForm(ReadMyForms()), x.AppShell).DataMonitorViewOpened = False
         End Sub
 
         Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
@@ -15,12 +15,12 @@ Namespace App.DataMonitor
             ' This must run before any load, because RefreshData and the background fetch read
             ' _dbConnection.
             ApplyPanelItem(_dbConnection, Maintenance.SetupHelpers.SessionCache)
-            InvokeInitializeFormState(Me)
-            ' Stores the header height and row height as they are before InvokeRefreshFormState
+            InvokeConfigureGridHeaders(Me)
+            ' Stores the header height and row height as they are before InvokeFitLastRow
             ' runs.
-            _pageIndex = ReadColumnHeadersHeight(ReadGrid(Me))
-            _pageIndex2 = ReadRowHeight(ReadRowTemplate(ReadGrid(Me)))
-            InvokeRefreshFormState(Me)
+            _headerHeight = ReadColumnHeadersHeight(ReadGrid(Me))
+            _rowHeight = ReadRowHeight(ReadRowTemplate(ReadGrid(Me)))
+            InvokeFitLastRow(Me)
             ' The picker value is formatted and parsed back, so both pickers start from the same
             ' date. Only the text appended to it differs.
             startDate = CDate(Format(ReadPickerValue(ReadDateTimePicker1(Me)), CStr(LoadString(20684))))
@@ -68,19 +68,19 @@ Namespace App.DataMonitor
             Next
         End Sub
 
-        Private Sub ValidatePageBounds(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.SelectionChanged
+        Private Sub HandleSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.SelectionChanged
             Try
                 ' With nothing selected, reading selected row 0 throws, and the empty Catch
                 ' ignores it.
-                Dim bAllSelect As Boolean = ReadBandIndex(ReadSelectedRowAt(ReadSelectedRows(ReadGrid(Me)), 0)) = ReadRowCount(ReadRows(ReadGrid(Me))) - 1
-                If bAllSelect Then
+                Dim isLastRow As Boolean = ReadBandIndex(ReadSelectedRowAt(ReadSelectedRows(ReadGrid(Me)), 0)) = ReadRowCount(ReadRows(ReadGrid(Me))) - 1
+                If isLastRow Then
                     ClearGridSelection(ReadGrid(Me))
                 End If
             Catch ex As Exception
             End Try
         End Sub
 
-        Private Sub UpdateRowValues()
+        Private Sub FitLastRow()
             Dim rowHeight, headerHeight, lastIndex As Integer
             headerHeight = ReadColumnHeadersHeight(ReadGrid(Me))
             rowHeight = ReadRowHeight(ReadRowTemplate(ReadGrid(Me)))
@@ -121,16 +121,16 @@ Namespace App.DataMonitor
             SetGridDataSource(ReadGrid(Me), table)
         End Sub
 
-        Private Sub ShowStatusMessage(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
-            InvokeApplyFilterText(Me, LoadString(20902))
+        Private Sub HandlePreviousPageClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+            InvokeRefreshData(Me, LoadString(20902))
         End Sub
 
         Public Sub RefreshData(ByVal action As String)
-            Dim pageCount, itemIndex As Integer
+            Dim pageCount, recordCount As Integer
             Dim dt As DataTable
             Dim page, pageSize As Integer
             Dim command As String
-            If Not InvokeIsFilterValid(Me) Then
+            If Not HasHandle(Me) Then
                 Return
             End If
             ' Stops when the panel is already ready. Loading continues only if ReadPanelActive
@@ -144,7 +144,7 @@ Namespace App.DataMonitor
             If ReadPanelReady(_dbConnection) Then
                 Try
                     _elapsedTicks = 0
-                    itemIndex = 0
+                    recordCount = 0
                     page = 1
                     pageCount = 0
                     ' Any action that matches no branch below loads page 1.
@@ -163,7 +163,7 @@ Namespace App.DataMonitor
                     ElseIf command = CStr(LoadString(20932)) Then
                         page = CInt(ReadTextBoxText(ReadPageTextBox(Me)))
                     End If
-                    dt = DataAccess.DatabaseHelper.FetchPagedTable(page, pageSize, pageCount, itemIndex, _filterText, CType(ReadPanelKey(_dbConnection), MySqlConnection))
+                    dt = DataAccess.DatabaseHelper.FetchPagedTable(page, pageSize, pageCount, recordCount, _filterText, CType(ReadPanelKey(_dbConnection), MySqlConnection))
                     ' No rows or one page disables all three buttons. The first page disables
                     ' Previous, and the last page disables Next.
                     If ReadDataRowCount(ReadTableRows(dt)) = 0 OrElse pageCount = 1 Then
@@ -198,19 +198,19 @@ Namespace App.DataMonitor
             End If
         End Sub
 
-        Private Sub ShowConnectionWarning(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
-            InvokeApplyFilterText(Me, LoadString(20910))
+        Private Sub HandleNextPageClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
+            InvokeRefreshData(Me, LoadString(20910))
         End Sub
 
-        Private Sub ShowCompletionNotice(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
-            InvokeApplyFilterText(Me, LoadString(20932))
+        Private Sub HandleGoToPageClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
+            InvokeRefreshData(Me, LoadString(20932))
         End Sub
 
-        Private Sub BuildFilterFromSelection(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CrystalButton1.MouseClick
-            Dim rtitle As MessageDialogs.MessageDialog
+        Private Sub HandleQueryClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CrystalButton1.MouseClick
+            Dim dialog As MessageDialogs.MessageDialog
             Dim startDate As DateTime
             Dim bFlag As Boolean
-            bFlag = Not InvokeIsFilterValid(Me)
+            bFlag = Not HasHandle(Me)
             If bFlag Then
                 Return
             End If
@@ -223,21 +223,21 @@ Namespace App.DataMonitor
             ' end is exactly start + 10 days, it is accepted.
             bFlag = startDate.AddDays(10) < ReadPickerValue(ReadDateTimePicker2(Me)) Or ReadPickerValue(ReadDateTimePicker1(Me)) > ReadPickerValue(ReadDateTimePicker2(Me))
             If bFlag Then
-                rtitle = New MessageDialogs.MessageDialog(CStr(LoadString(20950)), CStr(LoadString(3438)))
-                ShowFormDialog(rtitle)
+                dialog = New MessageDialogs.MessageDialog(CStr(LoadString(20950)), CStr(LoadString(3438)))
+                ShowFormDialog(dialog)
                 Return
             End If
             _filterText = ""
             _elapsedTicks = 0
             _filterText = CStr(LoadString(22854)) & CStr(Format(ReadPickerValue(ReadDateTimePicker1(Me)), CStr(LoadString(12484)))) & CStr(LoadString(12730)) & CStr(Format(ReadPickerValue(ReadDateTimePicker2(Me)), CStr(LoadString(12484)))) & CStr(LoadString(21028))
-            SetWorkerReportsProgress(ReadDesignerData(Me), True)
-            SetWorkerSupportsCancellation(ReadDesignerData(Me), True)
+            SetWorkerReportsProgress(ReadWorker(Me), True)
+            SetWorkerSupportsCancellation(ReadWorker(Me), True)
             ' A click while the worker is busy only updates the filter text. The current run keeps
             ' going.
-            bFlag = Not ReadWorkerIsBusy(ReadDesignerData(Me))
+            bFlag = Not ReadWorkerIsBusy(ReadWorker(Me))
             If bFlag Then
                 SetIndicatorVisible(ReadBusyIndicator(Me), True)
-                StartWorker(ReadDesignerData(Me))
+                StartWorker(ReadWorker(Me))
             End If
         End Sub
 
@@ -254,13 +254,13 @@ Namespace App.DataMonitor
             If Not bFlag Then
                 Return
             End If
-            _itemIndex = 0
+            _recordCount = 0
             _currentPage = 1
-            _fetchedCount = 0
-            _intervalMs = ToIntValue(1000)
+            _pageCount = 0
+            _pageSize = ToIntValue(1000)
             ' The query runs on the worker thread. Only the binding goes through InvokeOnControl,
             ' which puts the grid change on the UI thread.
-            InvokeOnControl(Me, New EventHandler(AddressOf BindDataSource), New Object() {DataAccess.DatabaseHelper.FetchPagedTable(_currentPage, _intervalMs, _fetchedCount, _itemIndex, _filterText, CType(ReadPanelKey(_dbConnection), MySqlConnection)), EventArgs.Empty})
+            InvokeOnControl(Me, New EventHandler(AddressOf BindDataSource), New Object() {DataAccess.DatabaseHelper.FetchPagedTable(_currentPage, _pageSize, _pageCount, _recordCount, _filterText, CType(ReadPanelKey(_dbConnection), MySqlConnection)), EventArgs.Empty})
         End Sub
 
         ''' <summary>
@@ -270,9 +270,9 @@ Namespace App.DataMonitor
         Private Sub HandleWorkCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles _worker.RunWorkerCompleted
             Try
                 SetTextBoxText(ReadPageTextBox(Me), _currentPage.ToString())
-                SetLabelText(ReadPageCountLabel(Me), _fetchedCount.ToString())
+                SetLabelText(ReadPageCountLabel(Me), _pageCount.ToString())
                 ' Same button rules as RefreshData, judged by the grid's row count.
-                If ReadRowCount(ReadRows(ReadGrid(Me))) = 0 OrElse _fetchedCount = 1 Then
+                If ReadRowCount(ReadRows(ReadGrid(Me))) = 0 OrElse _pageCount = 1 Then
                     SetButtonEnabled(ReadPreviousButton(Me), False)
                     SetButtonEnabled(ReadGoButton(Me), False)
                     SetButtonEnabled(ReadNextButton(Me), False)
@@ -280,7 +280,7 @@ Namespace App.DataMonitor
                     SetButtonEnabled(ReadPreviousButton(Me), False)
                     SetButtonEnabled(ReadGoButton(Me), True)
                     SetButtonEnabled(ReadNextButton(Me), True)
-                ElseIf _currentPage = _fetchedCount Then
+                ElseIf _currentPage = _pageCount Then
                     SetButtonEnabled(ReadPreviousButton(Me), True)
                     SetButtonEnabled(ReadGoButton(Me), True)
                     SetButtonEnabled(ReadNextButton(Me), False)
@@ -291,7 +291,7 @@ Namespace App.DataMonitor
                 End If
             Catch ex As Exception
             End Try
-            InvokeRefreshFormState(Me)
+            InvokeFitLastRow(Me)
             SetIndicatorVisible(ReadBusyIndicator(Me), False)
             ReadPanelLocked(_dbConnection)
         End Sub
@@ -300,7 +300,7 @@ Namespace App.DataMonitor
             Return ResourceTable.ResourceStrings.jsj(e)
         End Function
 
-        Friend Shared Function ReadSharedInstance() As Object
+        Friend Shared Function ReadMyForms() As Object
             Return My.Forms
         End Function
 
@@ -328,19 +328,19 @@ Namespace App.DataMonitor
             Return DirectCast(e, AppSettings.SettingsStore).GetStoreValue()
         End Function
 
-        Friend Shared Function InvokeIsFilterValid(e As Object) As Boolean
+        Friend Shared Function HasHandle(e As Object) As Boolean
             Return DirectCast(e, Form).IsHandleCreated
         End Function
 
-        Friend Shared Sub InvokeInitializeFormState(e As Object)
+        Friend Shared Sub InvokeConfigureGridHeaders(e As Object)
             DirectCast(e, MainForm).ConfigureGridHeaders()
         End Sub
 
-        Friend Shared Sub InvokeRefreshFormState(e As Object)
-            DirectCast(e, MainForm).UpdateRowValues()
+        Friend Shared Sub InvokeFitLastRow(e As Object)
+            DirectCast(e, MainForm).FitLastRow()
         End Sub
 
-        Friend Shared Sub InvokeApplyFilterText(e As Object, o As Object)
+        Friend Shared Sub InvokeRefreshData(e As Object, o As Object)
             DirectCast(e, MainForm).RefreshData(CStr(o))
         End Sub
 
@@ -392,7 +392,7 @@ Namespace App.DataMonitor
             Return DirectCast(e, MainForm).MyProgress1
         End Function
 
-        Friend Shared Function ReadDesignerData(e As Object) As Object
+        Friend Shared Function ReadWorker(e As Object) As Object
             Return DirectCast(e, MainForm)._worker
         End Function
 

@@ -6,16 +6,16 @@ Namespace App.DataMonitor
 Partial Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Dim _disposableResource As Object
+    Dim components As Object
     ''' <summary>
     ''' Field initializers run before the constructor body, so this store exists before
     ''' InitializeComponent creates the controls.
     ''' </summary>
     Dim _dbConnection As Object = New AppSettings.SettingsStore(CType(2, q.df.LoadMode))
-    Dim _pageIndex As Integer
-    Dim _pageIndex2 As Integer
+    Dim _headerHeight As Integer
+    Dim _rowHeight As Integer
     Dim _filterText As Object = ""
-    Dim _itemIndex As Integer = 0, _currentPage As Integer = 1, _fetchedCount As Integer = 0, _intervalMs As Integer = 1000, _elapsedTicks As Long = 0L
+    Dim _recordCount As Integer = 0, _currentPage As Integer = 1, _pageCount As Integer = 0, _pageSize As Integer = 1000, _elapsedTicks As Long = 0L
     Dim _isLoaded As Boolean = True
 
     Public Sub New()
@@ -25,10 +25,10 @@ Partial Class MainForm
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
             ' Managed resources are released only on an explicit dispose, not during finalization.
-            If disposing AndAlso _disposableResource IsNot Nothing Then
+            If disposing AndAlso components IsNot Nothing Then
                 ' The field is typed Object, so this Dispose call is resolved at run time, which
                 ' needs Option Strict Off.
-                _disposableResource.Dispose()
+                components.Dispose()
             End If
         Finally
             ' Runs in Finally so the form and its components are still released even if the

@@ -7,16 +7,16 @@ Partial Class MainForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me._disposableHandle = New System.ComponentModel.Container()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.Timer1 = New System.Windows.Forms.Timer(Me._disposableHandle)
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
-        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me._disposableHandle)
-        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me._disposableHandle)
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.OpenProductUrlMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AddFavoriteMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Splitter1 = New System.Windows.Forms.Splitter()
@@ -279,13 +279,13 @@ Partial Class MainForm
         '
         Me.PngButton1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.PngButton1.BackColor = System.Drawing.Color.White
-        Me.PngButton1.BackgroundImage = GetProductService()
-        Me.PngButton1.PressedImage = GetProductService()
+        Me.PngButton1.BackgroundImage = GetButtonImage()
+        Me.PngButton1.PressedImage = GetButtonImage()
         Me.PngButton1.Caption = ""
-        Me.PngButton1.HoverImage = GetProductService()
+        Me.PngButton1.HoverImage = GetButtonImage()
         Me.PngButton1.Opacity = 255
         Me.PngButton1.TintColor = System.Drawing.Color.White
-        Me.PngButton1.NormalImage = GetProductService()
+        Me.PngButton1.NormalImage = GetButtonImage()
         Me.PngButton1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.PngButton1.Location = New System.Drawing.Point(949, 13)
         Me.PngButton1.Name = ResolveProductItem(4086)

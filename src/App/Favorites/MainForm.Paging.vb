@@ -9,17 +9,17 @@ Namespace App.Favorites
 
         Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
             ' Clears the page's opened flag on the startup form when this window closes.
-            CType(GetStartupForm(GetConfigValue()), Global.x.AppShell).FavoritesViewOpened = False
+            CType(GetStartupForm(GetMyForms()), Global.x.AppShell).FavoritesViewOpened = False
         End Sub
 
         Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
             Dim today As DateTime
             ApplyEntry(_connection, SetupHelpers.SessionCache)
-            InvokeFormStep(Me)
+            InvokeSetupColumns(Me)
             ' The header and template row heights are stored at load time.
-            _retryCount = GetColumnHeaderHeight(GetDataGridView1(Me))
-            _columnCount = GetRowHeight(GetRowTemplate(GetDataGridView1(Me)))
-            RunFormRefresh(Me)
+            _headerHeight = GetColumnHeaderHeight(GetDataGridView1(Me))
+            _rowHeight = GetRowHeight(GetRowTemplate(GetDataGridView1(Me)))
+            InvokeFitLastRow(Me)
             today = ParseDate(FormatText(GetPickerDate(GetDateTimePicker1(Me)), ResolveProductItem(20684)))
             SetPickerDate(GetDateTimePicker1(Me), ParseDate(JoinText(FormatDate(today), ResolveProductItem(20708))))
             SetPickerDate(GetDateTimePicker2(Me), ParseDate(JoinText(FormatDate(today), ResolveProductItem(20730))))
@@ -62,7 +62,7 @@ Namespace App.Favorites
             Next
         End Sub
 
-        Private Sub ValidateRows(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.SelectionChanged
+        Private Sub HandleSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.SelectionChanged
             Try
                 ' A selection on the last row is cleared, so that row cannot stay selected; any
                 ' exception here is swallowed.
@@ -77,7 +77,7 @@ Namespace App.Favorites
         ''' The last row fills the space left under the other rows and is kept read-only; the row
         ''' before it is reset to normal height and made editable again.
         ''' </summary>
-        Private Sub ApplyCellValues()
+        Private Sub FitLastRow()
             Dim rowHeight As Integer
             Dim headerHeight As Integer
             Dim lastIndex As Integer
@@ -113,13 +113,13 @@ Namespace App.Favorites
         ''' Has the EventHandler shape so it can be marshalled through an EventHandler delegate; the
         ''' table arrives in the sender slot.
         ''' </summary>
-        Private Sub HandleDataSourceChanged(ByVal table As System.Data.DataTable, ByVal e As System.EventArgs)
+        Private Sub BindDataSource(ByVal table As System.Data.DataTable, ByVal e As System.EventArgs)
             ClearGridColumns(GetGridColumns(GetDataGridView1(Me)))
             SetGridDataSource(GetDataGridView1(Me), table)
         End Sub
 
-        Private Sub HandleReload(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
-            ApplyFilterText(Me, ResolveProductItem(20902))
+        Private Sub HandlePreviousPageClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+            InvokeExecuteQuery(Me, ResolveProductItem(20902))
         End Sub
 
         ''' <summary>
@@ -133,7 +133,7 @@ Namespace App.Favorites
             Dim pageIndex As Integer
             Dim pageSize As Integer
 
-            If Not CheckFormState(Me) Then Return
+            If Not HasHandle(Me) Then Return
             If CheckEntryValid(_connection) Then Return
             If Not CheckEntryValid(_connection) Then
                 CheckEntryReady(_connection)
@@ -193,19 +193,19 @@ Namespace App.Favorites
             End If
         End Sub
 
-        Private Sub HandleSecondAction(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
-            ApplyFilterText(Me, ResolveProductItem(20910))
+        Private Sub HandleNextPageClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
+            InvokeExecuteQuery(Me, ResolveProductItem(20910))
         End Sub
 
-        Private Sub HandleThirdAction(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
-            ApplyFilterText(Me, ResolveProductItem(20932))
+        Private Sub HandleGoToPageClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
+            InvokeExecuteQuery(Me, ResolveProductItem(20932))
         End Sub
 
-        Private Sub HandleMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CrystalButton1.MouseUp
+        Private Sub HandleQueryMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CrystalButton1.MouseUp
             Dim dialog As MessageDialog
             Dim startDate As DateTime
 
-            If Not CheckFormState(Me) Then Return
+            If Not HasHandle(Me) Then Return
             If CheckEntryValid(_connection) Then Return
             startDate = GetPickerDate(GetDateTimePicker1(Me))
             ' Accepts an end date from the start date up to ten days after it; an end 11 days
@@ -220,13 +220,13 @@ Namespace App.Favorites
             ' Both dates use the same format string when joined into the query text the worker
             ' reads.
             _queryText = JoinTextArray(New String() {CStr(ResolveProductItem(20982)), CStr(FormatText(GetPickerDate(GetDateTimePicker1(Me)), ResolveProductItem(12484))), CStr(ResolveProductItem(12730)), CStr(FormatText(GetPickerDate(GetDateTimePicker2(Me)), ResolveProductItem(12484))), CStr(ResolveProductItem(21028))})
-            SetWorkerReportsProgress(InvokeFormHelper(Me), True)
-            SetWorkerSupportsCancel(InvokeFormHelper(Me), True)
+            SetWorkerReportsProgress(GetBackgroundWorker1(Me), True)
+            SetWorkerSupportsCancel(GetBackgroundWorker1(Me), True)
             ' A click while a load is running starts nothing new; the progress control is shown
             ' just before the worker starts.
-            If Not GetWorkerIsBusy(InvokeFormHelper(Me)) Then
+            If Not GetWorkerIsBusy(GetBackgroundWorker1(Me)) Then
                 SetControlVisible(GetMyProgress1(Me), True)
-                StartWorker(InvokeFormHelper(Me))
+                StartWorker(GetBackgroundWorker1(Me))
             End If
         End Sub
 
@@ -239,12 +239,12 @@ Namespace App.Favorites
                 CheckEntryReady(_connection)
             End If
             If CheckEntryValid(_connection) Then
-                _refreshPhase = 0
+                _recordCount = 0
                 ' Every new range loads from page 1 in batches of 1000 rows.
-                _loadState = 1
-                _pendingCount = 0
-                _batchSize = ConvertToInt(1000)
-                InvokeOnControl(Me, New EventHandler(AddressOf HandleDataSourceChanged), New Object() {DatabaseHelper.FetchPagedTable(_loadState, _batchSize, _pendingCount, _refreshPhase, _queryText, CType(GetEntryValue(_connection), MySqlConnection)), EventArgs.Empty})
+                _currentPage = 1
+                _pageCount = 0
+                _pageSize = ConvertToInt(1000)
+                InvokeOnControl(Me, New EventHandler(AddressOf BindDataSource), New Object() {DatabaseHelper.FetchPagedTable(_currentPage, _pageSize, _pageCount, _recordCount, _queryText, CType(GetEntryValue(_connection), MySqlConnection)), EventArgs.Empty})
             End If
         End Sub
 
@@ -254,18 +254,18 @@ Namespace App.Favorites
         ''' </summary>
         Private Sub HandleWorkCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
             Try
-                SetTextBoxText(GetTextBox1(Me), _loadState.ToString())
-                SetLabelText(GetLabel9(Me), _pendingCount.ToString())
+                SetTextBoxText(GetTextBox1(Me), _currentPage.ToString())
+                SetLabelText(GetLabel9(Me), _pageCount.ToString())
                 ' Same button rules as ExecuteQuery, judged by the grid's row count.
-                If GetGridRowCount(GetGridRows(GetDataGridView1(Me))) = 0 OrElse _pendingCount = 1 Then
+                If GetGridRowCount(GetGridRows(GetDataGridView1(Me))) = 0 OrElse _pageCount = 1 Then
                     SetControlEnabled(GetButton1(Me), False)
                     SetControlEnabled(GetButton2(Me), False)
                     SetControlEnabled(GetButton3(Me), False)
-                ElseIf _loadState = 1 Then
+                ElseIf _currentPage = 1 Then
                     SetControlEnabled(GetButton1(Me), False)
                     SetControlEnabled(GetButton2(Me), True)
                     SetControlEnabled(GetButton3(Me), True)
-                ElseIf _loadState = _pendingCount Then
+                ElseIf _currentPage = _pageCount Then
                     SetControlEnabled(GetButton1(Me), True)
                     SetControlEnabled(GetButton2(Me), True)
                     SetControlEnabled(GetButton3(Me), False)
@@ -276,7 +276,7 @@ Namespace App.Favorites
                 End If
             Catch ex As Exception
             End Try
-            RunFormRefresh(Me)
+            InvokeFitLastRow(Me)
             SetControlVisible(GetMyProgress1(Me), False)
             CheckEntryLoaded(_connection)
         End Sub
@@ -288,11 +288,11 @@ Namespace App.Favorites
         ''' <summary>
         ''' The button's art is missing here: the image manager gives its blank placeholder.
         ''' </summary>
-        Friend Shared Function GetProductService() As Image
+        Friend Shared Function GetButtonImage() As Image
             Return DirectCast(Global.Resources.ImageResources.ResourceManager.GetObject("", Nothing), Image)
         End Function
 
-        Friend Shared Function GetConfigValue() As Object
+        Friend Shared Function GetMyForms() As Object
             Return My.Forms
         End Function
 
@@ -320,23 +320,23 @@ Namespace App.Favorites
             Return DirectCast(e, AppSettings.SettingsStore).GetStoreValue()
         End Function
 
-        Friend Shared Function CheckFormState(e As Object) As Boolean
+        Friend Shared Function HasHandle(e As Object) As Boolean
             Return DirectCast(e, Form).IsHandleCreated
         End Function
 
-        Friend Shared Sub InvokeFormStep(e As Object)
+        Friend Shared Sub InvokeSetupColumns(e As Object)
             DirectCast(e, MainForm).SetupColumns()
         End Sub
 
-        Friend Shared Sub RunFormRefresh(e As Object)
-            DirectCast(e, MainForm).ApplyCellValues()
+        Friend Shared Sub InvokeFitLastRow(e As Object)
+            DirectCast(e, MainForm).FitLastRow()
         End Sub
 
-        Friend Shared Sub ApplyFilterText(e As Object, o As Object)
+        Friend Shared Sub InvokeExecuteQuery(e As Object, o As Object)
             DirectCast(e, MainForm).ExecuteQuery(CStr(o))
         End Sub
 
-        Friend Shared Function InvokeFormHelper(e As Object) As Object
+        Friend Shared Function GetBackgroundWorker1(e As Object) As Object
             Return DirectCast(e, MainForm).BackgroundWorker1
         End Function
 

@@ -3,7 +3,7 @@ Namespace App.Favorites
     Partial Friend Class MainForm
         Inherits System.Windows.Forms.Form
 
-        Private _disposableHandle As Object
+        Private components As Object
         Friend WithEvents Timer1 As System.Windows.Forms.Timer
         Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
         Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
@@ -32,13 +32,13 @@ Namespace App.Favorites
         Friend WithEvents AddFavoriteMenuItem As System.Windows.Forms.ToolStripMenuItem
 
         Private _connection As Object = New AppSettings.SettingsStore(q.df.LoadMode.Database)
-        Private _retryCount As Integer
-        Private _columnCount As Integer
+        Private _headerHeight As Integer
+        Private _rowHeight As Integer
         Private _queryText As Object = ""
-        Private _refreshPhase As Integer = 0
-        Private _loadState As Integer = 1
-        Private _pendingCount As Integer = 0
-        Private _batchSize As Integer = 1000
+        Private _recordCount As Integer = 0
+        Private _currentPage As Integer = 1
+        Private _pageCount As Integer = 0
+        Private _pageSize As Integer = 1000
         Private _lastRefreshTicks As Long = 0
         Private _isInitialized As Boolean = True
 
@@ -56,15 +56,15 @@ Namespace App.Favorites
         <System.Diagnostics.DebuggerNonUserCode()> _
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
             Try
-                ' Only on explicit disposal, not from the finalizer, and only when a handle was
+                ' Only on explicit disposal, not from the finalizer, and only when the container was
                 ' set.
-                If disposing AndAlso _disposableHandle IsNot Nothing Then
-                    ' The handle is typed Object, so this call is late-bound and resolved at run
+                If disposing AndAlso components IsNot Nothing Then
+                    ' The container is typed Object, so this call is late-bound and resolved at run
                     ' time; an object with no Dispose member raises a MissingMemberException here.
-                    _disposableHandle.Dispose()
+                    components.Dispose()
                 End If
             Finally
-                ' Runs in Finally so the form's own resources are still released when the handle's
+                ' Runs in Finally so the form's own resources are still released when the container's
                 ' Dispose throws; the exception then propagates to the caller.
                 MyBase.Dispose(disposing)
             End Try

@@ -118,7 +118,7 @@ Namespace DataEntry
 
         ''' <summary>
         ''' The method returns early if IsReadyToSave is already true. Otherwise it calls
-        ''' IsSelectionValid and continues only if IsReadyToSave is true afterwards.
+        ''' OpenStore and continues only if IsReadyToSave is true afterwards.
         ''' </summary>
         Public Sub LoadRecords(e As String)
 
@@ -137,7 +137,7 @@ Namespace DataEntry
             End If
 
             If Not IsReadyToSave(_connection) Then
-                IsSelectionValid(_connection)
+                OpenStore(_connection)
             End If
 
             If IsReadyToSave(_connection) Then
@@ -198,7 +198,7 @@ Namespace DataEntry
                 End Try
 
                 Try
-                    HasPendingChanges(_connection)
+                    CloseStore(_connection)
                 Catch ex As Exception
 
                 End Try
@@ -230,7 +230,7 @@ Namespace DataEntry
         ''' </summary>
         Private Sub OnLoadWorkerDoWork(e As Object, o As System.ComponentModel.DoWorkEventArgs) Handles LoadWorker.DoWork
             If Not IsReadyToSave(_connection) Then
-                IsSelectionValid(_connection)
+                OpenStore(_connection)
             End If
             If IsReadyToSave(_connection) Then
                 _recordCount = 0
@@ -271,7 +271,7 @@ Namespace DataEntry
             Catch ex As Exception
             End Try
             SetControlVisible(GetLoadProgress(Me), False)
-            HasPendingChanges(_connection)
+            CloseStore(_connection)
         End Sub
 
     End Class

@@ -77,11 +77,11 @@ Namespace DataEntry
         End Sub
 
         Private Sub OnSyncWorkerDoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles SyncWorker.DoWork
-            ' When the first check fails, IsSelectionValid is called once and the check is
+            ' When the first check fails, OpenStore is called once and the check is
             ' repeated. If it still fails, the worker ends quietly and nothing is written.
             Dim ready As Boolean = Not IsReadyToSave(_dbConnection)
             If ready Then
-                IsSelectionValid(_dbConnection)
+                OpenStore(_dbConnection)
             End If
             ready = IsReadyToSave(_dbConnection)
             If Not ready Then
@@ -109,9 +109,9 @@ Namespace DataEntry
         End Sub
 
         Private Sub OnSyncWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles SyncWorker.RunWorkerCompleted
-            ' Exceptions from HasPendingChanges are swallowed, so completion never raises.
+            ' Exceptions from CloseStore are swallowed, so completion never raises.
             Try
-                HasPendingChanges(_dbConnection)
+                CloseStore(_dbConnection)
             Catch ex As Exception
             End Try
         End Sub
@@ -305,7 +305,7 @@ Namespace DataEntry
         Private Sub OnRefreshWorkerDoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles RefreshWorker.DoWork
             Dim ready As Boolean = Not IsReadyToSave(_dbConnection)
             If ready Then
-                IsSelectionValid(_dbConnection)
+                OpenStore(_dbConnection)
             End If
             ready = IsReadyToSave(_dbConnection)
             If Not ready Then
@@ -334,11 +334,11 @@ Namespace DataEntry
             Return DirectCast(e, AppSettings.SettingsStore).IsOpen()
         End Function
 
-        Friend Shared Sub IsSelectionValid(e As Object)
+        Friend Shared Sub OpenStore(e As Object)
             DirectCast(e, AppSettings.SettingsStore).Open()
         End Sub
 
-        Friend Shared Sub HasPendingChanges(e As Object)
+        Friend Shared Sub CloseStore(e As Object)
             DirectCast(e, AppSettings.SettingsStore).Close()
         End Sub
 

@@ -133,13 +133,13 @@ Namespace App.DataMonitor
             If Not HasHandle(Me) Then
                 Return
             End If
-            ' Stops when the panel is already ready. Loading continues only if ReadPanelActive
+            ' Stops when the panel is already ready. Loading continues only if OpenStore
             ' makes it ready.
             If ReadPanelReady(_dbConnection) Then
                 Return
             End If
             If Not ReadPanelReady(_dbConnection) Then
-                ReadPanelActive(_dbConnection)
+                OpenStore(_dbConnection)
             End If
             If ReadPanelReady(_dbConnection) Then
                 Try
@@ -192,7 +192,7 @@ Namespace App.DataMonitor
                 End Try
                 Try
                     ' This has its own Try, so it runs even when the load above failed.
-                    ReadPanelLocked(_dbConnection)
+                    CloseStore(_dbConnection)
                 Catch ex As Exception
                 End Try
             End If
@@ -248,7 +248,7 @@ Namespace App.DataMonitor
             Dim bFlag As Boolean
             bFlag = Not ReadPanelReady(_dbConnection)
             If bFlag Then
-                ReadPanelActive(_dbConnection)
+                OpenStore(_dbConnection)
             End If
             bFlag = ReadPanelReady(_dbConnection)
             If Not bFlag Then
@@ -293,7 +293,7 @@ Namespace App.DataMonitor
             End Try
             InvokeFitLastRow(Me)
             SetIndicatorVisible(ReadBusyIndicator(Me), False)
-            ReadPanelLocked(_dbConnection)
+            CloseStore(_dbConnection)
         End Sub
 
         Friend Shared Function LoadString(e As Integer) As Object
@@ -316,11 +316,11 @@ Namespace App.DataMonitor
             Return DirectCast(e, AppSettings.SettingsStore).IsOpen()
         End Function
 
-        Friend Shared Sub ReadPanelActive(e As Object)
+        Friend Shared Sub OpenStore(e As Object)
             DirectCast(e, AppSettings.SettingsStore).Open()
         End Sub
 
-        Friend Shared Sub ReadPanelLocked(e As Object)
+        Friend Shared Sub CloseStore(e As Object)
             DirectCast(e, AppSettings.SettingsStore).Close()
         End Sub
 

@@ -136,7 +136,7 @@ Namespace App.Favorites
             If Not HasHandle(Me) Then Return
             If CheckEntryValid(_connection) Then Return
             If Not CheckEntryValid(_connection) Then
-                CheckEntryReady(_connection)
+                OpenStore(_connection)
             End If
             If CheckEntryValid(_connection) Then
                 Try
@@ -187,7 +187,7 @@ Namespace App.Favorites
                 End Try
                 ' Kept in its own Try so it still runs when the fetch above fails.
                 Try
-                    CheckEntryLoaded(_connection)
+                    CloseStore(_connection)
                 Catch ex As Exception
                 End Try
             End If
@@ -236,7 +236,7 @@ Namespace App.Favorites
         ''' </summary>
         Private Sub HandleBackgroundWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
             If Not CheckEntryValid(_connection) Then
-                CheckEntryReady(_connection)
+                OpenStore(_connection)
             End If
             If CheckEntryValid(_connection) Then
                 _recordCount = 0
@@ -278,7 +278,7 @@ Namespace App.Favorites
             End Try
             InvokeFitLastRow(Me)
             SetControlVisible(GetMyProgress1(Me), False)
-            CheckEntryLoaded(_connection)
+            CloseStore(_connection)
         End Sub
 
         Friend Shared Function ResolveProductItem(e As Integer) As Object
@@ -308,11 +308,11 @@ Namespace App.Favorites
             Return DirectCast(e, AppSettings.SettingsStore).IsOpen()
         End Function
 
-        Friend Shared Sub CheckEntryReady(e As Object)
+        Friend Shared Sub OpenStore(e As Object)
             DirectCast(e, AppSettings.SettingsStore).Open()
         End Sub
 
-        Friend Shared Sub CheckEntryLoaded(e As Object)
+        Friend Shared Sub CloseStore(e As Object)
             DirectCast(e, AppSettings.SettingsStore).Close()
         End Sub
 

@@ -66,36 +66,36 @@ Namespace DataEntry
         ''' </summary>
         Private Sub FitLastRow()
 
-            Dim pagenum As Int32
-            Dim pagejustnum As Int32
-            Dim pagethissum As Int32
+            Dim rowHeight As Int32
+            Dim headerHeight As Int32
+            Dim lastIndex As Int32
 
-            pagejustnum = GetColumnHeaderHeight(GetProductGrid(Me))
-            pagenum = GetRowHeight(GetGridRowTemplate(GetProductGrid(Me)))
+            headerHeight = GetColumnHeaderHeight(GetProductGrid(Me))
+            rowHeight = GetRowHeight(GetGridRowTemplate(GetProductGrid(Me)))
 
             LateCallMember(LateGetMember(GetGridDataSource(GetProductGrid(Me)), Nothing, GetResourceString(20890), New Object() {}, Nothing, Nothing, Nothing), Nothing, GetResourceString(8810), New Object() {Nothing, ""}, Nothing, Nothing, Nothing, True)
 
-            pagethissum = GetGridRowCount(GetProductGrid(Me)) - 1
+            lastIndex = GetGridRowCount(GetProductGrid(Me)) - 1
 
             Try
 
-                If pagethissum = 0 Then
+                If lastIndex = 0 Then
                     ' For example, a control height of 400, a header of 30 and a row height of 22
                     ' with 5 rows give 400 - 30 - 4*22 = 282.
-                    SetGridRowHeight(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum), GetControlHeight(GetProductGrid(Me)) - pagejustnum - (GetGridRowCount(GetProductGrid(Me)) - 1) * pagenum)
-                    SetRowReadOnly(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum), True)
+                    SetGridRowHeight(GetRowAt(GetGridRows(GetProductGrid(Me)), lastIndex), GetControlHeight(GetProductGrid(Me)) - headerHeight - (GetGridRowCount(GetProductGrid(Me)) - 1) * rowHeight)
+                    SetRowReadOnly(GetRowAt(GetGridRows(GetProductGrid(Me)), lastIndex), True)
                 Else
-                    SetRowReadOnly(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum - 1), False)
-                    SetGridRowHeight(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum - 1), pagenum)
+                    SetRowReadOnly(GetRowAt(GetGridRows(GetProductGrid(Me)), lastIndex - 1), False)
+                    SetGridRowHeight(GetRowAt(GetGridRows(GetProductGrid(Me)), lastIndex - 1), rowHeight)
 
                     ' When the rows already overflow the control, the filler row is cut to 10 so
                     ' no negative height is set.
-                    If pagejustnum + (GetGridRowCount(GetProductGrid(Me)) - 1) * pagenum > GetControlHeight(GetProductGrid(Me)) Then
-                        SetGridRowHeight(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum), 10)
-                        SetRowReadOnly(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum), True)
+                    If headerHeight + (GetGridRowCount(GetProductGrid(Me)) - 1) * rowHeight > GetControlHeight(GetProductGrid(Me)) Then
+                        SetGridRowHeight(GetRowAt(GetGridRows(GetProductGrid(Me)), lastIndex), 10)
+                        SetRowReadOnly(GetRowAt(GetGridRows(GetProductGrid(Me)), lastIndex), True)
                     Else
-                        SetGridRowHeight(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum), GetControlHeight(GetProductGrid(Me)) - pagejustnum - (GetGridRowCount(GetProductGrid(Me)) - 1) * pagenum)
-                        SetRowReadOnly(GetRowAt(GetGridRows(GetProductGrid(Me)), pagethissum), True)
+                        SetGridRowHeight(GetRowAt(GetGridRows(GetProductGrid(Me)), lastIndex), GetControlHeight(GetProductGrid(Me)) - headerHeight - (GetGridRowCount(GetProductGrid(Me)) - 1) * rowHeight)
+                        SetRowReadOnly(GetRowAt(GetGridRows(GetProductGrid(Me)), lastIndex), True)
                     End If
                 End If
 

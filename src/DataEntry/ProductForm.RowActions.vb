@@ -326,7 +326,7 @@ Namespace DataEntry
             Return ResourceTable.ResourceStrings.jsj(e)
         End Function
 
-        Friend Shared Sub ApplyRecord(e As Object, o As Object)
+        Friend Shared Sub ConfigureStore(e As Object, o As Object)
             DirectCast(e, AppSettings.SettingsStore).Configure(CStr(o))
         End Sub
 

@@ -14,7 +14,7 @@ Namespace App.DataMonitor
             Dim startDate As DateTime
             ' This must run before any load, because RefreshData and the background fetch read
             ' _dbConnection.
-            ApplyPanelItem(_dbConnection, Maintenance.SetupHelpers.SessionCache)
+            ConfigureStore(_dbConnection, Maintenance.SetupHelpers.SessionCache)
             InvokeConfigureGridHeaders(Me)
             ' Stores the header height and row height as they are before InvokeFitLastRow
             ' runs.
@@ -163,7 +163,7 @@ Namespace App.DataMonitor
                     ElseIf command = CStr(LoadString(20932)) Then
                         page = CInt(ReadTextBoxText(ReadPageTextBox(Me)))
                     End If
-                    dt = DataAccess.DatabaseHelper.FetchPagedTable(page, pageSize, pageCount, recordCount, _filterText, CType(ReadPanelKey(_dbConnection), MySqlConnection))
+                    dt = DataAccess.DatabaseHelper.FetchPagedTable(page, pageSize, pageCount, recordCount, _filterText, CType(GetStoreValue(_dbConnection), MySqlConnection))
                     ' No rows or one page disables all three buttons. The first page disables
                     ' Previous, and the last page disables Next.
                     If ReadDataRowCount(ReadTableRows(dt)) = 0 OrElse pageCount = 1 Then
@@ -260,7 +260,7 @@ Namespace App.DataMonitor
             _pageSize = ToIntValue(1000)
             ' The query runs on the worker thread. Only the binding goes through InvokeOnControl,
             ' which puts the grid change on the UI thread.
-            InvokeOnControl(Me, New EventHandler(AddressOf BindDataSource), New Object() {DataAccess.DatabaseHelper.FetchPagedTable(_currentPage, _pageSize, _pageCount, _recordCount, _filterText, CType(ReadPanelKey(_dbConnection), MySqlConnection)), EventArgs.Empty})
+            InvokeOnControl(Me, New EventHandler(AddressOf BindDataSource), New Object() {DataAccess.DatabaseHelper.FetchPagedTable(_currentPage, _pageSize, _pageCount, _recordCount, _filterText, CType(GetStoreValue(_dbConnection), MySqlConnection)), EventArgs.Empty})
         End Sub
 
         ''' <summary>
@@ -308,7 +308,7 @@ Namespace App.DataMonitor
             Return DirectCast(e, My.MyProject.MyForms).AppShell
         End Function
 
-        Friend Shared Sub ApplyPanelItem(e As Object, o As Object)
+        Friend Shared Sub ConfigureStore(e As Object, o As Object)
             DirectCast(e, AppSettings.SettingsStore).Configure(CStr(o))
         End Sub
 
@@ -324,7 +324,7 @@ Namespace App.DataMonitor
             DirectCast(e, AppSettings.SettingsStore).Close()
         End Sub
 
-        Friend Shared Function ReadPanelKey(e As Object) As Object
+        Friend Shared Function GetStoreValue(e As Object) As Object
             Return DirectCast(e, AppSettings.SettingsStore).GetStoreValue()
         End Function
 

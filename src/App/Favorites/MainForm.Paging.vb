@@ -14,7 +14,7 @@ Namespace App.Favorites
 
         Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
             Dim today As DateTime
-            ApplyEntry(_connection, SetupHelpers.SessionCache)
+            ConfigureStore(_connection, SetupHelpers.SessionCache)
             InvokeSetupColumns(Me)
             ' The header and template row heights are stored at load time.
             _headerHeight = GetColumnHeaderHeight(GetDataGridView1(Me))
@@ -157,7 +157,7 @@ Namespace App.Favorites
                     End Select
                     ' totalPages and totalRows are passed in at 0 and read back after this call to
                     ' set the buttons and the page label.
-                    table = DatabaseHelper.FetchPagedTable(pageIndex, pageSize, totalPages, totalRows, _queryText, CType(GetEntryValue(_connection), MySqlConnection))
+                    table = DatabaseHelper.FetchPagedTable(pageIndex, pageSize, totalPages, totalRows, _queryText, CType(GetStoreValue(_connection), MySqlConnection))
                     ' No rows or a single page disables all three paging buttons.
                     If GetTableRowCount(GetTableRows(table)) = 0 OrElse totalPages = 1 Then
                         SetControlEnabled(GetButton1(Me), False)
@@ -244,7 +244,7 @@ Namespace App.Favorites
                 _currentPage = 1
                 _pageCount = 0
                 _pageSize = ConvertToInt(1000)
-                InvokeOnControl(Me, New EventHandler(AddressOf BindDataSource), New Object() {DatabaseHelper.FetchPagedTable(_currentPage, _pageSize, _pageCount, _recordCount, _queryText, CType(GetEntryValue(_connection), MySqlConnection)), EventArgs.Empty})
+                InvokeOnControl(Me, New EventHandler(AddressOf BindDataSource), New Object() {DatabaseHelper.FetchPagedTable(_currentPage, _pageSize, _pageCount, _recordCount, _queryText, CType(GetStoreValue(_connection), MySqlConnection)), EventArgs.Empty})
             End If
         End Sub
 
@@ -300,7 +300,7 @@ Namespace App.Favorites
             Return DirectCast(e, My.MyProject.MyForms).AppShell
         End Function
 
-        Friend Shared Sub ApplyEntry(e As Object, o As Object)
+        Friend Shared Sub ConfigureStore(e As Object, o As Object)
             DirectCast(e, AppSettings.SettingsStore).Configure(CStr(o))
         End Sub
 
@@ -316,7 +316,7 @@ Namespace App.Favorites
             DirectCast(e, AppSettings.SettingsStore).Close()
         End Sub
 
-        Friend Shared Function GetEntryValue(e As Object) As Object
+        Friend Shared Function GetStoreValue(e As Object) As Object
             Return DirectCast(e, AppSettings.SettingsStore).GetStoreValue()
         End Function
 

@@ -25,7 +25,7 @@ Partial Class ConfirmForm
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.PngButton1 = New DraggableImage.DraggableImageControl()
-        Me.MyPanel1 = New bp.PanelControl()
+        Me.MyPanel1 = New PanelControls.PanelControl()
         Me.Button2 = New Buttons.CrystalButton()
         Me.Button1 = New Buttons.CrystalButton()
         Me.Panel1.SuspendLayout()
@@ -152,7 +152,7 @@ Partial Class ConfirmForm
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents PngButton1 As DraggableImage.DraggableImageControl
-    Friend WithEvents MyPanel1 As bp.PanelControl
+    Friend WithEvents MyPanel1 As PanelControls.PanelControl
     Friend WithEvents Button1 As Buttons.CrystalButton
     Friend WithEvents Button2 As Buttons.CrystalButton
 End Class

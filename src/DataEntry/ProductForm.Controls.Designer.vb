@@ -2,7 +2,7 @@ Namespace DataEntry
 Partial Class ProductForm
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents LoadProgress As bq.ProgressControl
+    Friend WithEvents LoadProgress As ProgressControls.ProgressControl
     Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
     Friend WithEvents ProductGrid As System.Windows.Forms.DataGridView
     Friend WithEvents ProductContextMenu As System.Windows.Forms.ContextMenuStrip
@@ -17,12 +17,12 @@ Partial Class ProductForm
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents LoadWorker As System.ComponentModel.BackgroundWorker
-    Friend WithEvents FilterPanel As bp.PanelControl
+    Friend WithEvents FilterPanel As PanelControls.PanelControl
     Friend WithEvents DetailsSplitter As System.Windows.Forms.Splitter
-    Friend WithEvents SearchPanel As bp.PanelControl
+    Friend WithEvents SearchPanel As PanelControls.PanelControl
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents ListSplitter As System.Windows.Forms.Splitter
-    Friend WithEvents MyPanel1 As bp.PanelControl
+    Friend WithEvents MyPanel1 As PanelControls.PanelControl
     Friend WithEvents OpenProductUrlMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AddFavoriteMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ShareProductMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -31,7 +31,7 @@ Partial Class MessageDialog
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.PngButton1 = New Global.DraggableImage.DraggableImageControl()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
-        Me.MyPanel1 = New Global.bp.PanelControl()
+        Me.MyPanel1 = New Global.PanelControls.PanelControl()
         Me.Button1 = New Global.Buttons.CrystalButton()
         Me.Panel1.SuspendLayout()
         Me.MyPanel1.SuspendLayout()
@@ -145,7 +145,7 @@ Partial Class MessageDialog
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents PngButton1 As Global.DraggableImage.DraggableImageControl
-    Friend WithEvents MyPanel1 As Global.bp.PanelControl
+    Friend WithEvents MyPanel1 As Global.PanelControls.PanelControl
     Friend WithEvents Button1 As Global.Buttons.CrystalButton
 End Class
 End Namespace

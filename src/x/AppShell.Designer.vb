@@ -32,15 +32,15 @@ Namespace x
             Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
             Me.简体中文ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
             Me.英文ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-            Me.MyPanel2 = New bp.PanelControl()
+            Me.MyPanel2 = New PanelControls.PanelControl()
             Me.TabControl1 = New MdiTabControl.TabControl()
-            Me.MyPanel1 = New bp.PanelControl()
-            Me.MyPanel3 = New bp.PanelControl()
-            Me.MyPanel5 = New bp.PanelControl()
+            Me.MyPanel1 = New PanelControls.PanelControl()
+            Me.MyPanel3 = New PanelControls.PanelControl()
+            Me.MyPanel5 = New PanelControls.PanelControl()
             Me.PngButtonLable7 = New App.Widgets.ImageCard()
             Me.PngButtonLable8 = New App.Widgets.ImageCard()
             Me.PngButtonLable9 = New App.Widgets.ImageCard()
-            Me.MyPanel4 = New bp.PanelControl()
+            Me.MyPanel4 = New PanelControls.PanelControl()
             Me.PngButtonLable2 = New App.Widgets.ImageCard()
             Me.PngButtonLable1 = New App.Widgets.ImageCard()
             Me.PngButtonLable3 = New App.Widgets.ImageCard()
@@ -383,8 +383,8 @@ Namespace x
             Me.ResumeLayout(False)
 
         End Sub
-        Friend WithEvents MyPanel1 As bp.PanelControl
-        Friend WithEvents MyPanel2 As bp.PanelControl
+        Friend WithEvents MyPanel1 As PanelControls.PanelControl
+        Friend WithEvents MyPanel2 As PanelControls.PanelControl
         Friend WithEvents TabControl1 As MdiTabControl.TabControl
         Friend WithEvents PngButtonLable3 As App.Widgets.ImageCard
         Friend WithEvents PngButtonLable2 As App.Widgets.ImageCard
@@ -403,9 +403,9 @@ Namespace x
         Friend WithEvents PngButton3 As DraggableImage.DraggableImageControl
         Friend WithEvents PngButton2 As DraggableImage.DraggableImageControl
         Friend WithEvents Label1 As System.Windows.Forms.Label
-        Friend WithEvents MyPanel3 As bp.PanelControl
-        Friend WithEvents MyPanel5 As bp.PanelControl
-        Friend WithEvents MyPanel4 As bp.PanelControl
+        Friend WithEvents MyPanel3 As PanelControls.PanelControl
+        Friend WithEvents MyPanel5 As PanelControls.PanelControl
+        Friend WithEvents MyPanel4 As PanelControls.PanelControl
 
     End Class
 End Namespace

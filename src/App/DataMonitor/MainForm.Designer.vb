@@ -11,7 +11,7 @@ Partial Class MainForm
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.打开商品网址ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.添加收藏ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.MyPanel1 = New bp.PanelControl()
+        Me.MyPanel1 = New PanelControls.PanelControl()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -20,11 +20,11 @@ Partial Class MainForm
         Me.MyTextBox1 = New HintTextBoxControls.HintTextBox()
         Me.PngButton1 = New DraggableImage.DraggableImageControl()
         Me.Splitter1 = New System.Windows.Forms.Splitter()
-        Me.MyPanel3 = New bp.PanelControl()
-        Me.MyProgress1 = New bq.ProgressControl()
+        Me.MyPanel3 = New PanelControls.PanelControl()
+        Me.MyProgress1 = New ProgressControls.ProgressControl()
         Me.DataGridView1 = New System.Windows.Forms.DataGridView()
         Me.Splitter2 = New System.Windows.Forms.Splitter()
-        Me.MyPanel2 = New bp.PanelControl()
+        Me.MyPanel2 = New PanelControls.PanelControl()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.Label8 = New System.Windows.Forms.Label()
@@ -136,11 +136,11 @@ Partial Class MainForm
 
     Friend WithEvents _worker As System.ComponentModel.BackgroundWorker
 
-    Friend WithEvents MyProgress1 As bq.ProgressControl
+    Friend WithEvents MyProgress1 As ProgressControls.ProgressControl
 
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
 
-    Friend WithEvents MyPanel3 As bp.PanelControl
+    Friend WithEvents MyPanel3 As PanelControls.PanelControl
 
     Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
 
@@ -150,7 +150,7 @@ Partial Class MainForm
 
     Friend WithEvents Label9 As System.Windows.Forms.Label
 
-    Friend WithEvents MyPanel2 As bp.PanelControl
+    Friend WithEvents MyPanel2 As PanelControls.PanelControl
 
     Friend WithEvents Label8 As System.Windows.Forms.Label
 
@@ -176,7 +176,7 @@ Partial Class MainForm
 
     Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
 
-    Friend WithEvents MyPanel1 As bp.PanelControl
+    Friend WithEvents MyPanel1 As PanelControls.PanelControl
 
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
 

@@ -8,7 +8,7 @@ Namespace App.Favorites
         Friend WithEvents BackgroundWorker1 As System.ComponentModel.BackgroundWorker
         Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
         Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
-        Friend WithEvents MyPanel1 As bp.PanelControl
+        Friend WithEvents MyPanel1 As PanelControls.PanelControl
         Friend WithEvents PngButton1 As DraggableImage.DraggableImageControl
         Friend WithEvents MyTextBox1 As HintTextBoxControls.HintTextBox
         Friend WithEvents CrystalButton1 As Buttons.CrystalButton
@@ -17,7 +17,7 @@ Namespace App.Favorites
         Friend WithEvents DateTimePicker1 As System.Windows.Forms.DateTimePicker
         Friend WithEvents Label1 As System.Windows.Forms.Label
         Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
-        Friend WithEvents MyPanel2 As bp.PanelControl
+        Friend WithEvents MyPanel2 As PanelControls.PanelControl
         Friend WithEvents Label9 As System.Windows.Forms.Label
         Friend WithEvents Label8 As System.Windows.Forms.Label
         Friend WithEvents Button3 As System.Windows.Forms.Button
@@ -25,8 +25,8 @@ Namespace App.Favorites
         Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
         Friend WithEvents Button1 As System.Windows.Forms.Button
         Friend WithEvents Splitter2 As System.Windows.Forms.Splitter
-        Friend WithEvents MyPanel3 As bp.PanelControl
-        Friend WithEvents MyProgress1 As bq.ProgressControl
+        Friend WithEvents MyPanel3 As PanelControls.PanelControl
+        Friend WithEvents MyProgress1 As ProgressControls.ProgressControl
         Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
         Friend WithEvents OpenProductUrlMenuItem As System.Windows.Forms.ToolStripMenuItem
         Friend WithEvents AddFavoriteMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -30,11 +30,11 @@ Partial Friend Class MainForm
     ''' A WithEvents field attaches its Handles-clause handlers only when it is assigned, and
     ''' detaches them when it is reassigned or set to Nothing.
     ''' </summary>
-    Friend WithEvents _leftPanel As bp.PanelControl
+    Friend WithEvents _leftPanel As PanelControls.PanelControl
     Friend WithEvents _leftSplitter As System.Windows.Forms.Splitter
-    Friend WithEvents _middlePanel As bp.PanelControl
+    Friend WithEvents _middlePanel As PanelControls.PanelControl
     Friend WithEvents _rightSplitter As System.Windows.Forms.Splitter
-    Friend WithEvents _rightPanel As bp.PanelControl
+    Friend WithEvents _rightPanel As PanelControls.PanelControl
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents _endDateLabel As System.Windows.Forms.Label
     Friend WithEvents DateTimePicker2 As System.Windows.Forms.DateTimePicker
@@ -45,7 +45,7 @@ Partial Friend Class MainForm
     Friend WithEvents MyTextBox1 As HintTextBoxControls.HintTextBox
     Friend WithEvents PngButton1 As DraggableImage.DraggableImageControl
     Friend WithEvents _toolTip As System.Windows.Forms.ToolTip
-    Friend WithEvents MyProgress1 As bq.ProgressControl
+    Friend WithEvents MyProgress1 As ProgressControls.ProgressControl
     Friend WithEvents _detailLabel As System.Windows.Forms.Label
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents Button3 As System.Windows.Forms.Button

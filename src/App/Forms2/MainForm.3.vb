@@ -218,7 +218,7 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Sub SetProgressBar(e As Object, o As Object)
-        DirectCast(e, MainForm).MyProgress1 = DirectCast(o, bq.ProgressControl)
+        DirectCast(e, MainForm).MyProgress1 = DirectCast(o, ProgressControls.ProgressControl)
     End Sub
 
     Friend Shared Sub SetDataGridView(e As Object, o As Object)
@@ -226,7 +226,7 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Sub SetPanel3(e As Object, o As Object)
-        DirectCast(e, MainForm).Panel3 = DirectCast(o, bp.PanelControl)
+        DirectCast(e, MainForm).Panel3 = DirectCast(o, PanelControls.PanelControl)
     End Sub
 
     Friend Shared Sub SetSplitter2(e As Object, o As Object)
@@ -246,7 +246,7 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Sub SetPanel2(e As Object, o As Object)
-        DirectCast(e, MainForm).Panel2 = DirectCast(o, bp.PanelControl)
+        DirectCast(e, MainForm).Panel2 = DirectCast(o, PanelControls.PanelControl)
     End Sub
 
     Friend Shared Sub SetLabel8(e As Object, o As Object)
@@ -302,7 +302,7 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Sub SetPanel1(e As Object, o As Object)
-        DirectCast(e, MainForm).Panel1 = DirectCast(o, bp.PanelControl)
+        DirectCast(e, MainForm).Panel1 = DirectCast(o, PanelControls.PanelControl)
     End Sub
 
     Friend Shared Function GetContextMenuStrip(e As Object) As Object
@@ -398,15 +398,15 @@ Partial Class MainForm
     End Sub
 
     Friend Shared Sub SetProgressValue(e As Object, o As Long)
-        DirectCast(e, bq.ProgressControl).SetValue(o)
+        DirectCast(e, ProgressControls.ProgressControl).SetValue(o)
     End Sub
 
     Friend Shared Sub SetProgressTitle(e As Object, o As Object)
-        DirectCast(e, bq.ProgressControl).SetTitle(CStr(o))
+        DirectCast(e, ProgressControls.ProgressControl).SetTitle(CStr(o))
     End Sub
 
     Friend Shared Sub SetProgressMessage(e As Object, o As Object)
-        DirectCast(e, bq.ProgressControl).SetMessage(CStr(o))
+        DirectCast(e, ProgressControls.ProgressControl).SetMessage(CStr(o))
     End Sub
 
     Friend Shared Sub SetTabIndex(e As Object, o As Integer)

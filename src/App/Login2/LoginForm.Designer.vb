@@ -19,7 +19,7 @@ Namespace App.Login2
         <System.Diagnostics.DebuggerStepThrough()> _
         Private Sub InitializeComponent()
 
-            Me.MyPanel1 = New bp.PanelControl()
+            Me.MyPanel1 = New PanelControls.PanelControl()
             Me.Label1 = New System.Windows.Forms.Label()
             Me.Label2 = New System.Windows.Forms.Label()
             Me.MyTextBox1 = New HintTextBoxControls.HintTextBox()
@@ -114,7 +114,7 @@ Namespace App.Login2
             Me.PerformLayout()
 
         End Sub
-        Friend WithEvents MyPanel1 As bp.PanelControl
+        Friend WithEvents MyPanel1 As PanelControls.PanelControl
         Friend WithEvents Label1 As System.Windows.Forms.Label
         Friend WithEvents Label2 As System.Windows.Forms.Label
         Friend WithEvents MyTextBox1 As HintTextBoxControls.HintTextBox

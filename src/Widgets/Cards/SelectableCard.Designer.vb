@@ -19,9 +19,9 @@ Partial Class SelectableCard
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents Panel1 As bp.PanelControl
+    Friend WithEvents Panel1 As PanelControls.PanelControl
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Panel2 As bp.PanelControl
+    Friend WithEvents Panel2 As PanelControls.PanelControl
 
     '注意: 以下过程是 Windows 窗体设计器所必需的
     '可以使用 Windows 窗体设计器修改它。  
@@ -29,9 +29,9 @@ Partial Class SelectableCard
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
-        Me.Panel1 = New bp.PanelControl()
+        Me.Panel1 = New PanelControls.PanelControl()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.Panel2 = New bp.PanelControl()
+        Me.Panel2 = New PanelControls.PanelControl()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.Panel1.SuspendLayout()
         Me.SuspendLayout()

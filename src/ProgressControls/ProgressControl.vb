@@ -1,4 +1,4 @@
-Namespace bq
+Namespace ProgressControls
     ''' <summary>
     ''' The loading box that a page shows while its worker runs: a title, a message and a value
     ''' drawn over the box's background image.

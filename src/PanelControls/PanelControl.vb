@@ -1,4 +1,4 @@
-Namespace bp
+Namespace PanelControls
     ''' <summary>The program's panel: a Panel that the designers lay out and dock.</summary>
     Friend Class PanelControl
         Inherits System.Windows.Forms.Panel

@@ -63,18 +63,18 @@ Friend Class RichTextToolbar
    ''' SetTargetEditor. Either case ends in the empty Catch with no change.
    ''' </summary>
    Public Sub ToggleBold()
-      Dim lba As Font
+      Dim newFont As Font
       Try
          Dim Lrich As Font = CType(_RichTextBox.SelectionFont, Font)
          Dim l加粗 As Boolean = Lrich.Bold
          If l加粗 = True Then
             ' Subtraction clears the bit only because Bold is known to be set here. For example,
             ' Bold+Italic is 3, and 3 - 1 = 2, which is Italic.
-            lba = New Font(Lrich, Lrich.Style - FontStyle.Bold)
+            newFont = New Font(Lrich, Lrich.Style - FontStyle.Bold)
          Else
-            lba = New Font(Lrich, Lrich.Style Or FontStyle.Bold)
+            newFont = New Font(Lrich, Lrich.Style Or FontStyle.Bold)
          End If
-         _RichTextBox.SelectionFont = lba
+         _RichTextBox.SelectionFont = newFont
          _RichTextBox.Focus()
       Catch ex As Exception
       End Try
@@ -86,16 +86,16 @@ Friend Class RichTextToolbar
    End Sub
 
    Public Sub ToggleItalic()
-      Dim lba As Font
+      Dim newFont As Font
       Try
          Dim Lrich As Font = CType(_RichTextBox.SelectionFont, Font)
          Dim l倾斜 As Boolean = Lrich.Italic
          If l倾斜 = True Then
-            lba = New Font(Lrich, Lrich.Style - FontStyle.Italic)
+            newFont = New Font(Lrich, Lrich.Style - FontStyle.Italic)
          Else
-            lba = New Font(Lrich, Lrich.Style Or FontStyle.Italic)
+            newFont = New Font(Lrich, Lrich.Style Or FontStyle.Italic)
          End If
-         _RichTextBox.SelectionFont = lba
+         _RichTextBox.SelectionFont = newFont
          _RichTextBox.Focus()
       Catch ex As Exception
       End Try
@@ -107,16 +107,16 @@ Friend Class RichTextToolbar
    End Sub
 
    Public Sub ToggleUnderline()
-      Dim lba As Font
+      Dim newFont As Font
       Try
          Dim Lrich As Font = CType(_RichTextBox.SelectionFont, Font)
          Dim l下划线 As Boolean = Lrich.Underline
          If l下划线 = True Then
-            lba = New Font(Lrich, Lrich.Style - FontStyle.Underline)
+            newFont = New Font(Lrich, Lrich.Style - FontStyle.Underline)
          Else
-            lba = New Font(Lrich, Lrich.Style Or FontStyle.Underline)
+            newFont = New Font(Lrich, Lrich.Style Or FontStyle.Underline)
          End If
-         _RichTextBox.SelectionFont = lba
+         _RichTextBox.SelectionFont = newFont
          _RichTextBox.Focus()
       Catch ex As Exception
       End Try

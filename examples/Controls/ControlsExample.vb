@@ -17,7 +17,7 @@ Module ControlsExample
 
         Dim label As New Global.Widgets.Drag.DragResizeLabel With {.Location = New Point(230, 10), .Text = "Drag me"}
 
-        Dim card As New Global.Widgets.Cards.SelectableCard With {.Location = New Point(10, 50), .BannerImage = Swatch(Color.SteelBlue, 165, 45), .HoverImage = Swatch(Color.LightSkyBlue, 165, 45), .OverlayImage = Swatch(Color.Navy, 165, 45), .SecondaryImage = Swatch(Color.SeaGreen, 165, 45), .PanelImage = Swatch(Color.Gold), .TitleText = "Selectable card"}
+        Dim card As New Global.Widgets.Cards.SelectableCard With {.Location = New Point(10, 50), .NormalImage = Swatch(Color.SteelBlue, 165, 45), .HoverImage = Swatch(Color.LightSkyBlue, 165, 45), .PressedImage = Swatch(Color.Navy, 165, 45), .SelectedImage = Swatch(Color.SeaGreen, 165, 45), .PanelImage = Swatch(Color.Gold), .TitleText = "Selectable card"}
         AddHandler card.Activated, Sub(s, e) card.IsSelected = Not card.IsSelected
 
         Dim tile As New Global.ImageTiles.ImageTile With {.Location = New Point(230, 50), .Size = New Size(80, 120), .NormalImage = Swatch(Color.DimGray), .LeaveImage = Swatch(Color.Gray), .PressedImage = Swatch(Color.Black), .EnterImage = Swatch(Color.Orange), .PanelNormalImage = Swatch(Color.Yellow), .PanelPressedImage = Swatch(Color.Red), .Caption = "Tile", .LabelHeight = 20}

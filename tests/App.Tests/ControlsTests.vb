@@ -190,7 +190,7 @@ Public Class ControlsTests
     <Fact>
     Public Sub SelectableCardShowsTheSelectedImageAndIsActivatedFromItsParts()
         Dim normal As Image = Swatch(Color.Blue), selected As Image = Swatch(Color.Green)
-        Dim card As New Widgets.Cards.SelectableCard With {.BannerImage = normal, .SecondaryImage = selected}
+        Dim card As New Widgets.Cards.SelectableCard With {.NormalImage = normal, .SelectedImage = selected}
         Dim activated As New List(Of Object)
         AddHandler card.Activated, Sub(s, e) activated.Add(s)
         Using f As Form = Host(card)

@@ -55,7 +55,7 @@ Partial Class SelectableCard : Inherits System.Windows.Forms.UserControl
     ''' <summary>
     ''' 获取或设置未选中时的背景图
     ''' </summary>
-    Public Property BannerImage() As Image
+    Public Property NormalImage() As Image
         Get
             Return btnBgMouseLeave
         End Get
@@ -84,7 +84,7 @@ Partial Class SelectableCard : Inherits System.Windows.Forms.UserControl
     ''' <summary>
     ''' 获取或设置选中时的背景图
     ''' </summary>
-    Public Property SecondaryImage() As Image
+    Public Property SelectedImage() As Image
         Get
             Return btnBgMouseUp
         End Get
@@ -97,7 +97,7 @@ Partial Class SelectableCard : Inherits System.Windows.Forms.UserControl
     ''' <summary>
     ''' 获取或设置鼠标按下时的背景图
     ''' </summary>
-    Public Property OverlayImage() As Image
+    Public Property PressedImage() As Image
         Get
             Return btnBgMouseDown
         End Get
@@ -139,7 +139,7 @@ Partial Class SelectableCard : Inherits System.Windows.Forms.UserControl
     ''' <summary>
     ''' 获取或设置文本颜色
     ''' </summary>
-    Public Property AccentColor() As Color
+    Public Property TextColor() As Color
         Get
             Return _textColor
         End Get
@@ -170,7 +170,7 @@ Partial Class SelectableCard : Inherits System.Windows.Forms.UserControl
 
 #Region "父窗体Load事件"
 
-    Private Sub FmMain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub SelectableCard_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         ' Background swaps are drawn double-buffered to reduce flicker.
         SetStyle(ControlStyles.AllPaintingInWmPaint, True)
         SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
@@ -187,7 +187,7 @@ Partial Class SelectableCard : Inherits System.Windows.Forms.UserControl
     ''' the label or icon would not change the background.
     ''' </summary>
     Private Sub myButton_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseDown, TableLayoutPanel1.MouseDown, Panel1.MouseDown, Label1.MouseDown, Panel2.MouseDown
-        BackgroundImage = OverlayImage
+        BackgroundImage = PressedImage
         ' Saves the screen point of the card's top-left corner, whichever of its parts got the press
         ' (e is relative to that part).
         btnOffset.X = PointToScreen(Point.Empty).X
@@ -201,7 +201,7 @@ Partial Class SelectableCard : Inherits System.Windows.Forms.UserControl
     Private Sub myButton_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.MouseEnter, TableLayoutPanel1.MouseEnter, Panel1.MouseEnter, Label1.MouseEnter, Panel2.MouseEnter
         ' While selected, the selected image wins over the hover image.
         If _IsOn Then
-            BackgroundImage = SecondaryImage
+            BackgroundImage = SelectedImage
         Else
             BackgroundImage = HoverImage
         End If
@@ -213,9 +213,9 @@ Partial Class SelectableCard : Inherits System.Windows.Forms.UserControl
 
     Private Sub myButton_MouseLeave(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.MouseLeave, TableLayoutPanel1.MouseLeave, Panel1.MouseLeave, Label1.MouseLeave, Panel2.MouseLeave
         If _IsOn Then
-            BackgroundImage = SecondaryImage
+            BackgroundImage = SelectedImage
         Else
-            BackgroundImage = BannerImage
+            BackgroundImage = NormalImage
         End If
     End Sub
 
@@ -228,7 +228,7 @@ Partial Class SelectableCard : Inherits System.Windows.Forms.UserControl
         ' image until MouseLeave.
         If MouseInControl() Then
             If _IsOn Then
-                BackgroundImage = SecondaryImage
+                BackgroundImage = SelectedImage
             Else
                 BackgroundImage = HoverImage
             End If

@@ -20,7 +20,7 @@ Module ControlsExample
         Dim card As New Global.Widgets.Cards.SelectableCard With {.Location = New Point(10, 50), .NormalImage = Swatch(Color.SteelBlue, 165, 45), .HoverImage = Swatch(Color.LightSkyBlue, 165, 45), .PressedImage = Swatch(Color.Navy, 165, 45), .SelectedImage = Swatch(Color.SeaGreen, 165, 45), .PanelImage = Swatch(Color.Gold), .TitleText = "Selectable card"}
         AddHandler card.Activated, Sub(s, e) card.IsSelected = Not card.IsSelected
 
-        Dim tile As New Global.ImageTiles.ImageTile With {.Location = New Point(230, 50), .Size = New Size(80, 120), .NormalImage = Swatch(Color.DimGray), .LeaveImage = Swatch(Color.Gray), .PressedImage = Swatch(Color.Black), .EnterImage = Swatch(Color.Orange), .PanelNormalImage = Swatch(Color.Yellow), .PanelPressedImage = Swatch(Color.Red), .Caption = "Tile", .LabelHeight = 20}
+        Dim tile As New Global.ImageTiles.ImageTile With {.Location = New Point(230, 50), .Size = New Size(80, 120), .NormalImage = Swatch(Color.DimGray), .HoverImage = Swatch(Color.Gray), .PressedImage = Swatch(Color.Black), .PanelNormalImage = Swatch(Color.Orange), .PanelHoverImage = Swatch(Color.Yellow), .PanelPressedImage = Swatch(Color.Red), .Caption = "Tile", .LabelHeight = 20}
         AddHandler tile.Selected, Sub(s, e) form.Text = "Tile selected"
 
         Dim combo As New Global.Forms.Controls.OwnerDrawComboBox With {.Location = New Point(330, 50), .Width = 150}

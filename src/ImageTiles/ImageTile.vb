@@ -3,10 +3,10 @@ Partial Friend Class ImageTile
     Inherits System.Windows.Forms.UserControl
 
     Private normalImg As Image
-    Private leaveImg As Image
+    Private hoverImg As Image
     Private pressedImg As Image
-    Private enterImg As Image
     Private panelNormalImg As Image
+    Private panelHoverImg As Image
     Private panelPressedImg As Image
     Private onText As String = ""
     Private lrcolor As Color = Color.White
@@ -38,12 +38,12 @@ Partial Friend Class ImageTile
         End Set
     End Property
 
-    Public Property LeaveImage() As Image
+    Public Property HoverImage() As Image
         Get
-            Return leaveImg
+            Return hoverImg
         End Get
         Set(ByVal value As Image)
-            leaveImg = value
+            hoverImg = value
             Me.Refresh()
         End Set
     End Property
@@ -58,22 +58,22 @@ Partial Friend Class ImageTile
         End Set
     End Property
 
-    Public Property EnterImage() As Image
-        Get
-            Return enterImg
-        End Get
-        Set(ByVal value As Image)
-            enterImg = value
-            Me.Refresh()
-        End Set
-    End Property
-
     Public Property PanelNormalImage() As Image
         Get
             Return panelNormalImg
         End Get
         Set(ByVal value As Image)
             panelNormalImg = value
+            Me.Refresh()
+        End Set
+    End Property
+
+    Public Property PanelHoverImage() As Image
+        Get
+            Return panelHoverImg
+        End Get
+        Set(ByVal value As Image)
+            panelHoverImg = value
             Me.Refresh()
         End Set
     End Property
@@ -123,12 +123,12 @@ Partial Friend Class ImageTile
     Private moveip As Point
 
     ''' <summary>
-    ''' The resting state pairs NormalImage with EnterImage on the panel, the same pair MouseLeave
+    ''' The resting state pairs NormalImage with PanelNormalImage on the panel, the same pair MouseLeave
     ''' restores.
     ''' </summary>
     Private Sub ImageTile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.BackgroundImage = NormalImage
-        Panel1.BackgroundImage = EnterImage
+        Panel1.BackgroundImage = PanelNormalImage
     End Sub
 
     Private Sub win_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown, Panel1.MouseDown, Label1.MouseDown
@@ -141,20 +141,20 @@ Partial Friend Class ImageTile
     End Sub
 
     Private Sub win_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.MouseEnter, Panel1.MouseEnter, Label1.MouseEnter
-        Me.BackgroundImage = LeaveImage
-        Panel1.BackgroundImage = PanelNormalImage
+        Me.BackgroundImage = HoverImage
+        Panel1.BackgroundImage = PanelHoverImage
     End Sub
 
     Private Sub win_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.MouseLeave, Panel1.MouseLeave, Label1.MouseLeave
         Me.BackgroundImage = NormalImage
-        Panel1.BackgroundImage = EnterImage
+        Panel1.BackgroundImage = PanelNormalImage
     End Sub
 
     Private Sub win_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp, Panel1.MouseUp, Label1.MouseUp
         ' A release outside keeps the pressed images until MouseLeave restores the normal ones.
         If IsCursorInside() Then
-            Me.BackgroundImage = LeaveImage
-            Panel1.BackgroundImage = PanelNormalImage
+            Me.BackgroundImage = HoverImage
+            Panel1.BackgroundImage = PanelHoverImage
         End If
     End Sub
 
@@ -185,7 +185,7 @@ Partial Friend Class ImageTile
     ''' Caption, colour and label height are only applied here, so each setter's Refresh is what
     ''' pushes a new value to Label1.
     ''' </summary>
-    Private Sub win_ForeColorText(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub win_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Label1.Height = onheight
         Label1.ForeColor = lrcolor
         Label1.Text = onText

@@ -212,7 +212,7 @@ Public Class ControlsTests
     <Fact>
     Public Sub ImageTileRaisesSelectedAndSwapsItsImages()
         Dim normal As Image = Swatch(Color.Gray), hover As Image = Swatch(Color.White), pressed As Image = Swatch(Color.Black)
-        Dim tile As New ImageTiles.ImageTile With {.NormalImage = normal, .LeaveImage = hover, .PressedImage = pressed, .Caption = "tile"}
+        Dim tile As New ImageTiles.ImageTile With {.NormalImage = normal, .HoverImage = hover, .PressedImage = pressed, .Caption = "tile"}
         Dim selected As Integer = 0
         AddHandler tile.Selected, Sub(s, e) selected += 1
         Using f As Form = Host(tile)

@@ -10,13 +10,13 @@ Namespace App.Widgets
 #Region "范围内用到的变量"
 
         '自定义属性变量
-        Private mImz, mCTImg, mSelectedImg As Object
+        Private mNormalImg, mHoverImg, mPressedImg As Object
         Private mText As String = ""
-        Private mBackColor As Color = Color.White
+        Private mTextColor As Color = Color.White
 
         '标题透明度和高度
-        Private mLabelFontThickness As Integer = 255
-        Private mLabelFontSize As Integer = 46
+        Private mOpacity As Integer = 255
+        Private mLabelHeight As Integer = 46
 
         Private prePosition As Point
 
@@ -29,10 +29,10 @@ Namespace App.Widgets
 
         Public Property LabelHeight As Integer
             Get
-                Return mLabelFontSize
+                Return mLabelHeight
             End Get
             Set(ByVal value As Integer)
-                mLabelFontSize = value
+                mLabelHeight = value
                 Me.Refresh()
             End Set
         End Property
@@ -43,13 +43,13 @@ Namespace App.Widgets
         ''' </summary>
         Public Property NormalImage As Image
             Get
-                Return mImz
+                Return mNormalImg
             End Get
             Set(ByVal Value As Image)
-                mImz = Value
+                mNormalImg = Value
                 Me.Refresh()
                 ' The normal image is also shown at once, not only after the mouse leaves.
-                Me.BackgroundImage = mImz
+                Me.BackgroundImage = mNormalImg
             End Set
         End Property
 
@@ -58,10 +58,10 @@ Namespace App.Widgets
         ''' </summary>
         Public Property HoverImage As Image
             Get
-                Return mCTImg
+                Return mHoverImg
             End Get
             Set(ByVal Value As Image)
-                mCTImg = Value
+                mHoverImg = Value
                 Me.Refresh()
             End Set
         End Property
@@ -71,10 +71,10 @@ Namespace App.Widgets
         ''' </summary>
         Public Property PressedImage As Image
             Get
-                Return mSelectedImg
+                Return mPressedImg
             End Get
             Set(ByVal Value As Image)
-                mSelectedImg = Value
+                mPressedImg = Value
                 Me.Refresh()
             End Set
         End Property
@@ -95,20 +95,20 @@ Namespace App.Widgets
         ''' </summary>
         Public Property TextColor As Color
             Get
-                Return mBackColor
+                Return mTextColor
             End Get
             Set(ByVal Value As Color)
-                mBackColor = Value
+                mTextColor = Value
                 Me.Refresh()
             End Set
         End Property
 
         Public Property Opacity As Integer
             Get
-                Return mLabelFontThickness
+                Return mOpacity
             End Get
             Set(ByVal Value As Integer)
-                mLabelFontThickness = Value
+                mOpacity = Value
                 Me.Refresh()
             End Set
         End Property
@@ -168,8 +168,8 @@ Namespace App.Widgets
         ''' docked to the bottom, so its height sets the caption strip height.
         ''' </summary>
         Private Sub UserControl_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-            Label1.ForeColor = mBackColor
-            Label1.Height = mLabelFontSize
+            Label1.ForeColor = mTextColor
+            Label1.Height = mLabelHeight
             Label1.Text = mText
         End Sub
 

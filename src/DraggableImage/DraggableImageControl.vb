@@ -32,13 +32,13 @@ Class DraggableImageControl
             Refresh()
         End Set
     End Property
-    Private str As String = ""
+    Private captionText As String = ""
     Public Property Caption() As String
         Get
-            Return str
+            Return captionText
         End Get
         Set(ByVal value As String)
-            str = value
+            captionText = value
             Refresh()
         End Set
     End Property
@@ -52,14 +52,14 @@ Class DraggableImageControl
             Refresh()
         End Set
     End Property
-    Private fsize As Integer = &HFF
+    Private opacityValue As Integer = &HFF
     Public Property Opacity() As Integer
         Get
-            Return fsize
+            Return opacityValue
         End Get
         Set(ByVal value As Integer)
             ' Any integer is stored; no range is enforced.
-            fsize = value
+            opacityValue = value
             Refresh()
         End Set
     End Property
@@ -107,20 +107,20 @@ Class DraggableImageControl
     ''' </summary>
     Private Function IsCursorInside() As Boolean
         Dim c As Point = Cursor.Position
-        Dim Los As Boolean = (c.X - oldLocation.X >= 0) And (c.X - oldLocation.X <= Me.Width)
-        Dim ros As Boolean = (c.Y - oldLocation.Y >= 0) And (c.Y - oldLocation.Y <= Me.Height)
-        Dim isPaint As Boolean = False
-        If Los Then
-            If ros Then
-                isPaint = True
+        Dim insideX As Boolean = (c.X - oldLocation.X >= 0) And (c.X - oldLocation.X <= Me.Width)
+        Dim insideY As Boolean = (c.Y - oldLocation.Y >= 0) And (c.Y - oldLocation.Y <= Me.Height)
+        Dim isInside As Boolean = False
+        If insideX Then
+            If insideY Then
+                isInside = True
             Else
-                isPaint = False
+                isInside = False
             End If
         Else
-            isPaint = False
+            isInside = False
         End If
 
-        Return isPaint
+        Return isInside
     End Function
 
 End Class

@@ -111,8 +111,8 @@ Partial Friend Class HintTextBox
         Me.DeleteMenuItem.Text = "删除"
     End Sub
 
-    Private Sub UpdateCustomMenu(ByVal e As Boolean)
-        If e Then
+    Private Sub UpdateCustomMenu(ByVal enabled As Boolean)
+        If enabled Then
             ' Clearing first keeps repeated enabling from listing the items twice.
             Me.m_customMenu.Items.Clear()
             AddHandler Me.CutMenuItem.Click, AddressOf Me.CutMenuItem_Click

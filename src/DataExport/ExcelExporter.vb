@@ -9,7 +9,7 @@ Friend Class ExcelExporter
     ''' <summary>
     ''' datagridview导出到execl
     ''' </summary>
-    Public Shared Function ExportGrid(ByVal senderObj As Object, Optional ByVal ss As String = "导出数据") As Boolean
+    Public Shared Function ExportGrid(ByVal senderObj As Object, Optional ByVal defaultFileName As String = "导出数据") As Boolean
         Dim openExcel As Boolean
         Dim dt As New DataTable
         Dim saveFileDialog As New SaveFileDialog         '建立SaveFileDialog类的实例，用于存放客户所指定保存文件的磁盘路径
@@ -42,7 +42,7 @@ Friend Class ExcelExporter
             .DefaultExt = GetMessage(3446)      '设置默认扩展名为Excel文件格式
             .Filter = GetMessage(3456)         '设置显示的文件格式
             .Title = GetMessage(3500)
-            .FileName = ss
+            .FileName = defaultFileName
             If .ShowDialog() = DialogResult.OK Then
                 fName = .FileName         '用户所指定保存文件的磁盘路径
             End If

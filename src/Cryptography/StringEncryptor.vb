@@ -51,20 +51,20 @@ Friend Class StringEncryptor
 70:     Return Encoding.Unicode.GetString(ms.ToArray)
     End Function
 
-    Public Function EncryptToHex(ByVal sql As String, ByVal pwd As String) As String
-        Dim member() As Byte
+    Public Function EncryptToHex(ByVal text As String, ByVal pwd As String) As String
+        Dim data() As Byte
         Dim desProvider As DESCryptoServiceProvider
         Dim DecCS As CryptoStream
 
         desProvider = New DESCryptoServiceProvider
-        member = Encoding.Default.GetBytes(sql)
+        data = Encoding.Default.GetBytes(text)
 2800:   desProvider.Key = Encoding.ASCII.GetBytes(Left(FormsAuthentication.HashPasswordForStoringInConfigFile(pwd, CStr(ResourceTable.ResourceStrings.jsj(3624))), 8))
 2850:   desProvider.IV = Encoding.ASCII.GetBytes(Left(FormsAuthentication.HashPasswordForStoringInConfigFile(pwd, CStr(ResourceTable.ResourceStrings.jsj(3624))), 8))
 
 2900:   Dim ms As MemoryStream = New MemoryStream()
 3000:   DecCS = New CryptoStream(ms, desProvider.CreateEncryptor, CryptoStreamMode.Write)
 
-3100:   DecCS.Write(member, 0, member.Length)
+3100:   DecCS.Write(data, 0, data.Length)
 3200:   DecCS.FlushFinalBlock()
 
 3500:   Dim Query As New StringBuilder
@@ -75,7 +75,7 @@ Friend Class StringEncryptor
 3900:   Return Query.ToString()
     End Function
     '解密
-    Public Function DecryptFromHex(ByVal str As String, ByVal m As String) As String
+    Public Function DecryptFromHex(ByVal str As String, ByVal pwd As String) As String
         Dim ms As MemoryStream
         Dim DecCS As CryptoStream
         Dim b() As Byte
@@ -86,8 +86,8 @@ Friend Class StringEncryptor
 50:         x = Convert.ToInt32(str.Substring(y * 2, 2), 16)
 60:         b(y) = x
 90:     Next
-100:    desProvider.Key = Encoding.ASCII.GetBytes(Left(FormsAuthentication.HashPasswordForStoringInConfigFile(m, CStr(ResourceTable.ResourceStrings.jsj(3624))), 8))
-105:    desProvider.IV = Encoding.ASCII.GetBytes(Left(FormsAuthentication.HashPasswordForStoringInConfigFile(m, CStr(ResourceTable.ResourceStrings.jsj(3624))), 8))
+100:    desProvider.Key = Encoding.ASCII.GetBytes(Left(FormsAuthentication.HashPasswordForStoringInConfigFile(pwd, CStr(ResourceTable.ResourceStrings.jsj(3624))), 8))
+105:    desProvider.IV = Encoding.ASCII.GetBytes(Left(FormsAuthentication.HashPasswordForStoringInConfigFile(pwd, CStr(ResourceTable.ResourceStrings.jsj(3624))), 8))
 110:    ms = New MemoryStream
 120:    DecCS = New CryptoStream(ms, desProvider.CreateDecryptor, CryptoStreamMode.Write)
 

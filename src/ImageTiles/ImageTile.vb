@@ -9,7 +9,7 @@ Partial Friend Class ImageTile
     Private panelHoverImg As Image
     Private panelPressedImg As Image
     Private onText As String = ""
-    Private lrcolor As Color = Color.White
+    Private textColorValue As Color = Color.White
     Private alphaValue As Integer = 255
     Private onheight As Integer = 46
 
@@ -100,10 +100,10 @@ Partial Friend Class ImageTile
 
     Public Property TextColor() As Color
         Get
-            Return lrcolor
+            Return textColorValue
         End Get
         Set(ByVal value As Color)
-            lrcolor = value
+            textColorValue = value
             Me.Refresh()
         End Set
     End Property
@@ -120,7 +120,7 @@ Partial Friend Class ImageTile
 
     Friend Event Selected As EventHandler
 
-    Private moveip As Point
+    Private pressOrigin As Point
 
     ''' <summary>
     ''' The resting state pairs NormalImage with PanelNormalImage on the panel, the same pair MouseLeave
@@ -136,8 +136,8 @@ Partial Friend Class ImageTile
         Panel1.BackgroundImage = PanelPressedImage
         ' Stores the screen position of the tile's origin, whichever of its parts got the press (e
         ' is relative to that part).
-        moveip.X = Me.PointToScreen(Point.Empty).X
-        moveip.Y = Me.PointToScreen(Point.Empty).Y
+        pressOrigin.X = Me.PointToScreen(Point.Empty).X
+        pressOrigin.Y = Me.PointToScreen(Point.Empty).Y
     End Sub
 
     Private Sub win_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.MouseEnter, Panel1.MouseEnter, Label1.MouseEnter
@@ -167,8 +167,8 @@ Partial Friend Class ImageTile
 
         ' Both edges count as inside. With the origin at (480, 260) and a width of 56, X from 480
         ' to 536 passes.
-        If ip.X - moveip.X >= 0 And ip.X - moveip.X <= Width Then
-            If ip.Y - moveip.Y >= 0 And ip.Y - moveip.Y <= Height Then
+        If ip.X - pressOrigin.X >= 0 And ip.X - pressOrigin.X <= Width Then
+            If ip.Y - pressOrigin.Y >= 0 And ip.Y - pressOrigin.Y <= Height Then
                 IsCursorInside = True
             Else
                 IsCursorInside = False
@@ -179,7 +179,7 @@ Partial Friend Class ImageTile
         Return IsCursorInside
     End Function
 
-#Region "11"
+#Region "重绘事件"
 
     ''' <summary>
     ''' Caption, colour and label height are only applied here, so each setter's Refresh is what
@@ -187,7 +187,7 @@ Partial Friend Class ImageTile
     ''' </summary>
     Private Sub win_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Label1.Height = onheight
-        Label1.ForeColor = lrcolor
+        Label1.ForeColor = textColorValue
         Label1.Text = onText
     End Sub
 #End Region

@@ -13,7 +13,7 @@ Namespace AppSettings
         Private _settings As String = ""
         Private _connection As Object
 
-        Public Sub New(ByVal mode As q.df.LoadMode)
+        Public Sub New(ByVal mode As Storage.LoadMode)
         End Sub
 
         ''' <summary>Takes new settings; the next use connects with them.</summary>

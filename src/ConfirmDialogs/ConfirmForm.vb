@@ -27,8 +27,8 @@ Friend Class ConfirmForm
     End Sub
     Private Sub Me_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Removes the two registrations made in Me_Load.
-        Maintenance.SetupHelpers.Logger.RemoveCloseCallback(New u.DialogHost.CloseCallback(AddressOf Logger_CloseCallback))
-        Maintenance.SetupHelpers.Logger.RemoveResultCallback(New u.DialogHost.ResultCallback(AddressOf Logger_ResultCallback))
+        Maintenance.SetupHelpers.Logger.RemoveCloseCallback(New Notifications.DialogHost.CloseCallback(AddressOf Logger_CloseCallback))
+        Maintenance.SetupHelpers.Logger.RemoveResultCallback(New Notifications.DialogHost.ResultCallback(AddressOf Logger_ResultCallback))
 
         ' Any close other than OK, including Alt+F4 or the header button, reports No, so callers
         ' only ever see OK or No.
@@ -75,9 +75,9 @@ Friend Class ConfirmForm
     End Sub
 
     Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Maintenance.SetupHelpers.Logger.AddCloseCallback(New u.DialogHost.CloseCallback(AddressOf Logger_CloseCallback))
+        Maintenance.SetupHelpers.Logger.AddCloseCallback(New Notifications.DialogHost.CloseCallback(AddressOf Logger_CloseCallback))
         HandleClose()
-        Maintenance.SetupHelpers.Logger.AddResultCallback(New u.DialogHost.ResultCallback(AddressOf Logger_ResultCallback))
+        Maintenance.SetupHelpers.Logger.AddResultCallback(New Notifications.DialogHost.ResultCallback(AddressOf Logger_ResultCallback))
         HandleResult()
     End Sub
 

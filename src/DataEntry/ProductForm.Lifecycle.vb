@@ -13,7 +13,7 @@ Partial Friend Class ProductForm
 
     Private Sub HandleFormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The shell's ProductViewOpened flag is cleared whenever this form starts closing.
-        Global.x.AppShell.ProductViewOpened = False
+        Global.MainWindow.AppShell.ProductViewOpened = False
     End Sub
 
     Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -67,8 +67,8 @@ Partial Friend Class ProductForm
     Friend WithEvents MyTextBox13 As HintTextBoxControls.HintTextBox
     Friend WithEvents MyTextBox12 As HintTextBoxControls.HintTextBox
 
-    Dim _connection As Object = New AppSettings.SettingsStore(q.df.LoadMode.Cached)
-    Dim _dbConnection As Object = New AppSettings.SettingsStore(q.df.LoadMode.Cached)
+    Dim _connection As Object = New AppSettings.SettingsStore(Storage.LoadMode.Cached)
+    Dim _dbConnection As Object = New AppSettings.SettingsStore(Storage.LoadMode.Cached)
 
     ''' <summary>
     ''' With no initializer, this and _rowHeight start at 0.

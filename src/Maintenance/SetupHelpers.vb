@@ -10,7 +10,7 @@ Namespace Maintenance
         ''' <summary>The settings file (INI) in the start folder.</summary>
         Public Shared InstallPath As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "App.ini")
 
-        Public Shared Logger As New u.DialogHost
+        Public Shared Logger As New Notifications.DialogHost
         Public Shared Notifier As New App.Text.StringTable
 
         ''' <summary>The licence record and the server time. Both refuse until read from the server.</summary>
@@ -20,7 +20,7 @@ Namespace Maintenance
         Private Shared _primary, _secondary As AppSettings.SettingsStore
 
         Private Shared Function Setting(ByVal section As String, ByVal key As String, ByVal defaultValue As String) As String
-            Return f.RecordReader.Read(InstallPath, section, key, defaultValue)
+            Return IniFiles.RecordReader.Read(InstallPath, section, key, defaultValue)
         End Function
 
         ''' <summary>The MySQL connection settings that each page hands its own store.</summary>
@@ -34,7 +34,7 @@ Namespace Maintenance
         Public Shared ReadOnly Property PrimaryWorker As AppSettings.SettingsStore
             Get
                 If _primary Is Nothing Then
-                    _primary = New AppSettings.SettingsStore(q.df.LoadMode.Database)
+                    _primary = New AppSettings.SettingsStore(Storage.LoadMode.Database)
                     _primary.Configure("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Setting("Access", "File", "App.mdb")))
                 End If
                 Return _primary
@@ -45,7 +45,7 @@ Namespace Maintenance
         Public Shared ReadOnly Property SecondaryWorker As AppSettings.SettingsStore
             Get
                 If _secondary Is Nothing Then
-                    _secondary = New AppSettings.SettingsStore(q.df.LoadMode.Database)
+                    _secondary = New AppSettings.SettingsStore(Storage.LoadMode.Database)
                     _secondary.Configure(SessionCache)
                 End If
                 Return _secondary
@@ -72,7 +72,7 @@ Namespace Maintenance
         End Function
 
         Public Shared Sub WriteSecondaryRegistryValue(ByVal value As String)
-            f.RecordReader.Write(InstallPath, "Lock", "Flag", value)
+            IniFiles.RecordReader.Write(InstallPath, "Lock", "Flag", value)
         End Sub
 
         ''' <summary>The stored (encoded) password.</summary>
@@ -81,7 +81,7 @@ Namespace Maintenance
         End Function
 
         Public Shared Sub WriteTertiaryRegistryValue(ByVal value As String)
-            f.RecordReader.Write(InstallPath, "Lock", "Password", value)
+            IniFiles.RecordReader.Write(InstallPath, "Lock", "Password", value)
         End Sub
 
         ''' <summary>Encodes text with the key.</summary>

@@ -13,7 +13,7 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThrough()>
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.x.AppShell
+            Me.MainForm = Global.MainWindow.AppShell
         End Sub
     End Class
 

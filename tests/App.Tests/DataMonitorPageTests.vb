@@ -9,7 +9,7 @@ Public Class DataMonitorPageTests
     <Fact>
     Public Sub LoadSetsThePickersAndClosingClearsTheShellFlag()
         UseNewSettings()
-        Dim shell As x.AppShell = CType(MainForm.ReadOwnerForm(MainForm.ReadMyForms()), x.AppShell)
+        Dim shell As MainWindow.AppShell = CType(MainForm.ReadOwnerForm(MainForm.ReadMyForms()), MainWindow.AppShell)
         Using page As New MainForm()
             page.Show()
             Application.DoEvents()

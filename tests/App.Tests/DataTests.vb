@@ -44,7 +44,7 @@ Public Class DataTests
         Assert.False(sqlServer.TryClose())
         Assert.False(sqlServer.IsConnectionOpen())
         ' IsConnectionOpen only reports; TryClose closes.
-        Dim mysqlStore As New AppSettings.SettingsStore(q.df.LoadMode.Database), accessStore As New AppSettings.SettingsStore(q.df.LoadMode.Database)
+        Dim mysqlStore As New AppSettings.SettingsStore(Storage.LoadMode.Database), accessStore As New AppSettings.SettingsStore(Storage.LoadMode.Database)
         mysqlStore.Configure(Maintenance.SetupHelpers.SessionCache)
         accessStore.Configure("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & file)
         mysql.Connection = mysqlStore.GetStoreValue()
@@ -126,7 +126,7 @@ Public Class DataTests
     Public Sub SkinLoaderSavesAChangedNameWithANoticeAndGivesTheDefaultColourForAMissingSkin()
         UseNewSettings()
         Dim notices As New List(Of String)
-        Dim notice As New u.DialogHost.ResultCallback(AddressOf notices.Add)
+        Dim notice As New Notifications.DialogHost.ResultCallback(AddressOf notices.Add)
         Maintenance.SetupHelpers.Logger.AddResultCallback(notice)
         Dim loader As New App.Skinning.SkinLoader
         loader.SavedValue = "missing"

@@ -5,8 +5,8 @@ Imports System.Reflection
 Public Class ShellTests
 
     ''' <summary>The running shell, shown as the start shows it. Its closing ends the process, so it is never closed.</summary>
-    Private Shared Function Shell() As x.AppShell
-        Dim running As x.AppShell = My.MyProject.Forms.AppShell
+    Private Shared Function Shell() As MainWindow.AppShell
+        Dim running As MainWindow.AppShell = My.MyProject.Forms.AppShell
         If Not running.Visible Then
             UseNewSettings()
             running.Show()
@@ -20,7 +20,7 @@ Public Class ShellTests
         Application.DoEvents()
     End Sub
 
-    Private Shared Function Forms(ByVal shell As x.AppShell) As List(Of Form)
+    Private Shared Function Forms(ByVal shell As MainWindow.AppShell) As List(Of Form)
         Return shell.TabControl1.TabPages.Select(Function(p) p.Form).ToList()
     End Function
 
@@ -36,7 +36,7 @@ Public Class ShellTests
 
     <Fact>
     Public Sub ProgramStartsWithItsStartTabAndPassesTheStoreCheckWhileTheLicenceStillRefuses()
-        Dim s As x.AppShell = Shell()
+        Dim s As MainWindow.AppShell = Shell()
         Dim waited As Integer = 0
         While s.BackgroundWorker1.IsBusy AndAlso waited < 200
             Application.DoEvents()
@@ -51,7 +51,7 @@ Public Class ShellTests
 
     <Fact>
     Public Sub CardOpensItsPageOnceAndASecondClickAddsNoTab()
-        Dim s As x.AppShell = Shell()
+        Dim s As MainWindow.AppShell = Shell()
         For Each pair In {Tuple.Create(Of Control, Type)(s.PngButtonLable1, GetType(App.Forms.MainForm)), Tuple.Create(Of Control, Type)(s.PngButtonLable2, GetType(App.Forms2.MainForm)), Tuple.Create(Of Control, Type)(s.PngButtonLable3, GetType(DataEntry.ProductForm))}
             Pick(pair.Item1)
             Dim count As Integer = s.TabControl1.TabPages.Count
@@ -64,7 +64,7 @@ Public Class ShellTests
 
     <Fact>
     Public Sub ClosingThePagesTabLetsTheNextClickOpenANewPage()
-        Dim s As x.AppShell = Shell()
+        Dim s As MainWindow.AppShell = Shell()
         Pick(s.PngButtonLable1)
         Dim page As MdiTabControl.TabPage = s.TabControl1.SelectedTab
         Dim first As Form = page.Form
@@ -78,7 +78,7 @@ Public Class ShellTests
 
     <Fact>
     Public Sub EachStartPageTileOpensItsPageAndTheCardsStillOpenPagesOnceTheLastTabIsClosed()
-        Dim s As x.AppShell = Shell()
+        Dim s As MainWindow.AppShell = Shell()
         Dim start As App.Forms3.MainForm = DirectCast(DirectCast(s.Forms3TabPage, MdiTabControl.TabPage).Form, App.Forms3.MainForm)
         For Each pair In {Tuple.Create(Of Control, Type)(start.ImageButton7, GetType(App.Forms.MainForm)), Tuple.Create(Of Control, Type)(start.ImageButton4, GetType(App.Forms2.MainForm)), Tuple.Create(Of Control, Type)(start.ImageButton8, GetType(DataEntry.ProductForm)), Tuple.Create(Of Control, Type)(start.ImageButton5, GetType(App.DataMonitor.MainForm)), Tuple.Create(Of Control, Type)(start.ImageButton3, GetType(App.Favorites.MainForm))}
             Pick(pair.Item1)
@@ -99,11 +99,11 @@ Public Class ShellTests
 
     <Fact>
     Public Sub LanguageChoiceIsSentAndReadBackByTheNextStringTable()
-        Dim s As x.AppShell = Shell()
+        Dim s As MainWindow.AppShell = Shell()
         UseNewSettings()
         Maintenance.SetupHelpers.Notifier = New App.Text.StringTable
         Dim sent As New List(Of String)
-        Dim note As New u.DialogHost.ResultCallback(AddressOf sent.Add)
+        Dim note As New Notifications.DialogHost.ResultCallback(AddressOf sent.Add)
         Maintenance.SetupHelpers.Logger.AddResultCallback(note)
         Try
             s.英文ToolStripMenuItem.PerformClick()
@@ -118,14 +118,14 @@ Public Class ShellTests
 
     <Fact>
     Public Sub TheCloseButtonAsksFirstAndNoKeepsTheWindow()
-        Dim s As x.AppShell = Shell()
+        Dim s As MainWindow.AppShell = Shell()
         Assert.Single(Closing(Of ConfirmDialogs.ConfirmForm)(Sub() Pick(s.PngButton3)))
         Assert.True(s.Visible)
     End Sub
 
     <Fact>
     Public Sub TheAboutWindowsLinkOpensTheNoticeWindow()
-        Dim s As x.AppShell = Shell()
+        Dim s As MainWindow.AppShell = Shell()
         Dim notices As List(Of MainApp.MainForm) = Nothing
         Dim abouts = Closing(Of App.MainForm)(Sub() Pick(s.PngButtonLable9),
                                               Sub(about)
@@ -138,7 +138,7 @@ Public Class ShellTests
 
     <Fact>
     Public Sub AStoredLockFlagShowsTheLockScreenAtTheStartUntilThePasswordIsTyped()
-        Dim s As x.AppShell = Shell()
+        Dim s As MainWindow.AppShell = Shell()
         UseNewSettings()
         Maintenance.SetupHelpers.WriteSecondaryRegistryValue("1")
         Maintenance.SetupHelpers.WriteTertiaryRegistryValue(Maintenance.SetupHelpers.InvokeValue("secret", ResourceTable.ResourceStrings.GetString(5744)))

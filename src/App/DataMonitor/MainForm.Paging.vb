@@ -7,7 +7,7 @@ Namespace App.DataMonitor
 
         Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
             ' Clears the page's opened flag on the shell form so it can tell this screen has closed.
-            CType(ReadOwnerForm(ReadMyForms()), x.AppShell).DataMonitorViewOpened = False
+            CType(ReadOwnerForm(ReadMyForms()), MainWindow.AppShell).DataMonitorViewOpened = False
         End Sub
 
         Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load

@@ -11,7 +11,7 @@ Partial Class MainForm
     ''' Field initializers run before the constructor body, so this store exists before
     ''' InitializeComponent creates the controls.
     ''' </summary>
-    Dim _dbConnection As Object = New AppSettings.SettingsStore(CType(2, q.df.LoadMode))
+    Dim _dbConnection As Object = New AppSettings.SettingsStore(CType(2, Storage.LoadMode))
     Dim _headerHeight As Integer
     Dim _rowHeight As Integer
     Dim _filterText As Object = ""

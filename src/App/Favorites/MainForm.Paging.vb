@@ -9,7 +9,7 @@ Namespace App.Favorites
 
         Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
             ' Clears the page's opened flag on the startup form when this window closes.
-            CType(GetStartupForm(GetMyForms()), Global.x.AppShell).FavoritesViewOpened = False
+            CType(GetStartupForm(GetMyForms()), Global.MainWindow.AppShell).FavoritesViewOpened = False
         End Sub
 
         Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -31,7 +31,7 @@ Namespace App.Favorites
         Friend WithEvents OpenProductUrlMenuItem As System.Windows.Forms.ToolStripMenuItem
         Friend WithEvents AddFavoriteMenuItem As System.Windows.Forms.ToolStripMenuItem
 
-        Private _connection As Object = New AppSettings.SettingsStore(q.df.LoadMode.Database)
+        Private _connection As Object = New AppSettings.SettingsStore(Storage.LoadMode.Database)
         Private _headerHeight As Integer
         Private _rowHeight As Integer
         Private _queryText As Object = ""

@@ -5,7 +5,7 @@ Namespace App.Forms2
         Inherits Form
 
         Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-            DirectCast(GetMainHostForm(GetAppHost()), Global.x.AppShell).Forms2ViewOpened = False
+            DirectCast(GetMainHostForm(GetAppHost()), Global.MainWindow.AppShell).Forms2ViewOpened = False
         End Sub
 
         Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load

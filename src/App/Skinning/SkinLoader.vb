@@ -15,7 +15,7 @@ Namespace App.Skinning
         Sub New()
             Bootstrap.Bootstrapper.jus()
             atf(Me)
-            sazh = f.RecordReader.Read(Maintenance.SetupHelpers.InstallPath, ResourceTable.ResourceStrings.jsj(3804), ResourceTable.ResourceStrings.jsj(10224), "")
+            sazh = IniFiles.RecordReader.Read(Maintenance.SetupHelpers.InstallPath, ResourceTable.ResourceStrings.jsj(3804), ResourceTable.ResourceStrings.jsj(10224), "")
             ' If no theme name is saved, the built-in default name is used.
             If sazh = "" Then
                 sazh = ResourceTable.ResourceStrings.jsj(10244)
@@ -36,7 +36,7 @@ Namespace App.Skinning
                 ' the argument.
                 If Me.SavedValue <> value Then
                     sazh = value
-                    f.RecordReader.Write(Maintenance.SetupHelpers.InstallPath, ResourceTable.ResourceStrings.jsj(3804), ResourceTable.ResourceStrings.jsj(10224), sazh)
+                    IniFiles.RecordReader.Write(Maintenance.SetupHelpers.InstallPath, ResourceTable.ResourceStrings.jsj(3804), ResourceTable.ResourceStrings.jsj(10224), sazh)
                     LoadImages(sazh)
                     LoadColors(sazh)
                     Maintenance.SetupHelpers.Logger.aqv(sazh)
@@ -102,7 +102,7 @@ Namespace App.Skinning
                 zhi = ""
                 ' The key is the section name with the colour index appended. A missing key
                 ' returns an empty string and the default colour.
-                zhi = f.RecordReader.Read(wenjian, ResourceTable.ResourceStrings.jsj(10356), ResourceTable.ResourceStrings.jsj(10356) & CStr(s), "")
+                zhi = IniFiles.RecordReader.Read(wenjian, ResourceTable.ResourceStrings.jsj(10356), ResourceTable.ResourceStrings.jsj(10356) & CStr(s), "")
                 If zhi <> "" Then
                     Dim fen() As String = zhi.Split(","c)
                     If fen.Length = 3 Then

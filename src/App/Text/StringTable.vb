@@ -322,7 +322,7 @@ Partial Friend Class StringTable
     End Function
 
     Friend Shared Function ReadSetting(ByVal appName As Object, ByVal section As Object, ByVal key As Object, ByVal defaultValue As Object) As Object
-        Return f.RecordReader.Read(appName, section, key, defaultValue)
+        Return IniFiles.RecordReader.Read(appName, section, key, defaultValue)
     End Function
 
     Friend Shared Function ToNumber(ByVal value As Object) As Double
@@ -340,11 +340,11 @@ Partial Friend Class StringTable
     End Function
 
     Friend Shared Function WriteSetting(ByVal appName As Object, ByVal section As Object, ByVal key As Object, ByVal setting As Object) As Long
-        Return f.RecordReader.Write(appName, section, key, setting)
+        Return IniFiles.RecordReader.Write(appName, section, key, setting)
     End Function
 
     Friend Shared Sub StoreValue(ByVal target As Object, ByVal value As Object)
-        CType(target, u.DialogHost).WriteLine(DirectCast(value, String))
+        CType(target, Notifications.DialogHost).WriteLine(DirectCast(value, String))
     End Sub
 
     Friend Shared Function GetMode(ByVal table As Object) As Integer

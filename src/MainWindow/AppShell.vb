@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 
-Namespace x
+Namespace MainWindow
     Partial Class AppShell
 
         Public Sub New()
@@ -59,9 +59,9 @@ Namespace x
             ' Maximizing then fills only the working area, not the taskbar, of the screen the form
             ' is on at load time.
             Me.MaximizedBounds = Screen.GetWorkingArea(Me)
-            Maintenance.SetupHelpers.Logger.AddCloseCallback(New u.DialogHost.CloseCallback(AddressOf DialogHost_Closed))
+            Maintenance.SetupHelpers.Logger.AddCloseCallback(New Notifications.DialogHost.CloseCallback(AddressOf DialogHost_Closed))
             ResetView()
-            Maintenance.SetupHelpers.Logger.AddResultCallback(New u.DialogHost.ResultCallback(AddressOf DialogHost_Result))
+            Maintenance.SetupHelpers.Logger.AddResultCallback(New Notifications.DialogHost.ResultCallback(AddressOf DialogHost_Result))
             RefreshView()
             ' The start page is opened once. Its flag keeps any later run of this code from adding
             ' a second tab.

@@ -1,4 +1,4 @@
-Namespace u
+Namespace Notifications
     ''' <summary>
     ''' Passes notices to the open windows: a close code and a text message. Windows register a
     ''' callback on Load and remove it on closing.

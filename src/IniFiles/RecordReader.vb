@@ -1,6 +1,6 @@
 Imports System.IO
 
-Namespace f
+Namespace IniFiles
     ''' <summary>
     ''' Reads and writes keys of an INI settings file: "[section]" lines, then "key=value" lines.
     ''' </summary>

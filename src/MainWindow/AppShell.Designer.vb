@@ -1,4 +1,4 @@
-Namespace x
+Namespace MainWindow
     <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
     Partial Class AppShell
         Inherits SkinForm.CCWin.SkinMain

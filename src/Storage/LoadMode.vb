@@ -1,4 +1,4 @@
-Namespace q.df
+Namespace Storage
     ''' <summary>
     ''' How a page's store is used: Database for a page that queries on demand, Cached for one
     ''' that keeps its rows. Every mode opens the same kind of connection.

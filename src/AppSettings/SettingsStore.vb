@@ -65,12 +65,12 @@ Namespace AppSettings
         ''' <summary>True when both the Access store and the MySQL store open.</summary>
         Public Function ValidateStores() As Boolean
             Try
-                Maintenance.SetupHelpers.PrimaryWorker.Open()
-                Maintenance.SetupHelpers.SecondaryWorker.Open()
+                Maintenance.SetupHelpers.AccessStore.Open()
+                Maintenance.SetupHelpers.MySqlStore.Open()
             Catch ex As Exception
                 Return False
             End Try
-            Return Maintenance.SetupHelpers.PrimaryWorker.IsOpen() And Maintenance.SetupHelpers.SecondaryWorker.IsOpen()
+            Return Maintenance.SetupHelpers.AccessStore.IsOpen() And Maintenance.SetupHelpers.MySqlStore.IsOpen()
         End Function
 
     End Class

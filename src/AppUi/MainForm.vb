@@ -25,7 +25,7 @@ Partial Friend Class MainForm
         ' surrounding spaces are never saved.
         If Me.MyTextBox1.Text.Trim <> "" And Me.MyTextBox2.Text.Trim <> "" Then
             If Me.MyTextBox1.Text.Trim = Me.MyTextBox2.Text.Trim Then
-                Global.Maintenance.SetupHelpers.WriteTertiaryRegistryValue(Global.Maintenance.SetupHelpers.InvokeValue(Me.MyTextBox1.Text.Trim, ResourceTable.ResourceStrings.GetString(5744)))
+                Global.Maintenance.SetupHelpers.WritePassword(Global.Maintenance.SetupHelpers.Encrypt(Me.MyTextBox1.Text.Trim, ResourceTable.ResourceStrings.GetString(5744)))
                 Dim fr As New Global.MessageDialogs.MessageDialog("用户密码修改成功！", "提示")
                 fr.ShowDialog()
                 Me.Close()

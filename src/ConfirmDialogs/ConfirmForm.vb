@@ -27,8 +27,8 @@ Friend Class ConfirmForm
     End Sub
     Private Sub Me_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Removes the two registrations made in Me_Load.
-        Maintenance.SetupHelpers.Logger.RemoveCloseCallback(New Notifications.DialogHost.CloseCallback(AddressOf Logger_CloseCallback))
-        Maintenance.SetupHelpers.Logger.RemoveResultCallback(New Notifications.DialogHost.ResultCallback(AddressOf Logger_ResultCallback))
+        Maintenance.SetupHelpers.NoticeHost.RemoveCloseCallback(New Notifications.DialogHost.CloseCallback(AddressOf NoticeHost_CloseRequested))
+        Maintenance.SetupHelpers.NoticeHost.RemoveResultCallback(New Notifications.DialogHost.ResultCallback(AddressOf NoticeHost_ResultReturned))
 
         ' Any close other than OK, including Alt+F4 or the header button, reports No, so callers
         ' only ever see OK or No.
@@ -75,13 +75,13 @@ Friend Class ConfirmForm
     End Sub
 
     Private Sub Me_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Maintenance.SetupHelpers.Logger.AddCloseCallback(New Notifications.DialogHost.CloseCallback(AddressOf Logger_CloseCallback))
+        Maintenance.SetupHelpers.NoticeHost.AddCloseCallback(New Notifications.DialogHost.CloseCallback(AddressOf NoticeHost_CloseRequested))
         HandleClose()
-        Maintenance.SetupHelpers.Logger.AddResultCallback(New Notifications.DialogHost.ResultCallback(AddressOf Logger_ResultCallback))
+        Maintenance.SetupHelpers.NoticeHost.AddResultCallback(New Notifications.DialogHost.ResultCallback(AddressOf NoticeHost_ResultReturned))
         HandleResult()
     End Sub
 
-    Private Sub Logger_CloseCallback(ByVal code As Integer)
+    Private Sub NoticeHost_CloseRequested(ByVal code As Integer)
         HandleClose()
     End Sub
 
@@ -91,7 +91,7 @@ Friend Class ConfirmForm
     Private Sub HandleResult()
     End Sub
 
-    Private Sub Logger_ResultCallback(ByVal result As String)
+    Private Sub NoticeHost_ResultReturned(ByVal result As String)
         HandleResult()
     End Sub
 End Class

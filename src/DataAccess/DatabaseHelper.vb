@@ -19,7 +19,7 @@ Friend Class DatabaseHelper
         Dim sqlStr(4) As String
         Dim ssql As String
         Dim mydb As MySqlConnection
-        mydb = SetupHelpers.SecondaryWorker.GetStoreValue()
+        mydb = SetupHelpers.MySqlStore.GetStoreValue()
         sqlStr(0) = ResourceStrings.jsj(12526)
         sqlStr(1) = Format(CType(myStartDate, DateTimePicker).Value, ResourceStrings.jsj(12484))
         sqlStr(2) = ResourceStrings.jsj(12730)
@@ -139,7 +139,7 @@ Friend Class DatabaseHelper
         Dim myreader As MySqlDataReader
         Dim goodsinfo As New TimestampRecord
         Dim queryString As String
-        mydb = SetupHelpers.SecondaryWorker.GetStoreValue()
+        mydb = SetupHelpers.MySqlStore.GetStoreValue()
         queryString = ResourceStrings.jsj(12976) & CStr(recordKey) & ResourceStrings.jsj(3920)
         mycmd = New MySqlCommand(queryString, mydb)
         myreader = mycmd.ExecuteReader

@@ -18,9 +18,9 @@ Partial Friend Class ProductForm
 
     Private Sub HandleFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim baseDate As Date
-        ' Both connections are set from the same SessionCache.
-        ConfigureStore(_connection, Maintenance.SetupHelpers.SessionCache)
-        ConfigureStore(_dbConnection, Maintenance.SetupHelpers.SessionCache)
+        ' Both connections are set from the same MySqlSettings.
+        ConfigureStore(_connection, Maintenance.SetupHelpers.MySqlSettings)
+        ConfigureStore(_dbConnection, Maintenance.SetupHelpers.MySqlSettings)
         ResetGridState(Me)
         ' _headerHeight and _rowHeight keep the grid's header and template row heights as they
         ' stand after ResetGridState.

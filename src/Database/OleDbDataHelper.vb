@@ -12,7 +12,7 @@ Namespace Database
             Dim reso As DataTable
             Dim mysql As String
             Dim conn As OleDbConnection
-            conn = CType(Maintenance.SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+            conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             Dim sqstr1 As String
             Dim strsql(4) As String
             strsql(0) = LookupString(17558)
@@ -55,7 +55,7 @@ Namespace Database
             Dim reader As OleDbDataReader
             Dim sql As String
             Dim reso As Boolean
-            conn = CType(Maintenance.SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+            conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             sql = LookupString(17752) & "?" & LookupString(3920)
             ole = New OleDbCommand(sql, conn)
             ole.Parameters.AddWithValue("?", recordId)
@@ -79,7 +79,7 @@ Namespace Database
             Dim temp, rowdetail As al.ProductInfo
             Dim reso As Boolean
             temp = New al.ProductInfo()
-            conn = CType(Maintenance.SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+            conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             sql = LookupString(17816) & "?" & LookupString(3920)
             ole = New OleDbCommand(sql, conn)
             ole.Parameters.AddWithValue("?", recordId)
@@ -132,7 +132,7 @@ Namespace Database
             param(10) = New OleDbParameter(LookupString(13626), OleDbType.VarChar)
             param(11) = New OleDbParameter(LookupString(13640), OleDbType.VarChar)
             paramarr = param
-            conn = CType(Maintenance.SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+            conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             ole = New OleDbCommand(sql, conn)
             If paramarr IsNot Nothing Then
                 ole.Parameters.AddRange(paramarr)
@@ -180,7 +180,7 @@ Namespace Database
             param(10) = New OleDbParameter(LookupString(13626), OleDbType.VarChar)
             param(11) = New OleDbParameter(LookupString(13640), OleDbType.VarChar)
             paramarr = param
-            conn = CType(Maintenance.SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+            conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             ole = New OleDbCommand(sql, conn)
             If paramarr IsNot Nothing Then
                 ole.Parameters.AddRange(paramarr)
@@ -218,7 +218,7 @@ Namespace Database
             strsql(3) = "?"
             strsql(4) = LookupString(3920)
             sql = String.Concat(strsql)
-            conn = CType(Maintenance.SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+            conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             ole = New OleDbCommand(sql, conn)
             ' The date and the filter text go as parameters, in the order of their places.
             ole.Parameters.AddWithValue("?", beforeDate)
@@ -240,7 +240,7 @@ Namespace Database
             strsql(3) = Format(CType(endPicker, DateTimePicker).Value, LookupString(12484))
             strsql(4) = LookupString(14646)
             sql = String.Concat(strsql)
-            conn = CType(Maintenance.SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+            conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             ole = New OleDbCommand(sql, conn)
             If ole.ExecuteNonQuery() > 0 Then
                 Return True
@@ -290,7 +290,7 @@ Namespace Database
             If String.IsNullOrEmpty(CStr(orderClause)) Then
                 orderClause = CStr(keyField) & LookupString(13972)
             End If
-            conn = CType(Maintenance.SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+            conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             tableText = String.Format(LookupString(13986), tableName)
             countCommand = New OleDbCommand(String.Format(LookupString(14022), tableText, whereClause), conn)
             recordCount = Convert.ToInt32(countCommand.ExecuteScalar())
@@ -324,7 +324,7 @@ Namespace Database
             Dim conn As OleDbConnection
             Dim result As String
             Dim temp As String
-            conn = CType(Maintenance.SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+            conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             ole = New OleDbCommand(CStr(sqlText), conn)
             temp = String.Empty
             Using reader As OleDbDataReader = ole.ExecuteReader()

@@ -59,9 +59,9 @@ Namespace MainWindow
             ' Maximizing then fills only the working area, not the taskbar, of the screen the form
             ' is on at load time.
             Me.MaximizedBounds = Screen.GetWorkingArea(Me)
-            Maintenance.SetupHelpers.Logger.AddCloseCallback(New Notifications.DialogHost.CloseCallback(AddressOf DialogHost_Closed))
+            Maintenance.SetupHelpers.NoticeHost.AddCloseCallback(New Notifications.DialogHost.CloseCallback(AddressOf DialogHost_Closed))
             ResetView()
-            Maintenance.SetupHelpers.Logger.AddResultCallback(New Notifications.DialogHost.ResultCallback(AddressOf DialogHost_Result))
+            Maintenance.SetupHelpers.NoticeHost.AddResultCallback(New Notifications.DialogHost.ResultCallback(AddressOf DialogHost_Result))
             RefreshView()
             ' The start page is opened once. Its flag keeps any later run of this code from adding
             ' a second tab.
@@ -79,7 +79,7 @@ Namespace MainWindow
             ' Val reads only a leading number, so empty or non-numeric text gives 0 and the timed
             ' login prompt stays off. This is the value the suggestion button writes before it
             ' shows the login form.
-            If Val(CStr(Maintenance.SetupHelpers.ReadSecondaryRegistryValue())) = 1 Then
+            If Val(CStr(Maintenance.SetupHelpers.ReadLockFlag())) = 1 Then
                 Timer3.Enabled = True
             End If
         End Sub
@@ -118,7 +118,7 @@ Namespace MainWindow
             Try
                 ' This runs on a worker thread, so an exception is caught and counted as invalid
                 ' stores. StoresValid is read only after the worker has completed.
-                StoresValid = Maintenance.SetupHelpers.PrimaryWorker.ValidateStores()
+                StoresValid = Maintenance.SetupHelpers.AccessStore.ValidateStores()
                 If StoresValid Then Maintenance.SetupHelpers.LoadTelemetry()
             Catch ex As Exception
                 StoresValid = False
@@ -157,9 +157,9 @@ Namespace MainWindow
             Dim value As String = ""
             ' An empty result shows the AppUi form. Any other value stores a registry value and
             ' then shows the login form.
-            value = CStr(Maintenance.SetupHelpers.ResolveValue(Maintenance.SetupHelpers.ReadTertiaryRegistryValue(), CStr(ResourceTable.ResourceStrings.jsj(5744))))
+            value = CStr(Maintenance.SetupHelpers.Decrypt(Maintenance.SetupHelpers.ReadPassword(), CStr(ResourceTable.ResourceStrings.jsj(5744))))
             If value <> "" Then
-                Maintenance.SetupHelpers.WriteSecondaryRegistryValue(CStr(ResourceTable.ResourceStrings.jsj(10892)))
+                Maintenance.SetupHelpers.WriteLockFlag(CStr(ResourceTable.ResourceStrings.jsj(10892)))
                 Dim login As New App.Login2.LoginForm
                 login.ShowDialog()
             Else
@@ -175,11 +175,11 @@ Namespace MainWindow
 
         Private Sub 简体中文ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles 简体中文ToolStripMenuItem.Click
             ' Mode 1 is the simplified Chinese menu entry and mode 2 is the English entry.
-            Maintenance.SetupHelpers.Notifier.Mode = 1
+            Maintenance.SetupHelpers.LanguageTable.Mode = 1
         End Sub
 
         Private Sub 英文ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles 英文ToolStripMenuItem.Click
-            Maintenance.SetupHelpers.Notifier.Mode = 2
+            Maintenance.SetupHelpers.LanguageTable.Mode = 2
         End Sub
 
         Private Sub Panel_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyPanel1.MouseMove, MyPanel5.MouseMove, MyPanel4.MouseMove

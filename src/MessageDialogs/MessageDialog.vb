@@ -37,14 +37,14 @@ Friend Class MessageDialog
     ''' the closed dialog.
     ''' </summary>
     Private Sub ChuangKou_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        RemoveHandler Maintenance.SetupHelpers.Logger.CloseRequested, AddressOf DWE
-        RemoveHandler Maintenance.SetupHelpers.Logger.ResultReturned, AddressOf HostMessage
+        RemoveHandler Maintenance.SetupHelpers.NoticeHost.CloseRequested, AddressOf DWE
+        RemoveHandler Maintenance.SetupHelpers.NoticeHost.ResultReturned, AddressOf HostMessage
     End Sub
 
     Private Sub ChuangKou_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        AddHandler Maintenance.SetupHelpers.Logger.CloseRequested, AddressOf DWE
+        AddHandler Maintenance.SetupHelpers.NoticeHost.CloseRequested, AddressOf DWE
         DLE()
-        AddHandler Maintenance.SetupHelpers.Logger.ResultReturned, AddressOf HostMessage
+        AddHandler Maintenance.SetupHelpers.NoticeHost.ResultReturned, AddressOf HostMessage
         MessageUpdated()
         Timer1.Enabled = True
 

@@ -12,7 +12,7 @@ Friend Class ReportQueries
         Dim sqlstring As String, tablename As String
         Dim sqlparts() As String
 
-        conn = DirectCast(SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+        conn = DirectCast(SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
         sqlparts = New String(4) {}
         sqlparts(0) = GetResourceString(14446)
         sqlparts(1) = Format(DirectCast(startPicker, DateTimePicker).Value, GetResourceString(12484))
@@ -58,7 +58,7 @@ Friend Class ReportQueries
         Dim found As Boolean
         Dim flag As Boolean
 
-        conn = DirectCast(SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+        conn = DirectCast(SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
         sqlstring = GetResourceString(14654) & QuoteText(name) & GetResourceString(3920)
         objcmd = New OleDbCommand(sqlstring, conn)
         dr = objcmd.ExecuteReader()
@@ -81,7 +81,7 @@ Friend Class ReportQueries
         Dim sqlstring As String
 
         state = New ScheduleState
-        conn = DirectCast(SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+        conn = DirectCast(SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
         sqlstring = GetResourceString(14718) & QuoteText(name) & GetResourceString(3920)
         objcmd = New OleDbCommand(sqlstring, conn)
         dr = objcmd.ExecuteReader()
@@ -131,7 +131,7 @@ Friend Class ReportQueries
         parms(11) = New OleDbParameter(GetResourceString(13640), OleDbType.VarChar)
         Dim myparam() As OleDbParameter = parms
 
-        conn = DirectCast(SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+        conn = DirectCast(SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
         objcmd = New OleDbCommand(sqlstring, conn)
         If Not myparam Is Nothing Then
             objcmd.Parameters.AddRange(myparam)
@@ -178,7 +178,7 @@ Friend Class ReportQueries
         parms(11) = New OleDbParameter(GetResourceString(13640), OleDbType.VarChar)
         Dim myparam() As OleDbParameter = parms
 
-        conn = DirectCast(SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+        conn = DirectCast(SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
         objcmd = New OleDbCommand(sqlstring, conn)
         If Not myparam Is Nothing Then
             objcmd.Parameters.AddRange(myparam)
@@ -217,7 +217,7 @@ Friend Class ReportQueries
         sqlparts(3) = QuoteText(name)
         sqlparts(4) = GetResourceString(3920)
         sqlstring = String.Concat(sqlparts)
-        conn = DirectCast(SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+        conn = DirectCast(SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
         objcmd = New OleDbCommand(sqlstring, conn)
         ' The cutoff goes as a date parameter, not as text in the machine's date format.
         objcmd.Parameters.AddWithValue("?", cutoff)
@@ -240,7 +240,7 @@ Friend Class ReportQueries
         sqlparts(3) = Format(DirectCast(endPicker, DateTimePicker).Value, GetResourceString(12484))
         sqlparts(4) = GetResourceString(14646)
         sqlstring = String.Concat(sqlparts)
-        conn = DirectCast(SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+        conn = DirectCast(SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
         objcmd = New OleDbCommand(sqlstring, conn)
         If objcmd.ExecuteNonQuery() > 0 Then
             Return True
@@ -288,7 +288,7 @@ Friend Class ReportQueries
             orderBy = String.Concat(DirectCast(keyField, String), GetResourceString(13972))
         End If
 
-        conn = DirectCast(SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+        conn = DirectCast(SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
         fromclause = String.Format(GetResourceString(13986), tableName)
         countcmd = New OleDbCommand(String.Format(GetResourceString(14022), fromclause, condition), conn)
         recordCount = Convert.ToInt32(countcmd.ExecuteScalar())
@@ -323,7 +323,7 @@ Friend Class ReportQueries
         Dim conn As OleDbConnection
         Dim keylist As String
 
-        conn = DirectCast(SetupHelpers.PrimaryWorker.GetStoreValue(), OleDbConnection)
+        conn = DirectCast(SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
         objcmd = New OleDbCommand(DirectCast(sql, String), conn)
         keylist = String.Empty
         Using dr As OleDbDataReader = objcmd.ExecuteReader()

@@ -7,7 +7,7 @@ Public Class DataTests
 
     <Fact>
     Public Sub EachStoreRunsAStatementUpToItsHiddenOne()
-        Dim connection = Maintenance.SetupHelpers.SecondaryWorker.GetStoreValue()
+        Dim connection = Maintenance.SetupHelpers.MySqlStore.GetStoreValue()
         Assert.Equal(1, App.Data.RecordRepository.FillTable("SELECT 1 AS a", "t", connection).Rows.Count)
         ' The licence record's statement is hidden (empty): MariaDB refuses it as a syntax error.
         Assert.Equal(1064, Assert.Throws(Of MySqlException)(Function() App.Database2.QueryHelper.ReadReportRow("1")).Number)
@@ -25,7 +25,7 @@ Public Class DataTests
         Assert.Equal("", record.Comment)
         Assert.Throws(Of InvalidCastException)(Function() App.Data.RecordRepository.LoadRecord("SELECT 7, NOW(), 'pen', 'p1', 'n', NULL, 2, 3, 4, 'c', 'r', 'd', 'ref', 's'"))
         ' The shared connection still runs the next statement.
-        Assert.Equal(1, App.Data.RecordRepository.FillTable("SELECT 1 AS a", "t", Maintenance.SetupHelpers.SecondaryWorker.GetStoreValue()).Rows.Count)
+        Assert.Equal(1, App.Data.RecordRepository.FillTable("SELECT 1 AS a", "t", Maintenance.SetupHelpers.MySqlStore.GetStoreValue()).Rows.Count)
     End Sub
 
     <Fact>
@@ -45,7 +45,7 @@ Public Class DataTests
         Assert.False(sqlServer.IsConnectionOpen())
         ' IsConnectionOpen only reports; TryClose closes.
         Dim mysqlStore As New AppSettings.SettingsStore(Storage.LoadMode.Database), accessStore As New AppSettings.SettingsStore(Storage.LoadMode.Database)
-        mysqlStore.Configure(Maintenance.SetupHelpers.SessionCache)
+        mysqlStore.Configure(Maintenance.SetupHelpers.MySqlSettings)
         accessStore.Configure("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & file)
         mysql.Connection = mysqlStore.GetStoreValue()
         oledb.Connection = accessStore.GetStoreValue()
@@ -127,11 +127,11 @@ Public Class DataTests
         UseNewSettings()
         Dim notices As New List(Of String)
         Dim notice As New Notifications.DialogHost.ResultCallback(AddressOf notices.Add)
-        Maintenance.SetupHelpers.Logger.AddResultCallback(notice)
+        Maintenance.SetupHelpers.NoticeHost.AddResultCallback(notice)
         Dim loader As New App.Skinning.SkinLoader
         loader.SavedValue = "missing"
         loader.SavedValue = "missing"
-        Maintenance.SetupHelpers.Logger.RemoveResultCallback(notice)
+        Maintenance.SetupHelpers.NoticeHost.RemoveResultCallback(notice)
         Assert.Equal({"missing"}, notices)
         Assert.Equal("missing", New App.Skinning.SkinLoader().SavedValue)
         Assert.Equal(Color.FromArgb(249, 252, 252), loader.GetColor(1))

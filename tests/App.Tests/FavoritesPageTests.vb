@@ -68,7 +68,7 @@ Public Class FavoritesPageTests
 
     <Fact>
     Public Sub FetchPagedTableSafeGivesNothingWhenItsStatementFails()
-        Using connection As New MySqlConnection(Maintenance.SetupHelpers.SessionCache)
+        Using connection As New MySqlConnection(Maintenance.SetupHelpers.MySqlSettings)
             connection.Open()
             Assert.Null(DataAccess.DatabaseHelper.FetchPagedTableSafe(1, 10, 0, 0, "", connection))
         End Using

@@ -70,7 +70,7 @@ Public Class Forms2PageTests
     <Fact>
     Public Sub APagingButtonReachesFetchProductWhichReadsTheAccessStore()
         Dim page = OpenPage(Today)
-        Dim store = Maintenance.SetupHelpers.PrimaryWorker
+        Dim store = Maintenance.SetupHelpers.AccessStore
         Try
             ' The mode texts are hidden, so every button lands on the first mode: the page after
             ' the one in the box.
@@ -101,7 +101,7 @@ Public Class Forms2PageTests
     <Fact>
     Public Sub NoInTheDeleteConfirmationDeletesNothing()
         Dim page = OpenPage(Today)
-        Dim store = Maintenance.SetupHelpers.PrimaryWorker
+        Dim store = Maintenance.SetupHelpers.AccessStore
         store.Close()
         Try
             Dim messages As List(Of MessageDialogs.MessageDialog) = Nothing

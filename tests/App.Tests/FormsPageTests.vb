@@ -48,11 +48,11 @@ Public Class FormsPageTests
     <Fact>
     Public Sub APagingButtonAsksTheStoreForTheNextPage()
         Dim page = OpenPage()
-        SetupHelpers.PrimaryWorker.Close()
+        SetupHelpers.AccessStore.Close()
         page.TextBox1.Text = "1"
         page.Button3.Enabled = True
         page.Button3.PerformClick()
-        Assert.True(SetupHelpers.PrimaryWorker.IsOpen())
+        Assert.True(SetupHelpers.AccessStore.IsOpen())
         page.Close()
     End Sub
 
@@ -61,23 +61,23 @@ Public Class FormsPageTests
         Dim page = OpenPage()
         Dim row As Integer = page.DataGridView1.Rows.Add("", "1", "title", "shop", 1, 2, 3, 4, "category", "place", "http://localhost/")
         page.DataGridView1.CurrentCell = page.DataGridView1.Rows(row).Cells(10)
-        SetupHelpers.PrimaryWorker.Close()
+        SetupHelpers.AccessStore.Close()
         Dim shown = RowActions(page.DataGridView1, page.打开商品网址ToolStripMenuItem, page.添加收藏ToolStripMenuItem)
         Assert.Equal(3, shown.Count)
         Assert.True(AllExpiry(shown))
-        Assert.False(SetupHelpers.PrimaryWorker.IsOpen())
+        Assert.False(SetupHelpers.AccessStore.IsOpen())
         page.Close()
     End Sub
 
     <Fact>
     Public Sub AnsweringNoToTheDeleteConfirmationDeletesNothing()
         Dim page = OpenPage()
-        SetupHelpers.PrimaryWorker.Close()
+        SetupHelpers.AccessStore.Close()
         Dim confirms As List(Of ConfirmForm) = Nothing
         Dim messages = Closing(Of MessageDialog)(Sub() confirms = Closing(Of ConfirmForm)(Sub() MouseClick(page.CrystalButton2)))
         Assert.Single(confirms)
         Assert.Empty(messages)
-        Assert.False(SetupHelpers.PrimaryWorker.IsOpen())
+        Assert.False(SetupHelpers.AccessStore.IsOpen())
         page.Close()
     End Sub
 

@@ -6,7 +6,7 @@ Public Class PasswordTests
     Private Shared ReadOnly Key As String = ResourceTable.ResourceStrings.GetString(5744)
 
     Private Shared Function StoredPassword() As String
-        Return Maintenance.SetupHelpers.ResolveValue(Maintenance.SetupHelpers.ReadTertiaryRegistryValue(), Key)
+        Return Maintenance.SetupHelpers.Decrypt(Maintenance.SetupHelpers.ReadPassword(), Key)
     End Function
 
     <Fact>
@@ -46,14 +46,14 @@ Public Class PasswordTests
         setForm.MyTextBox2.Text = "b"
         Assert.Single(Closing(Of MessageDialog)(Sub() Click(setForm.Button1)))
         Assert.False(setForm.IsDisposed)
-        Assert.Equal("", Maintenance.SetupHelpers.ReadTertiaryRegistryValue())
+        Assert.Equal("", Maintenance.SetupHelpers.ReadPassword())
         setForm.Close()
     End Sub
 
     <Fact>
     Public Sub ChangeStoresOnlyWithTheRightOldPasswordAndTwoEqualNewOnes()
         UseNewSettings()
-        Maintenance.SetupHelpers.WriteTertiaryRegistryValue(Maintenance.SetupHelpers.InvokeValue("old", Key))
+        Maintenance.SetupHelpers.WritePassword(Maintenance.SetupHelpers.Encrypt("old", Key))
         Dim changeForm As New App.Login.LoginForm
         changeForm.Show()
         For Each entry In {({"wrong", "new", "new"}), ({"old", "new", "other"}), ({"old", "", "new"})}

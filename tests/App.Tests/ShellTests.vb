@@ -101,10 +101,10 @@ Public Class ShellTests
     Public Sub LanguageChoiceIsSentAndReadBackByTheNextStringTable()
         Dim s As MainWindow.AppShell = Shell()
         UseNewSettings()
-        Maintenance.SetupHelpers.Notifier = New App.Text.StringTable
+        Maintenance.SetupHelpers.LanguageTable = New App.Text.StringTable
         Dim sent As New List(Of String)
         Dim note As New Notifications.DialogHost.ResultCallback(AddressOf sent.Add)
-        Maintenance.SetupHelpers.Logger.AddResultCallback(note)
+        Maintenance.SetupHelpers.NoticeHost.AddResultCallback(note)
         Try
             s.英文ToolStripMenuItem.PerformClick()
             Assert.Equal(2, New App.Text.StringTable().Mode)
@@ -112,7 +112,7 @@ Public Class ShellTests
             Assert.Equal(1, New App.Text.StringTable().Mode)
             Assert.Equal({"2", "1"}, sent)
         Finally
-            Maintenance.SetupHelpers.Logger.RemoveResultCallback(note)
+            Maintenance.SetupHelpers.NoticeHost.RemoveResultCallback(note)
         End Try
     End Sub
 
@@ -140,8 +140,8 @@ Public Class ShellTests
     Public Sub AStoredLockFlagShowsTheLockScreenAtTheStartUntilThePasswordIsTyped()
         Dim s As MainWindow.AppShell = Shell()
         UseNewSettings()
-        Maintenance.SetupHelpers.WriteSecondaryRegistryValue("1")
-        Maintenance.SetupHelpers.WriteTertiaryRegistryValue(Maintenance.SetupHelpers.InvokeValue("secret", ResourceTable.ResourceStrings.GetString(5744)))
+        Maintenance.SetupHelpers.WriteLockFlag("1")
+        Maintenance.SetupHelpers.WritePassword(Maintenance.SetupHelpers.Encrypt("secret", ResourceTable.ResourceStrings.GetString(5744)))
         Dim locks = Closing(Of App.Login2.LoginForm)(Sub()
                                                          ' The start again: Load reads the flag and starts Timer3, whose tick turns it off and shows the lock screen.
                                                          Raise(s, "OnLoad", EventArgs.Empty)
@@ -156,7 +156,7 @@ Public Class ShellTests
                                                          Press(lock.MyTextBox1, ControlChars.Cr)
                                                      End Sub)
         Assert.Single(locks)
-        Assert.Equal("", Maintenance.SetupHelpers.ReadSecondaryRegistryValue())
+        Assert.Equal("", Maintenance.SetupHelpers.ReadLockFlag())
     End Sub
 
     ''' <summary>Shows a ConfirmForm modally and does the action to it once it shows.</summary>

@@ -5,7 +5,7 @@ Class RecordRepository
         Dim dt As DataTable
         Dim tblName As String
         Dim sqlstr As String
-        cnn = Maintenance.SetupHelpers.SecondaryWorker.GetStoreValue()
+        cnn = Maintenance.SetupHelpers.MySqlStore.GetStoreValue()
         Dim str(4) As String
         str(0) = ResourceTable.ResourceStrings.jsj(19052)
         str(1) = Format(CType(dtpStart, DateTimePicker).Value, ResourceTable.ResourceStrings.jsj(12484))
@@ -36,7 +36,7 @@ Class RecordRepository
         Dim cnn As MySql.Data.MySqlClient.MySqlConnection
         Dim sqlstr As String
         Dim flg As Boolean
-        cnn = Maintenance.SetupHelpers.SecondaryWorker.GetStoreValue()
+        cnn = Maintenance.SetupHelpers.MySqlStore.GetStoreValue()
         sqlstr = ResourceTable.ResourceStrings.jsj(19260) & CStr(sql) & ResourceTable.ResourceStrings.jsj(3920)
         Dim ksc As MySql.Data.MySqlClient.MySqlCommand
         ksc = New MySql.Data.MySqlClient.MySqlCommand(sqlstr, cnn)
@@ -57,7 +57,7 @@ Class RecordRepository
         Dim ksc As MySql.Data.MySqlClient.MySqlCommand
         Dim kdr As MySql.Data.MySqlClient.MySqlDataReader
         kds = New App.Records.Record()
-        cnn = Maintenance.SetupHelpers.SecondaryWorker.GetStoreValue()
+        cnn = Maintenance.SetupHelpers.MySqlStore.GetStoreValue()
         sqlstr = ResourceTable.ResourceStrings.jsj(19328) & CStr(sql) & ResourceTable.ResourceStrings.jsj(3920)
         ksc = New MySql.Data.MySqlClient.MySqlCommand(sqlstr, cnn)
         kdr = ksc.ExecuteReader

@@ -14,7 +14,7 @@ Namespace App.DataMonitor
             Dim startDate As DateTime
             ' This must run before any load, because RefreshData and the background fetch read
             ' _dbConnection.
-            ConfigureStore(_dbConnection, Maintenance.SetupHelpers.SessionCache)
+            ConfigureStore(_dbConnection, Maintenance.SetupHelpers.MySqlSettings)
             InvokeConfigureGridHeaders(Me)
             ' Stores the header height and row height as they are before InvokeFitLastRow
             ' runs.

@@ -17,7 +17,7 @@ Partial Class DataAccess2
     Shared Function TryReadDate(ByRef 执行时间 As DateTime) As Boolean
         Try
 
-            Dim conn As MySqlConnection = CType(SetupHelpers.SecondaryWorker.GetStoreValue(), MySqlConnection)
+            Dim conn As MySqlConnection = CType(SetupHelpers.MySqlStore.GetStoreValue(), MySqlConnection)
             Dim szcxsql As String = CStr(GetText(23996))
 
             Dim rz As MySqlDataReader
@@ -43,7 +43,7 @@ Partial Class DataAccess2
 
     Shared Function QueryByDateRange(ByVal 开始日期 As Object, ByVal 结束日期 As Object) As DataTable
 
-        Dim conn As MySqlConnection = CType(SetupHelpers.SecondaryWorker.GetStoreValue(), MySqlConnection)
+        Dim conn As MySqlConnection = CType(SetupHelpers.MySqlStore.GetStoreValue(), MySqlConnection)
         Dim sql As String()
         ReDim sql(4)
         sql(0) = CStr(GetText(24044))
@@ -84,7 +84,7 @@ Partial Class DataAccess2
 
         Dim rz As MySqlDataReader
         Dim cmd As MySqlCommand
-        Dim conn As MySqlConnection = CType(SetupHelpers.SecondaryWorker.GetStoreValue(), MySqlConnection)
+        Dim conn As MySqlConnection = CType(SetupHelpers.MySqlStore.GetStoreValue(), MySqlConnection)
 
         ' CLng throws on a non-numeric id before any command is built. A fractional id is rounded
         ' to a whole number.
@@ -104,7 +104,7 @@ Partial Class DataAccess2
 
         Dim rz As MySqlDataReader
         Dim cmd As MySqlCommand
-        Dim conn As MySqlConnection = CType(SetupHelpers.SecondaryWorker.GetStoreValue(), MySqlConnection)
+        Dim conn As MySqlConnection = CType(SetupHelpers.MySqlStore.GetStoreValue(), MySqlConnection)
 
         Dim wcsql As String = String.Concat(CStr(GetText(24226)), CStr(CLng(id)), CStr(GetText(3920)))
         cmd = New MySqlCommand(wcsql, conn)
@@ -126,7 +126,7 @@ Partial Class DataAccess2
         Dim rz As MySqlDataReader
         Dim cmd As MySqlCommand
         Dim 值 As Record = New Record
-        Dim conn As MySqlConnection = CType(SetupHelpers.SecondaryWorker.GetStoreValue(), MySqlConnection)
+        Dim conn As MySqlConnection = CType(SetupHelpers.MySqlStore.GetStoreValue(), MySqlConnection)
 
         Dim wcsql As String = String.Concat(CStr(GetText(24292)), CStr(CLng(id)), CStr(GetText(3920)))
         cmd = New MySqlCommand(wcsql, conn)
@@ -153,7 +153,7 @@ Partial Class DataAccess2
         Dim rz As MySqlDataReader
         Dim cmd As MySqlCommand
         Dim 值 As Record = New Record
-        Dim conn As MySqlConnection = CType(SetupHelpers.SecondaryWorker.GetStoreValue(), MySqlConnection)
+        Dim conn As MySqlConnection = CType(SetupHelpers.MySqlStore.GetStoreValue(), MySqlConnection)
 
         ' This uses the same leading text as ReadRecord but a different closing text. Only the
         ' first row read is used.
@@ -195,7 +195,7 @@ Partial Class DataAccess2
                                          New MySqlParameter(CStr(GetText(24602)), MySqlDbType.VarChar),
                                          New MySqlParameter(CStr(GetText(24614)), MySqlDbType.VarChar),
                                          New MySqlParameter(CStr(GetText(24626)), MySqlDbType.VarChar)}
-        Dim conn As MySqlConnection = CType(SetupHelpers.SecondaryWorker.GetStoreValue(), MySqlConnection)
+        Dim conn As MySqlConnection = CType(SetupHelpers.MySqlStore.GetStoreValue(), MySqlConnection)
         cmd = New MySqlCommand(wcsql, conn)
         If Not paras Is Nothing Then
             cmd.Parameters.AddRange(paras)

@@ -20,7 +20,7 @@ Namespace App.Database2
             Dim tableName As String
             Dim result As DataTable
 
-            connection = DirectCast(CreateConnection(Maintenance.SetupHelpers.SecondaryWorker), MySqlConnection) '连接到MySql客户端
+            connection = DirectCast(CreateConnection(Maintenance.SetupHelpers.MySqlStore), MySqlConnection) '连接到MySql客户端
             ' A VB array bound is the upper index, so (4) gives five slots, 0 to 4, all filled
             ' below.
             parts = New String(4) {}
@@ -78,7 +78,7 @@ Namespace App.Database2
             Dim sql As String
             Dim hasRow As Boolean
 
-            connection = DirectCast(CreateConnection(Maintenance.SetupHelpers.SecondaryWorker), MySqlConnection)
+            connection = DirectCast(CreateConnection(Maintenance.SetupHelpers.MySqlStore), MySqlConnection)
             ' The key is escaped before it is joined into the SQL text, since it is concatenated
             ' rather than bound as a parameter.
             sql = DirectCast(ConcatThree(GetText(25256), MySqlHelper.EscapeString(CStr(key)), GetText(3920)), String)
@@ -110,7 +110,7 @@ Namespace App.Database2
             Dim hasRow As Boolean
 
             record = New App.Timing.TimeRecord
-            connection = DirectCast(CreateConnection(Maintenance.SetupHelpers.SecondaryWorker), MySqlConnection)
+            connection = DirectCast(CreateConnection(Maintenance.SetupHelpers.MySqlStore), MySqlConnection)
             sql = DirectCast(ConcatThree(GetText(25322), MySqlHelper.EscapeString(CStr(key)), GetText(3920)), String)
             command = New MySqlCommand(sql, connection)
             reader = DirectCast(RunReader(command), MySqlDataReader)

@@ -14,7 +14,7 @@ Namespace App.Favorites
 
         Private Sub HandleFormLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
             Dim today As DateTime
-            ConfigureStore(_connection, SetupHelpers.SessionCache)
+            ConfigureStore(_connection, SetupHelpers.MySqlSettings)
             InvokeSetupColumns(Me)
             ' The header and template row heights are stored at load time.
             _headerHeight = GetColumnHeaderHeight(GetDataGridView1(Me))

@@ -47,11 +47,11 @@ Partial Class LoginForm
         If (MyTextBox1.Text.Trim <> "") And (MyTextBox2.Text.Trim <> "") Then
             ' The stored value is decoded with the same key string used to encode it below. It is
             ' compared with the current password exactly as typed, untrimmed.
-            If (SetupHelpers.ResolveValue(SetupHelpers.ReadTertiaryRegistryValue(), ResourceStrings.GetString(5744)) = MyTextBox3.Text) Then
+            If (SetupHelpers.Decrypt(SetupHelpers.ReadPassword(), ResourceStrings.GetString(5744)) = MyTextBox3.Text) Then
                 If (MyTextBox1.Text.Trim = MyTextBox2.Text.Trim) Then
                     ' The trimmed password is saved, so surrounding spaces never become part of
                     ' it.
-                    SetupHelpers.WriteTertiaryRegistryValue(SetupHelpers.InvokeValue(MyTextBox1.Text.Trim, ResourceStrings.GetString(5744)))
+                    SetupHelpers.WritePassword(SetupHelpers.Encrypt(MyTextBox1.Text.Trim, ResourceStrings.GetString(5744)))
                     Dim successDialog As New MessageDialog(ResourceStrings.GetString(12408), ResourceStrings.GetString(3438))
                     successDialog.ShowDialog()
                     Me.Close()

@@ -32,11 +32,11 @@ Namespace App.Login2
 
             Dim hasText As Boolean = (Me.MyTextBox1.Text <> "")
             If hasText Then
-                Dim isMatch As Boolean = (Me.MyTextBox1.Text = CStr(Maintenance.SetupHelpers.ResolveValue(Maintenance.SetupHelpers.ReadTertiaryRegistryValue(), ResourceTable.ResourceStrings.GetString(5744))))
+                Dim isMatch As Boolean = (Me.MyTextBox1.Text = CStr(Maintenance.SetupHelpers.Decrypt(Maintenance.SetupHelpers.ReadPassword(), ResourceTable.ResourceStrings.GetString(5744))))
                 If isMatch Then
                     ' Must be set before Close, or FormClosing cancels the close.
                     Me.isAuthorized = True
-                    Maintenance.SetupHelpers.WriteSecondaryRegistryValue(ResourceTable.ResourceStrings.GetString(3798))
+                    Maintenance.SetupHelpers.WriteLockFlag(ResourceTable.ResourceStrings.GetString(3798))
                     Me.Close()
                 Else
                     Me.Label3.Text = "请输入密码"

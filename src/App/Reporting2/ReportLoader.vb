@@ -9,7 +9,7 @@ Friend Class ReportLoader
 
     Public Shared Function BuildReportTable(ByVal time_start As Object, ByVal time_end As Object) As DataTable
         Dim conn As MySqlConnection
-        conn = SetupHelpers.SecondaryWorker.GetStoreValue()
+        conn = SetupHelpers.MySqlStore.GetStoreValue()
 
         Dim sql_str As String
         sql_str = ResourceTable.ResourceStrings.GetString(24898) & Format(CType(time_start, DateTimePicker).Value, ResourceTable.ResourceStrings.GetString(12484)) & ResourceTable.ResourceStrings.GetString(12730) & Format(CType(time_end, DateTimePicker).Value, ResourceTable.ResourceStrings.GetString(12484)) & ResourceTable.ResourceStrings.GetString(3920)
@@ -51,7 +51,7 @@ Friend Class ReportLoader
 
     Public Shared Function CheckExists(ByVal goods_id As Object) As Boolean
         Dim conn As MySqlConnection
-        conn = SetupHelpers.SecondaryWorker.GetStoreValue()
+        conn = SetupHelpers.MySqlStore.GetStoreValue()
 
         Dim sql_str As String
         sql_str = ResourceTable.ResourceStrings.GetString(24990) & "@goods_id" & ResourceTable.ResourceStrings.GetString(3920)
@@ -77,7 +77,7 @@ Friend Class ReportLoader
         record = New be.ReportRecord()
 
         Dim conn As MySqlConnection
-        conn = SetupHelpers.SecondaryWorker.GetStoreValue()
+        conn = SetupHelpers.MySqlStore.GetStoreValue()
 
         Dim sql_str As String
         sql_str = ResourceTable.ResourceStrings.GetString(25054) & "@goods_id" & ResourceTable.ResourceStrings.GetString(3920)

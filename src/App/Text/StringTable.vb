@@ -262,8 +262,8 @@ Partial Friend Class StringTable
             ' This is stored under the same keys the constructor reads, so the choice is kept for
             ' the next start.
             WriteSetting(Maintenance.SetupHelpers.InstallPath, LoadEntry(3804), LoadEntry(6350), FormatInt(Me.modeValue))
-            ' The new mode is also written as text to the Logger host.
-            StoreValue(Maintenance.SetupHelpers.Logger, FormatInt(Me.modeValue))
+            ' The new mode is also written as text to the notice host.
+            StoreValue(Maintenance.SetupHelpers.NoticeHost, FormatInt(Me.modeValue))
         End Set
     End Property
 

@@ -5,7 +5,7 @@ Namespace MainWindow
 
         Public Sub New()
             InitializeComponent()
-            AddHandler TabControl1.GetTabRegion, AddressOf awm
+            AddHandler TabControl1.GetTabRegion, AddressOf TabControl1_GetTabRegion
         End Sub
 
         '添加选项卡窗体各个模块变量
@@ -87,7 +87,7 @@ Namespace MainWindow
         ''' <summary>
         ''' Shapes each tab's outline: its left edge slants from the bottom corner up to the top.
         ''' </summary>
-        Private Sub awm(ByVal sender As Object, ByVal e As MdiTabControl.TabControl.GetTabRegionEventArgs)
+        Private Sub TabControl1_GetTabRegion(ByVal sender As Object, ByVal e As MdiTabControl.TabControl.GetTabRegionEventArgs)
             e.Points(1) = New Point(e.TabHeight - 2, 0)
         End Sub
 

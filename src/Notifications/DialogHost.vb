@@ -28,12 +28,12 @@ Namespace Notifications
         End Sub
 
         ''' <summary>Sends a text notice (the language mode) to every window.</summary>
-        Public Sub WriteLine(ByVal text As String)
+        Public Sub SendText(ByVal text As String)
             RaiseEvent ResultReturned(text)
         End Sub
 
         ''' <summary>Sends the saved skin name to every window, then asks them to refresh.</summary>
-        Public Sub aqv(ByVal text As String)
+        Public Sub SendSkinName(ByVal text As String)
             RaiseEvent ResultReturned(text)
             RaiseEvent CloseRequested(0)
         End Sub

@@ -39,7 +39,7 @@ Namespace App.Skinning
                     IniFiles.RecordReader.Write(Maintenance.SetupHelpers.InstallPath, ResourceTable.ResourceStrings.jsj(3804), ResourceTable.ResourceStrings.jsj(10224), sazh)
                     LoadImages(sazh)
                     LoadColors(sazh)
-                    Maintenance.SetupHelpers.NoticeHost.aqv(sazh)
+                    Maintenance.SetupHelpers.NoticeHost.SendSkinName(sazh)
                 End If
             End Set
         End Property

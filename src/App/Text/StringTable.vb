@@ -344,7 +344,7 @@ Partial Friend Class StringTable
     End Function
 
     Friend Shared Sub StoreValue(ByVal target As Object, ByVal value As Object)
-        CType(target, Notifications.DialogHost).WriteLine(DirectCast(value, String))
+        CType(target, Notifications.DialogHost).SendText(DirectCast(value, String))
     End Sub
 
     Friend Shared Function GetMode(ByVal table As Object) As Integer

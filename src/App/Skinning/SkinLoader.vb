@@ -1,7 +1,7 @@
 Namespace App.Skinning
     Partial Class SkinLoader '色调参数
 
-        Private sazh As String '名称
+        Private skinName As String '名称
         Private tupian2 As Image
         Private tupian1 As Image
         Private tupian3 As Image
@@ -15,49 +15,49 @@ Namespace App.Skinning
         Sub New()
             Bootstrap.Bootstrapper.jus()
             atf(Me)
-            sazh = IniFiles.RecordReader.Read(Maintenance.SetupHelpers.InstallPath, ResourceTable.ResourceStrings.jsj(3804), ResourceTable.ResourceStrings.jsj(10224), "")
+            skinName = IniFiles.RecordReader.Read(Maintenance.SetupHelpers.InstallPath, ResourceTable.ResourceStrings.jsj(3804), ResourceTable.ResourceStrings.jsj(10224), "")
             ' If no theme name is saved, the built-in default name is used.
-            If sazh = "" Then
-                sazh = ResourceTable.ResourceStrings.jsj(10244)
+            If skinName = "" Then
+                skinName = ResourceTable.ResourceStrings.jsj(10244)
             End If
-            ' sazh must already hold the theme name here, since LoadImage and ReadColor build
+            ' skinName must already hold the theme name here, since LoadImage and ReadColor build
             ' their paths from SavedValue.
-            LoadImages(sazh)
-            LoadColors(sazh)
+            LoadImages(skinName)
+            LoadColors(skinName)
         End Sub
 
         Property SavedValue() As String
             Get
-                Return sazh
+                Return skinName
             End Get
             Set(ByVal value As String)
                 ' Only a changed name is saved and reloaded. The name is assigned before the
                 ' reloads because the image and colour paths are built from SavedValue, not from
                 ' the argument.
                 If Me.SavedValue <> value Then
-                    sazh = value
-                    IniFiles.RecordReader.Write(Maintenance.SetupHelpers.InstallPath, ResourceTable.ResourceStrings.jsj(3804), ResourceTable.ResourceStrings.jsj(10224), sazh)
-                    LoadImages(sazh)
-                    LoadColors(sazh)
-                    Maintenance.SetupHelpers.NoticeHost.SendSkinName(sazh)
+                    skinName = value
+                    IniFiles.RecordReader.Write(Maintenance.SetupHelpers.InstallPath, ResourceTable.ResourceStrings.jsj(3804), ResourceTable.ResourceStrings.jsj(10224), skinName)
+                    LoadImages(skinName)
+                    LoadColors(skinName)
+                    Maintenance.SetupHelpers.NoticeHost.SendSkinName(skinName)
                 End If
             End Set
         End Property
 
-        Private Sub LoadImages(ByVal mz As String)
+        Private Sub LoadImages(ByVal name As String)
             tupian2 = LoadImage(ResourceTable.ResourceStrings.jsj(10252))
             tupian1 = LoadImage(ResourceTable.ResourceStrings.jsj(296))
             tupian3 = LoadImage(ResourceTable.ResourceStrings.jsj(10278))
         End Sub
 
-        Private Function LoadImage(ByVal mz As String) As Image
-            Dim lujing As String = Application.StartupPath & ResourceTable.ResourceStrings.jsj(10304) & Me.SavedValue & ResourceTable.ResourceStrings.jsj(3676) & mz & ResourceTable.ResourceStrings.jsj(10320)
+        Private Function LoadImage(ByVal name As String) As Image
+            Dim lujing As String = Application.StartupPath & ResourceTable.ResourceStrings.jsj(10304) & Me.SavedValue & ResourceTable.ResourceStrings.jsj(3676) & name & ResourceTable.ResourceStrings.jsj(10320)
             ' Dir returns an empty string when the file is missing. The built-in image for that
             ' name is used instead.
             If Dir(lujing, FileAttribute.Normal) <> "" Then
                 Return Image.FromFile(lujing)
             Else
-                Select Case mz
+                Select Case name
                     Case ResourceTable.ResourceStrings.jsj(10278)
                         Return Global.Resources.ImageResources.GetIcon2426()
                     Case ResourceTable.ResourceStrings.jsj(10252)
@@ -86,7 +86,7 @@ Namespace App.Skinning
             End Select
         End Function
 
-        Private Sub LoadColors(ByVal mz As String)
+        Private Sub LoadColors(ByVal name As String)
             Color1 = ReadColor(1)
             Color2 = ReadColor(2)
             Color3 = ReadColor(3)

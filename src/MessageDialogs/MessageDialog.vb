@@ -4,11 +4,11 @@ Friend Class MessageDialog
     Public Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
     Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
-    Private Sub mmiMouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Panel1.MouseDown, Label6.MouseDown
-        Dim ll As Boolean
+    Private Sub TitleBar_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Panel1.MouseDown, Label6.MouseDown
+        Dim canDrag As Boolean
         ' Only the left button drags, and never while maximized.
-        ll = e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized
-        If ll = True Then
+        canDrag = e.Button = MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized
+        If canDrag = True Then
             DragWindow()
         End If
     End Sub
@@ -36,25 +36,25 @@ Friend Class MessageDialog
     ''' Must mirror the handlers added in Load, or host notifications keep reaching, and holding,
     ''' the closed dialog.
     ''' </summary>
-    Private Sub ChuangKou_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
-        RemoveHandler Maintenance.SetupHelpers.NoticeHost.CloseRequested, AddressOf DWE
+    Private Sub MessageDialog_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        RemoveHandler Maintenance.SetupHelpers.NoticeHost.CloseRequested, AddressOf HostClose
         RemoveHandler Maintenance.SetupHelpers.NoticeHost.ResultReturned, AddressOf HostMessage
     End Sub
 
-    Private Sub ChuangKou_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        AddHandler Maintenance.SetupHelpers.NoticeHost.CloseRequested, AddressOf DWE
-        DLE()
+    Private Sub MessageDialog_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        AddHandler Maintenance.SetupHelpers.NoticeHost.CloseRequested, AddressOf HostClose
+        HandleClose()
         AddHandler Maintenance.SetupHelpers.NoticeHost.ResultReturned, AddressOf HostMessage
         MessageUpdated()
         Timer1.Enabled = True
 
     End Sub
 
-    Private Sub DWE(ByVal ID As Integer)
-        DLE()
+    Private Sub HostClose(ByVal code As Integer)
+        HandleClose()
     End Sub
 
-    Private Sub DLE()
+    Private Sub HandleClose()
 
     End Sub
 
@@ -73,7 +73,7 @@ Friend Class MessageDialog
     ''' <summary>
     ''' Runs once, 10 ms after Load, when the form is shown and Button1 can take focus.
     ''' </summary>
-    Private Sub Timer11_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         Me.Timer1.Enabled = False
         Me.Button1.Focus()
     End Sub

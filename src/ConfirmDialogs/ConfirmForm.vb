@@ -5,14 +5,14 @@ Friend Class ConfirmForm
     Public Declare Function SendMessage Lib "user32.dll" _
         (ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer 'API函数
 #End Region
-    Sub New(ByVal Aglm As String, Optional ByVal Aglm2 As String = "确认提示")
+    Sub New(ByVal text As String, Optional ByVal title As String = "确认提示")
         ' 此调用是设计器所必需的。
         InitializeComponent()
 
         ' 在 InitializeComponent() 调用之后添加任何初始化。
 
-        Me.Text = Aglm2
-        Me.Label1.Text = Aglm
+        Me.Text = title
+        Me.Label1.Text = text
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -58,14 +58,14 @@ Friend Class ConfirmForm
         IsConditionSatisfied = (e.Button = Windows.Forms.MouseButtons.Left) And (Not (Me.WindowState = FormWindowState.Maximized))
 
         If IsConditionSatisfied Then
-            Me_MouseMove()
+            DragWindow()
         End If
     End Sub
     ''' <summary>
     ''' 内部堆栈调用，用于窗体标题栏拖动
     ''' </summary>
     ''' <remarks>窗体移动及调整大小，通过模拟单击窗体的标题栏实现，兼容性较强。</remarks>
-    Private Sub Me_MouseMove()
+    Private Sub DragWindow()
         ' The pressed control still holds mouse capture; releasing it first lets the system move
         ' loop take over the mouse.
         ReleaseCapture()

@@ -61,13 +61,13 @@ Partial Friend Class MainForm
             ' No external DTDs or entities are fetched while loading.
             xmlDoc.XmlResolver = Nothing
             xmlDoc.Load(System.Windows.Forms.Application.StartupPath & "//Info.xml")
-            Dim gj As Xml.XmlNodeList
-            gj = xmlDoc.SelectNodes("//Information")
+            Dim nodes As Xml.XmlNodeList
+            nodes = xmlDoc.SelectNodes("//Information")
             ' A missing file, no Information node (Item(0) is Nothing) or invalid RTF all throw
             ' into the fallback.
             ' Mono's RichTextBox takes text without the RTF header as plain text where .NET refuses it.
-            If Not gj.Item(0).InnerText.StartsWith("{\rtf", StringComparison.Ordinal) Then Throw New ArgumentException()
-            RichTextBox1.Rtf = gj.Item(0).InnerText
+            If Not nodes.Item(0).InnerText.StartsWith("{\rtf", StringComparison.Ordinal) Then Throw New ArgumentException()
+            RichTextBox1.Rtf = nodes.Item(0).InnerText
 
         Catch ex As Exception
             Me.RichTextBox1.Text = "没有公告分享"

@@ -14,8 +14,8 @@ Partial Class LoginForm
     <DllImport("user32.dll")> Public Shared Function ReleaseCapture() As Boolean
     End Function
     <DllImport("user32.dll")> Public Shared Function SendMessage( _
-    ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer, _
-    ByVal p3 As Integer) As Integer
+    ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, _
+    ByVal lParam As Integer) As Integer
 
     End Function
     Private Sub 登陆_MouseDown(sender As Object, e As MouseEventArgs) Handles Panel1.MouseDown, Label6.MouseDown

@@ -3,7 +3,7 @@ Partial Friend Class MainForm
     Inherits SkinForm.CCWin.SkinMain
     Public Declare Function ReleaseCapture Lib "user32.dll" () As Boolean
     Public Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
-    Private Sub Panel3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseDown, Label6.MouseDown
+    Private Sub TitleBar_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseDown, Label6.MouseDown
         ' A maximized window is never dragged.
         If e.Button = MouseButtons.Left And Not Me.WindowState = FormWindowState.Maximized Then
             DragWindow()
@@ -20,7 +20,7 @@ Partial Friend Class MainForm
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
     End Sub
-    Private Sub PngButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' Both fields are compared trimmed, so whitespace-only input counts as empty and
         ' surrounding spaces are never saved.
         If Me.MyTextBox1.Text.Trim <> "" And Me.MyTextBox2.Text.Trim <> "" Then
@@ -38,11 +38,11 @@ Partial Friend Class MainForm
             fr.ShowDialog()
         End If
     End Sub
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub MainForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.FormBorderStyle = Windows.Forms.FormBorderStyle.FixedSingle
     End Sub
 
-    Private Sub Label6_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PngButton1.MouseClick
+    Private Sub PngButton1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PngButton1.MouseClick
         Me.Close()
     End Sub
 End Class

@@ -11,7 +11,7 @@ Namespace App
 #End Region
 
         Public Sub New()
-            Start(Me)
+            RegisterInstance(Me)
             Me.InitializeComponent()
         End Sub
 
@@ -50,7 +50,7 @@ Namespace App
         Private Sub PngButton1_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles PngButton1.MouseClick
             Me.Close()
         End Sub
-        Friend Shared Sub Start(ByVal o As Object)
+        Friend Shared Sub RegisterInstance(ByVal o As Object)
         End Sub
 
     End Class

@@ -14,7 +14,7 @@ Partial Friend Class MainForm
 
     Public Sub New()
 
-        AttachFormEvents(Me)
+        RegisterInstance(Me)
         xmlDoc = New Xml.XmlDocument
 
         ' 此调用是设计器所必需的。
@@ -84,7 +84,7 @@ Partial Friend Class MainForm
         Me.Close()
     End Sub
 
-    Friend Shared Sub AttachFormEvents(ByVal o As Object)
+    Friend Shared Sub RegisterInstance(ByVal o As Object)
     End Sub
 
 End Class

@@ -7,7 +7,7 @@ Namespace App.Login
 Partial Class LoginForm
     Inherits SkinForm.CCWin.SkinMain
     Public Sub New()
-        PrepareInstance(Me)
+        RegisterInstance(Me)
         InitializeComponent()
     End Sub
     '窗体拖动模块
@@ -73,7 +73,7 @@ Partial Class LoginForm
         Me.Close()
     End Sub
 
-    Friend Shared Sub PrepareInstance(ByVal o As Object)
+    Friend Shared Sub RegisterInstance(ByVal o As Object)
     End Sub
 
 End Class

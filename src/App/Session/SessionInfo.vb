@@ -17,7 +17,7 @@ Friend Partial Class SessionInfo
 
     Public Sub New()
         Refresh()
-        cqe(Me)
+        RegisterInstance(Me)
         Ticks = 0
         ' StartTime goes through text using a looked-up pattern, so it keeps only the parts that
         ' pattern writes; if the result can't be parsed back, the constructor throws.
@@ -66,7 +66,7 @@ Friend Partial Class SessionInfo
     Friend Shared Function IsDisabled() As Boolean
         Return False
     End Function
-    Friend Shared Sub cqe(ByVal o As Object)
+    Friend Shared Sub RegisterInstance(ByVal o As Object)
     End Sub
 
 End Class

@@ -14,7 +14,7 @@ Namespace App.Skinning
 
         Sub New()
             Bootstrap.Bootstrapper.jus()
-            atf(Me)
+            RegisterInstance(Me)
             skinName = IniFiles.RecordReader.Read(Maintenance.SetupHelpers.InstallPath, ResourceTable.ResourceStrings.jsj(3804), ResourceTable.ResourceStrings.jsj(10224), "")
             ' If no theme name is saved, the built-in default name is used.
             If skinName = "" Then
@@ -144,7 +144,7 @@ Namespace App.Skinning
             End Select
         End Function
 
-        Friend Shared Sub atf(ByVal o As Object)
+        Friend Shared Sub RegisterInstance(ByVal o As Object)
         End Sub
 
     End Class

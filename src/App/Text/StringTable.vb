@@ -6,7 +6,7 @@ Partial Friend Class StringTable
 
     Public Sub New()
         Initialize()
-        Attach(Me)
+        RegisterInstance(Me)
         ' Bounds are inclusive, so this is 3 by 401. Row 0 and index 0 stay empty. Rows 1 and 2
         ' hold the two languages and match the Mode values 1 and 2.
         Me.cells = New String(2, 400) {}
@@ -370,7 +370,7 @@ Partial Friend Class StringTable
         Return CType(values, String(,))(row, index)
     End Function
 
-    Friend Shared Sub Attach(ByVal o As Object)
+    Friend Shared Sub RegisterInstance(ByVal o As Object)
     End Sub
 
 End Class

@@ -79,7 +79,7 @@ Namespace MainWindow
             ' Val reads only a leading number, so empty or non-numeric text gives 0 and the timed
             ' login prompt stays off. This is the value the suggestion button writes before it
             ' shows the login form.
-            If Val(CStr(Maintenance.SetupHelpers.ReadLockFlag())) = 1 Then
+            If Val(Maintenance.SetupHelpers.ReadLockFlag()) = 1 Then
                 Timer3.Enabled = True
             End If
         End Sub
@@ -155,11 +155,11 @@ Namespace MainWindow
 
         Private Sub PngButtonLable7_Selected(ByVal sender As Object, ByVal e As EventArgs) Handles PngButtonLable7.Selected
             Dim value As String = ""
-            ' An empty result shows the AppUi form. Any other value stores a registry value and
+            ' An empty result shows the AppUi form. Any other value stores the lock flag and
             ' then shows the login form.
-            value = CStr(Maintenance.SetupHelpers.Decrypt(Maintenance.SetupHelpers.ReadPassword(), CStr(ResourceTable.ResourceStrings.jsj(5744))))
+            value = Maintenance.SetupHelpers.Decrypt(Maintenance.SetupHelpers.ReadPassword(), ResourceTable.ResourceStrings.jsj(5744))
             If value <> "" Then
-                Maintenance.SetupHelpers.WriteLockFlag(CStr(ResourceTable.ResourceStrings.jsj(10892)))
+                Maintenance.SetupHelpers.WriteLockFlag(ResourceTable.ResourceStrings.jsj(10892))
                 Dim login As New App.Login2.LoginForm
                 login.ShowDialog()
             Else

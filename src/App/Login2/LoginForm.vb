@@ -32,7 +32,7 @@ Namespace App.Login2
 
             Dim hasText As Boolean = (Me.MyTextBox1.Text <> "")
             If hasText Then
-                Dim isMatch As Boolean = (Me.MyTextBox1.Text = CStr(Maintenance.SetupHelpers.Decrypt(Maintenance.SetupHelpers.ReadPassword(), ResourceTable.ResourceStrings.GetString(5744))))
+                Dim isMatch As Boolean = (Me.MyTextBox1.Text = Maintenance.SetupHelpers.Decrypt(Maintenance.SetupHelpers.ReadPassword(), ResourceTable.ResourceStrings.GetString(5744)))
                 If isMatch Then
                     ' Must be set before Close, or FormClosing cancels the close.
                     Me.isAuthorized = True

@@ -214,7 +214,7 @@ Namespace DataEntry
                 Return
             End If
             ' Like the worker, this copies the fields by position.
-            Dim product As al.ProductInfo = New al.ProductInfo()
+            Dim product As App.Data.ProductInfo = New App.Data.ProductInfo()
             product.RecordDate = ParseDate(FormatValue(GetCurrentTime(), GetResourceString(12484)))
             product.ItemId = info.Title
             product.Title = info.Caption

@@ -71,14 +71,14 @@ Namespace Database
             Return result
         End Function
 
-        Public Shared Function ReadRecord(ByVal recordId As Object) As al.ProductInfo
+        Public Shared Function ReadRecord(ByVal recordId As Object) As App.Data.ProductInfo
             Dim ole As OleDbCommand
             Dim conn As OleDbConnection
             Dim sql As String
             Dim reader As OleDbDataReader
-            Dim temp, rowdetail As al.ProductInfo
+            Dim temp, rowdetail As App.Data.ProductInfo
             Dim reso As Boolean
-            temp = New al.ProductInfo()
+            temp = New App.Data.ProductInfo()
             conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             sql = LookupString(17816) & "?" & LookupString(3920)
             ole = New OleDbCommand(sql, conn)
@@ -137,7 +137,7 @@ Namespace Database
             If paramarr IsNot Nothing Then
                 ole.Parameters.AddRange(paramarr)
             End If
-            With CType(record, al.ProductInfo)
+            With CType(record, App.Data.ProductInfo)
                 paramarr(0).Value = .RecordDate
                 paramarr(1).Value = .ItemId
                 paramarr(2).Value = .Title
@@ -185,7 +185,7 @@ Namespace Database
             If paramarr IsNot Nothing Then
                 ole.Parameters.AddRange(paramarr)
             End If
-            With CType(record, al.ProductInfo)
+            With CType(record, App.Data.ProductInfo)
                 paramarr(0).Value = .RecordDate
                 paramarr(1).Value = .ItemId
                 paramarr(2).Value = .Title

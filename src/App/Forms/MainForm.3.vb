@@ -1,6 +1,6 @@
 Imports MessageDialogs
 Imports ConfirmDialogs
-Imports al
+Imports App.Data
 Imports App.Timing
 Imports Maintenance
 

@@ -1,8 +1,7 @@
 Imports App.Reporting
 Imports App.Timing
 Imports App.Widgets
-Imports bc
-Imports be
+Imports App.Data
 Imports bp
 
 Namespace App.Forms3

@@ -1,5 +1,5 @@
 Imports System.Text
-Imports App.Reporting2
+Imports App.Reporting
 Imports System.IO.Ports
 Imports MySql.Data.MySqlClient
 

@@ -1,4 +1,4 @@
-Namespace bc
+Namespace App.Data
     ''' <summary>The start page's data holder. The page creates one and reads no member of it.</summary>
     Friend Class DataSource
     End Class

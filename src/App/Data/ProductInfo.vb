@@ -1,4 +1,4 @@
-Namespace al
+Namespace App.Data
     ''' <summary>One product as the favourites and the history store it: its id, when it was recorded and its eleven grid columns.</summary>
     Friend Class ProductInfo
         Public Id As Long

@@ -4,7 +4,7 @@ Imports System.IO.Ports
 Imports MySql.Data.MySqlClient
 Imports Maintenance
 
-Namespace App.Reporting2
+Namespace App.Reporting
 Friend Class ReportLoader
 
     Public Shared Function BuildReportTable(ByVal time_start As Object, ByVal time_end As Object) As DataTable
@@ -72,9 +72,9 @@ Friend Class ReportLoader
         End If
     End Function
 
-    Public Shared Function ReadRecord(ByVal goods_id As Object) As be.ReportRecord
-        Dim record As be.ReportRecord
-        record = New be.ReportRecord()
+    Public Shared Function ReadRecord(ByVal goods_id As Object) As ReportRecord
+        Dim record As ReportRecord
+        record = New ReportRecord()
 
         Dim conn As MySqlConnection
         conn = SetupHelpers.MySqlStore.GetStoreValue()

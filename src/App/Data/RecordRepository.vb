@@ -17,16 +17,16 @@ Class RecordRepository
         dt = FillTable(sqlstr, tblName, cnn)
         Return dt
     End Function
-    Public Shared Function FillTable(sql, dat, cnn) As DataTable
-        Dim ksda As New MySql.Data.MySqlClient.MySqlDataAdapter
+    Public Shared Function FillTable(sql, tableName, cnn) As DataTable
+        Dim adapter As New MySql.Data.MySqlClient.MySqlDataAdapter
         Dim ds As New DataSet
         Dim dt As New DataTable
         Dim sqlstr As String = sql
-        Dim ksc As New MySql.Data.MySqlClient.MySqlCommand(sqlstr, cnn)
+        Dim command As New MySql.Data.MySqlClient.MySqlCommand(sqlstr, cnn)
         Try
-            ksda.SelectCommand = ksc
-            ksda.Fill(ds, CStr(dat))
-            dt = ds.Tables(CStr(dat))
+            adapter.SelectCommand = command
+            adapter.Fill(ds, CStr(tableName))
+            dt = ds.Tables(CStr(tableName))
             Return dt
         Catch ex As Exception
             Return dt
@@ -38,52 +38,52 @@ Class RecordRepository
         Dim flg As Boolean
         cnn = Maintenance.SetupHelpers.MySqlStore.GetStoreValue()
         sqlstr = ResourceTable.ResourceStrings.jsj(19260) & CStr(sql) & ResourceTable.ResourceStrings.jsj(3920)
-        Dim ksc As MySql.Data.MySqlClient.MySqlCommand
-        ksc = New MySql.Data.MySqlClient.MySqlCommand(sqlstr, cnn)
-        Dim kdr As MySql.Data.MySqlClient.MySqlDataReader
-        kdr = ksc.ExecuteReader
-        If kdr.Read Then
+        Dim command As MySql.Data.MySqlClient.MySqlCommand
+        command = New MySql.Data.MySqlClient.MySqlCommand(sqlstr, cnn)
+        Dim reader As MySql.Data.MySqlClient.MySqlDataReader
+        reader = command.ExecuteReader
+        If reader.Read Then
             flg = True
         Else
             flg = False
         End If
-        kdr.Close()
+        reader.Close()
         Return flg
     End Function
     Public Shared Function LoadRecord(sql) As App.Records.Record
         Dim cnn As MySql.Data.MySqlClient.MySqlConnection
         Dim sqlstr As String
-        Dim kds As App.Records.Record
-        Dim ksc As MySql.Data.MySqlClient.MySqlCommand
-        Dim kdr As MySql.Data.MySqlClient.MySqlDataReader
-        kds = New App.Records.Record()
+        Dim record As App.Records.Record
+        Dim command As MySql.Data.MySqlClient.MySqlCommand
+        Dim reader As MySql.Data.MySqlClient.MySqlDataReader
+        record = New App.Records.Record()
         cnn = Maintenance.SetupHelpers.MySqlStore.GetStoreValue()
         sqlstr = ResourceTable.ResourceStrings.jsj(19328) & CStr(sql) & ResourceTable.ResourceStrings.jsj(3920)
-        ksc = New MySql.Data.MySqlClient.MySqlCommand(sqlstr, cnn)
-        kdr = ksc.ExecuteReader
+        command = New MySql.Data.MySqlClient.MySqlCommand(sqlstr, cnn)
+        reader = command.ExecuteReader
         ' A NULL text column reads as "", as in a new Record; the reader is closed even when a
         ' conversion throws, so the shared connection can run the next command.
         Try
-            If kdr.Read Then
-                kds.Id = CLng(kdr.GetValue(0))
-                kds.CreatedAt = CDate(kdr.GetValue(1))
-                kds.Name = kdr.GetValue(2).ToString()
-                kds.Code = kdr.GetValue(3).ToString()
-                kds.Notes = kdr.GetValue(4).ToString()
-                kds.Weight = CDbl(kdr.GetValue(5))
-                kds.Price = CDbl(kdr.GetValue(6))
-                kds.Discount = CDbl(kdr.GetValue(7))
-                kds.Tax = CDbl(kdr.GetValue(8))
-                kds.Comment = kdr.GetValue(9).ToString()
-                kds.Remarks = kdr.GetValue(10).ToString()
-                kds.Description = kdr.GetValue(11).ToString()
-                kds.Reference = kdr.GetValue(12).ToString()
-                kds.Status = kdr.GetValue(13).ToString()
+            If reader.Read Then
+                record.Id = CLng(reader.GetValue(0))
+                record.CreatedAt = CDate(reader.GetValue(1))
+                record.Name = reader.GetValue(2).ToString()
+                record.Code = reader.GetValue(3).ToString()
+                record.Notes = reader.GetValue(4).ToString()
+                record.Weight = CDbl(reader.GetValue(5))
+                record.Price = CDbl(reader.GetValue(6))
+                record.Discount = CDbl(reader.GetValue(7))
+                record.Tax = CDbl(reader.GetValue(8))
+                record.Comment = reader.GetValue(9).ToString()
+                record.Remarks = reader.GetValue(10).ToString()
+                record.Description = reader.GetValue(11).ToString()
+                record.Reference = reader.GetValue(12).ToString()
+                record.Status = reader.GetValue(13).ToString()
             End If
         Finally
-            kdr.Close()
+            reader.Close()
         End Try
-        Return kds
+        Return record
     End Function
     Public Shared Function SaveRecord(ditl, cnn) As Boolean
         Dim cnscom As MySql.Data.MySqlClient.MySqlCommand

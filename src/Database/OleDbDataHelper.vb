@@ -5,7 +5,7 @@ Namespace Database
 
         Public Sub New()
             Bootstrap.Bootstrapper.jus()
-            cto(Me)
+            RegisterInstance(Me)
         End Sub
 
         Public Shared Function QueryByDateRange(ByVal startPicker As Object, ByVal endPicker As Object) As DataTable
@@ -339,7 +339,7 @@ Namespace Database
             Return result
         End Function
 
-        Friend Shared Sub cto(ByVal o As Object)
+        Friend Shared Sub RegisterInstance(ByVal o As Object)
         End Sub
 
         Friend Shared Function LookupString(ByVal id As Integer) As String

@@ -26,7 +26,7 @@ Partial Class ScheduleState
         '初始化常用数据结构
         InitializeServices()
         ' Runs only after shared services have started.
-        InitializeInstance(Me)
+        RegisterInstance(Me)
 
         Ticks = 0
 
@@ -69,7 +69,7 @@ Partial Class ScheduleState
         Return CDate(CStr(e))
     End Function
 
-    Friend Shared Sub InitializeInstance(ByVal o As Object)
+    Friend Shared Sub RegisterInstance(ByVal o As Object)
     End Sub
 
 End Class

@@ -5,7 +5,7 @@ Namespace App.Database2
 
         Public Sub New()
             Initialize()
-            AttachInstance(Me)
+            RegisterInstance(Me)
         End Sub
 
         ''' <summary>
@@ -211,7 +211,7 @@ Namespace App.Database2
             Return CDate(value)
         End Function
 
-        Friend Shared Sub AttachInstance(ByVal o As Object)
+        Friend Shared Sub RegisterInstance(ByVal o As Object)
         End Sub
 
     End Class

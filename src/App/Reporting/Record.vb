@@ -9,7 +9,7 @@ Partial Class Record
 
     Public Sub New()
         InitializeCache()
-        复制(Me)
+        RegisterInstance(Me)
         Id = 0
         ' Formatting the current time and parsing it back keeps only the parts of it that the
         ' shared format text holds.
@@ -26,7 +26,7 @@ Partial Class Record
     Friend Shared Function GetText(ByVal id As Integer) As Object
         Return ResourceTable.ResourceStrings.jsj(id)
     End Function
-    Friend Shared Sub 复制(ByVal o As Object)
+    Friend Shared Sub RegisterInstance(ByVal o As Object)
     End Sub
 
 End Class

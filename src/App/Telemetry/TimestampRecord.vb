@@ -19,7 +19,7 @@ Namespace App.Telemetry
             FlushPending()
             ' The object is registered before its fields are set, so its Object fields are still
             ' Nothing at that point.
-            Register(Me)
+            RegisterInstance(Me)
             Counter = 0L
             ' Round-tripping the current time through the stored format keeps only the parts that
             ' format writes. CDate parses using the current culture, so output it cannot read
@@ -59,7 +59,7 @@ Namespace App.Telemetry
             Return CDate(CStr(e))
         End Function
 
-        Friend Shared Sub Register(ByVal o As Object)
+        Friend Shared Sub RegisterInstance(ByVal o As Object)
         End Sub
 
     End Class

@@ -14,7 +14,7 @@ Friend Class DatabaseHelper
     ''' <param name="myEndDate"></param>
     ''' <returns></returns>
     Public Shared Function QueryDataTable(myStartDate, myEndDate) As DataTable
-        Dim queryString As String
+        Dim tableName As String
         Dim dt As DataTable
         Dim sqlStr(4) As String
         Dim ssql As String
@@ -26,8 +26,8 @@ Friend Class DatabaseHelper
         sqlStr(3) = Format(CType(myEndDate, DateTimePicker).Value, ResourceStrings.jsj(12484))
         sqlStr(4) = ResourceStrings.jsj(3920)
         ssql = sqlStr(0) & sqlStr(1) & sqlStr(2) & sqlStr(3) & sqlStr(4)
-        queryString = ResourceStrings.jsj(12748)
-        dt = FillDataTable(ssql, queryString, mydb)
+        tableName = ResourceStrings.jsj(12748)
+        dt = FillDataTable(ssql, tableName, mydb)
         Return dt
     End Function
 

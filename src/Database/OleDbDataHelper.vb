@@ -10,7 +10,7 @@ Namespace Database
 
         Public Shared Function QueryByDateRange(ByVal startPicker As Object, ByVal endPicker As Object) As DataTable
             Dim reso As DataTable
-            Dim mysql As String
+            Dim tableName As String
             Dim conn As OleDbConnection
             conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             Dim sqstr1 As String
@@ -21,8 +21,8 @@ Namespace Database
             strsql(3) = Format(CType(endPicker, DateTimePicker).Value, LookupString(12484))
             strsql(4) = LookupString(17746)
             sqstr1 = String.Concat(strsql)
-            mysql = LookupString(12748)
-            reso = FillTable(sqstr1, mysql, conn)
+            tableName = LookupString(12748)
+            reso = FillTable(sqstr1, tableName, conn)
             Return reso
         End Function
 

@@ -41,8 +41,8 @@ Public Class DataTests
         Assert.Throws(Of ArgumentException)(Function() oledb.TestConnection())
         Assert.Throws(Of ArgumentException)(Function() oledb.OpenWithCredentials(file, ""))
         Assert.Throws(Of ArgumentException)(Function() sqlServer.TestConnection())
-        Assert.False(sqlServer.TryClose())
         Assert.False(sqlServer.IsConnectionOpen())
+        Assert.False(sqlServer.TryClose())
         ' IsConnectionOpen only reports; TryClose closes.
         Dim mysqlStore As New AppSettings.SettingsStore(Storage.LoadMode.Database), accessStore As New AppSettings.SettingsStore(Storage.LoadMode.Database)
         mysqlStore.Configure(Maintenance.SetupHelpers.MySqlSettings)

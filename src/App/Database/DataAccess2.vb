@@ -63,7 +63,7 @@ Partial Class DataAccess2
     ''' Any failure while filling returns an empty new DataTable rather than Nothing, so callers see
     ''' an error the same way as zero rows.
     ''' </summary>
-    Shared Function LoadTable(ByVal sql As Object, ByVal sql1 As Object, ByVal conn As Object) As DataTable
+    Shared Function LoadTable(ByVal sql As Object, ByVal tableName As Object, ByVal conn As Object) As DataTable
 
         Dim adp As MySqlDataAdapter = New MySqlDataAdapter
         Dim ds As DataSet = New DataSet
@@ -72,8 +72,8 @@ Partial Class DataAccess2
         Dim cmdd As MySqlCommand = New MySqlCommand(CType(sql, String), CType(conn, MySqlConnection))
         Try
             adp.SelectCommand = cmdd
-            adp.Fill(ds, CStr(sql1))
-            table = ds.Tables(CStr(sql1))
+            adp.Fill(ds, CStr(tableName))
+            table = ds.Tables(CStr(tableName))
             Return table
         Catch ex As Exception
             Return table

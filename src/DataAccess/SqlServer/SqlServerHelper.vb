@@ -52,7 +52,7 @@ Namespace DataAccess.SqlServer
         ''' Closes Connection when it is open and returns True only in that case; False when none
         ''' exists or it is already closed.
         ''' </summary>
-        Public Function IsConnectionOpen() As Boolean
+        Public Function TryClose() As Boolean
             If Not Connection Is Nothing Then
                 If CType(Connection, SqlConnection).State = ConnectionState.Open Then
                     CType(Connection, SqlConnection).Close()
@@ -68,7 +68,7 @@ Namespace DataAccess.SqlServer
         ''' <summary>
         ''' Only reports whether Connection is open; it never closes it.
         ''' </summary>
-        Public Function TryClose() As Boolean
+        Public Function IsConnectionOpen() As Boolean
             If Not Connection Is Nothing Then
                 If CType(Connection, SqlConnection).State = ConnectionState.Open Then
                     Return True

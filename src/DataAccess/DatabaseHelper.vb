@@ -1,6 +1,6 @@
 Imports Microsoft.VisualBasic
 Imports MySql.Data.MySqlClient
-Imports App.Telemetry
+Imports App.Data
 Imports Maintenance
 Imports ResourceTable
 

@@ -1,4 +1,4 @@
-Namespace App.Telemetry
+Namespace App.Data
     Friend Partial Class TimestampRecord
         Public Counter As Long
         Public Timestamp As Date

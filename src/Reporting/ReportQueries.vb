@@ -87,7 +87,7 @@ Friend Class ReportQueries
         dr = objcmd.ExecuteReader()
         If dr.Read() Then
             Try
-                state.Ticks = CLng(dr.GetValue(0))
+                state.Id = CLng(dr.GetValue(0))
                 state.LastUpdated = CDate(dr.GetValue(1))
                 state.Label = CStr(dr.GetValue(2))
                 state.Caption = CStr(dr.GetValue(3))

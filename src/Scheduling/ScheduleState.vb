@@ -3,7 +3,7 @@ Partial Class ScheduleState
 
 #Region "列表数据结构"
 
-    Public Ticks As Long               '数据库中的 编号
+    Public Id As Long                  '数据库中的 编号
     Public LastUpdated As Date         '周期时间
     ''' <summary>
     ''' Declared without a type, so this and the other untyped fields are Object.
@@ -28,7 +28,7 @@ Partial Class ScheduleState
         ' Runs only after shared services have started.
         RegisterInstance(Me)
 
-        Ticks = 0
+        Id = 0
 
         ' Now is formatted with a resource-held pattern and parsed back, so only the parts that
         ' pattern prints survive; CDate reads it by current culture and throws on non-date text.

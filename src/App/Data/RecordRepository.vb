@@ -85,8 +85,8 @@ Class RecordRepository
         End Try
         Return record
     End Function
-    Public Shared Function SaveRecord(ditl, cnn) As Boolean
-        Dim cnscom As MySql.Data.MySqlClient.MySqlCommand
+    Public Shared Function SaveRecord(record, cnn) As Boolean
+        Dim command As MySql.Data.MySqlClient.MySqlCommand
         Dim parlist() As MySql.Data.MySqlClient.MySqlParameter
 
         Dim sql As String = ResourceTable.ResourceStrings.jsj(19520)
@@ -106,26 +106,26 @@ Class RecordRepository
         parlist(11) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(13640), MySql.Data.MySqlClient.MySqlDbType.VarChar)
         parlist(12) = New MySql.Data.MySqlClient.MySqlParameter(ResourceTable.ResourceStrings.jsj(19852), MySql.Data.MySqlClient.MySqlDbType.VarChar)
 
-        cnscom = New MySql.Data.MySqlClient.MySqlCommand(sql, cnn)
+        command = New MySql.Data.MySqlClient.MySqlCommand(sql, cnn)
         If parlist IsNot Nothing Then
-            cnscom.Parameters.AddRange(parlist)
+            command.Parameters.AddRange(parlist)
         End If
 
-        parlist(0).Value = CType(ditl, App.Records.Record).CreatedAt
-        parlist(1).Value = CType(ditl, App.Records.Record).Name
-        parlist(2).Value = CType(ditl, App.Records.Record).Code
-        parlist(3).Value = CType(ditl, App.Records.Record).Notes
-        parlist(4).Value = CType(ditl, App.Records.Record).Weight
-        parlist(5).Value = CType(ditl, App.Records.Record).Price
-        parlist(6).Value = CType(ditl, App.Records.Record).Discount
-        parlist(7).Value = CType(ditl, App.Records.Record).Tax
-        parlist(8).Value = CType(ditl, App.Records.Record).Comment
-        parlist(9).Value = CType(ditl, App.Records.Record).Remarks
-        parlist(10).Value = CType(ditl, App.Records.Record).Description
-        parlist(11).Value = CType(ditl, App.Records.Record).Reference
-        parlist(12).Value = CType(ditl, App.Records.Record).Status
+        parlist(0).Value = CType(record, App.Records.Record).CreatedAt
+        parlist(1).Value = CType(record, App.Records.Record).Name
+        parlist(2).Value = CType(record, App.Records.Record).Code
+        parlist(3).Value = CType(record, App.Records.Record).Notes
+        parlist(4).Value = CType(record, App.Records.Record).Weight
+        parlist(5).Value = CType(record, App.Records.Record).Price
+        parlist(6).Value = CType(record, App.Records.Record).Discount
+        parlist(7).Value = CType(record, App.Records.Record).Tax
+        parlist(8).Value = CType(record, App.Records.Record).Comment
+        parlist(9).Value = CType(record, App.Records.Record).Remarks
+        parlist(10).Value = CType(record, App.Records.Record).Description
+        parlist(11).Value = CType(record, App.Records.Record).Reference
+        parlist(12).Value = CType(record, App.Records.Record).Status
 
-        If cnscom.ExecuteNonQuery > 0 Then
+        If command.ExecuteNonQuery > 0 Then
             Return True
         End If
         Return False

@@ -112,7 +112,7 @@ Namespace Database
         End Function
 
         Public Shared Function SaveRecord(ByVal record As Object) As Boolean
-            Dim erroflag As Boolean
+            Dim saved As Boolean
             Dim ole As OleDbCommand
             Dim conn As OleDbConnection
             Dim param(11) As OleDbParameter
@@ -152,15 +152,15 @@ Namespace Database
                 paramarr(11).Value = .Url
             End With
             If ole.ExecuteNonQuery() > 0 Then
-                erroflag = True
+                saved = True
             Else
-                erroflag = False
+                saved = False
             End If
-            Return erroflag
+            Return saved
         End Function
 
         Public Shared Function UpdateRecord(ByVal record As Object) As Boolean
-            Dim erroflag As Boolean
+            Dim updated As Boolean
             Dim ole As OleDbCommand
             Dim conn As OleDbConnection
             Dim param(11) As OleDbParameter
@@ -200,11 +200,11 @@ Namespace Database
                 paramarr(11).Value = .Url
             End With
             If ole.ExecuteNonQuery() > 0 Then
-                erroflag = True
+                updated = True
             Else
-                erroflag = False
+                updated = False
             End If
-            Return erroflag
+            Return updated
         End Function
 
         Public Shared Function ClearOldRecords(ByVal beforeDate As Date, ByVal filterText As Object) As Boolean

@@ -27,8 +27,8 @@ Friend Class ReportLoader
         Dim ds As DataSet
         ds = New DataSet()
 
-        Dim da1 As DataTable
-        da1 = New DataTable()
+        Dim table As DataTable
+        table = New DataTable()
 
         Dim sql As String
         sql = sql_str
@@ -41,11 +41,11 @@ Friend Class ReportLoader
 
             da.Fill(ds, table_name)
 
-            da1 = ds.Tables(table_name)
+            table = ds.Tables(table_name)
 
-            FillTable = da1
+            FillTable = table
         Catch e As Exception
-            FillTable = da1
+            FillTable = table
         End Try
     End Function
 

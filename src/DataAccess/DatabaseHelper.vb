@@ -226,25 +226,25 @@ Friend Class DatabaseHelper
     ''' <summary>
     ''' 获取带有分页信息的数据集函数
     ''' </summary>
-    ''' <param name="pagecnt">页码</param><param name="pagesize">每页记录数</param><param name="MypageCount">返回的总页数</param><param name="MyRecordCount">返回的总记录数</param><param name="strwhere">数据查询条件语句</param><param name="mydatabase">数据库连接</param>
+    ''' <param name="pageIndex">页码</param><param name="pagesize">每页记录数</param><param name="MypageCount">返回的总页数</param><param name="MyRecordCount">返回的总记录数</param><param name="strwhere">数据查询条件语句</param><param name="mydatabase">数据库连接</param>
     ''' <returns></returns>
-    Public Shared Function FetchPagedTable(ByVal pagecnt As Integer, ByVal pagesize As Integer, ByRef MypageCount As Integer, ByRef MyRecordCount As Integer, ByVal strwhere As Object, ByVal mydatabase As Object) As DataTable
-        Return FetchPagedTableSafe(pagecnt, pagesize, MypageCount, MyRecordCount, strwhere, mydatabase)
+    Public Shared Function FetchPagedTable(ByVal pageIndex As Integer, ByVal pagesize As Integer, ByRef MypageCount As Integer, ByRef MyRecordCount As Integer, ByVal strwhere As Object, ByVal mydatabase As Object) As DataTable
+        Return FetchPagedTableSafe(pageIndex, pagesize, MypageCount, MyRecordCount, strwhere, mydatabase)
     End Function
 
     ''' <summary>
     ''' 获取带有分页信息的数据集函数，出错时返回Nothing
     ''' </summary>
-    ''' <param name="pagecnt">页码</param><param name="pagesize">每页记录数</param><param name="MypageCount">返回的总页数</param><param name="MyRecordCount">返回的总记录数</param><param name="strwhere">数据查询条件语句</param><param name="mydatabase">数据库连接</param>
+    ''' <param name="pageIndex">页码</param><param name="pagesize">每页记录数</param><param name="MypageCount">返回的总页数</param><param name="MyRecordCount">返回的总记录数</param><param name="strwhere">数据查询条件语句</param><param name="mydatabase">数据库连接</param>
     ''' <returns></returns>
-    Public Shared Function FetchPagedTableSafe(ByVal pagecnt As Integer, ByVal pagesize As Integer, ByRef MypageCount As Integer, ByRef MyRecordCount As Integer, ByVal strwhere As Object, ByVal mydatabase As Object) As DataTable
+    Public Shared Function FetchPagedTableSafe(ByVal pageIndex As Integer, ByVal pagesize As Integer, ByRef MypageCount As Integer, ByRef MyRecordCount As Integer, ByVal strwhere As Object, ByVal mydatabase As Object) As DataTable
         Dim dt As DataTable
         Dim strfield As String
         Try
             Dim strtable As String
             strtable = ResourceStrings.jsj(13668)
             strfield = ResourceStrings.jsj(13828)
-            dt = BuildPagedTable(pagecnt, pagesize, ResourceStrings.jsj(8654), strfield, strtable, strwhere, ResourceStrings.jsj(13944), MypageCount, MyRecordCount, mydatabase)
+            dt = BuildPagedTable(pageIndex, pagesize, ResourceStrings.jsj(8654), strfield, strtable, strwhere, ResourceStrings.jsj(13944), MypageCount, MyRecordCount, mydatabase)
         Catch ex As Exception
         End Try
         Return dt
@@ -253,7 +253,7 @@ Friend Class DatabaseHelper
     ''' <summary>
     ''' 获取带有分页信息的数据集函数；有条件、选择的列和排序的分页查询，并统计总数
     ''' </summary>
-    ''' <param name="pagecnt">页码</param>
+    ''' <param name="pageIndex">页码</param>
     ''' <param name="pagesize">每页记录数</param>
     ''' <param name="strKey">索引字段</param>
     ''' <param name="strfield">选择的列</param>
@@ -261,7 +261,7 @@ Friend Class DatabaseHelper
     ''' <param name="strwhere">数据查询条件语句</param>
     ''' <param name="strorder">排序字段</param><param name="mypagecount">返回的总页数</param><param name="recordcount">返回的总记录数</param><param name="databasename">数据库连接</param>
     ''' <returns></returns>
-    Public Shared Function BuildPagedTable(ByVal pagecnt As Integer, ByVal pagesize As Integer, ByVal strKey As Object, ByVal strfield As Object, ByVal strtable As Object, ByVal strwhere As Object,
+    Public Shared Function BuildPagedTable(ByVal pageIndex As Integer, ByVal pagesize As Integer, ByVal strKey As Object, ByVal strfield As Object, ByVal strtable As Object, ByVal strwhere As Object,
          ByVal strorder As Object, ByRef mypagecount As Integer, ByRef recordcount As Integer,
          ByVal databasename As Object) As DataTable
         Dim countcmd As MySqlCommand
@@ -276,7 +276,7 @@ Friend Class DatabaseHelper
         Dim skipCount As Integer
         Dim pageSql As String
         Dim idList As String
-        If (pagecnt < 1) Then pagecnt = 1
+        If (pageIndex < 1) Then pageIndex = 1
         If pagesize < 1 Then
             pagesize = 10
         End If
@@ -296,14 +296,14 @@ Friend Class DatabaseHelper
         Else
             mypagecount = recordcount \ pagesize
         End If
-        If pagecnt = 1 Then
+        If pageIndex = 1 Then
             firstSql = String.Format(ResourceStrings.jsj(14114), strfield, fromTable, strwhere, strorder, pagesize)
             pagecmd = New MySqlCommand(firstSql, mydb)
-        ElseIf pagecnt > mypagecount Then
+        ElseIf pageIndex > mypagecount Then
             lastSql = String.Format(ResourceStrings.jsj(14212), strfield, fromTable, ResourceStrings.jsj(14308), strorder, pagesize)
             pagecmd = New MySqlCommand(lastSql, mydb)
         Else
-            topCount = pagesize * pagecnt '指定了查询的最大记录数
+            topCount = pagesize * pageIndex '指定了查询的最大记录数
             skipCount = topCount - pagesize '指定开始的记录数
             idList = GetIdList(String.Format(ResourceStrings.jsj(14114), strKey, fromTable, strwhere, strorder, topCount), skipCount, databasename)
             pageSql = String.Format(ResourceStrings.jsj(14330), strfield, fromTable, strKey, idList, strorder)

@@ -9,7 +9,7 @@ Namespace Database
         End Sub
 
         Public Shared Function QueryByDateRange(ByVal startPicker As Object, ByVal endPicker As Object) As DataTable
-            Dim reso As DataTable
+            Dim result As DataTable
             Dim tableName As String
             Dim conn As OleDbConnection
             conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
@@ -22,8 +22,8 @@ Namespace Database
             strsql(4) = LookupString(17746)
             sqstr1 = String.Concat(strsql)
             tableName = LookupString(12748)
-            reso = FillTable(sqstr1, tableName, conn)
-            Return reso
+            result = FillTable(sqstr1, tableName, conn)
+            Return result
         End Function
 
         Public Shared Function FillTable(ByVal sqstr1 As Object, ByVal tableName As Object, ByVal conn As Object) As DataTable
@@ -54,14 +54,14 @@ Namespace Database
             Dim conn As OleDbConnection
             Dim reader As OleDbDataReader
             Dim sql As String
-            Dim reso As Boolean
+            Dim hasRow As Boolean
             conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             sql = LookupString(17752) & "?" & LookupString(3920)
             ole = New OleDbCommand(sql, conn)
             ole.Parameters.AddWithValue("?", recordId)
             reader = ole.ExecuteReader()
-            reso = reader.Read()
-            If reso Then
+            hasRow = reader.Read()
+            If hasRow Then
                 reader.Close()
                 result = True
             Else
@@ -77,15 +77,15 @@ Namespace Database
             Dim sql As String
             Dim reader As OleDbDataReader
             Dim temp, rowdetail As App.Data.ProductInfo
-            Dim reso As Boolean
+            Dim hasRow As Boolean
             temp = New App.Data.ProductInfo()
             conn = CType(Maintenance.SetupHelpers.AccessStore.GetStoreValue(), OleDbConnection)
             sql = LookupString(17816) & "?" & LookupString(3920)
             ole = New OleDbCommand(sql, conn)
             ole.Parameters.AddWithValue("?", recordId)
             reader = ole.ExecuteReader()
-            reso = reader.Read()
-            If reso Then
+            hasRow = reader.Read()
+            If hasRow Then
                 Try
                     temp.Id = CLng(reader.GetValue(0))
                     temp.RecordDate = CDate(reader.GetValue(1))

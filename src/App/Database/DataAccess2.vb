@@ -69,9 +69,9 @@ Partial Class DataAccess2
         Dim ds As DataSet = New DataSet
 
         Dim table As DataTable = New DataTable
-        Dim cmdd As MySqlCommand = New MySqlCommand(CType(sql, String), CType(conn, MySqlConnection))
+        Dim command As MySqlCommand = New MySqlCommand(CType(sql, String), CType(conn, MySqlConnection))
         Try
-            adp.SelectCommand = cmdd
+            adp.SelectCommand = command
             adp.Fill(ds, CStr(tableName))
             table = ds.Tables(CStr(tableName))
             Return table

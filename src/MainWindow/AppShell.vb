@@ -66,7 +66,7 @@ Namespace MainWindow
             ' The start page is opened once. Its flag keeps any later run of this code from adding
             ' a second tab.
             If Not Forms3ViewOpened Then
-                Dim startView As New App.Forms3.MainForm
+                Dim startView As New App.StartPage.MainForm
                 Forms3TabPage = TabControl1.TabPages.Add(startView)
                 Forms3ViewOpened = True
             End If

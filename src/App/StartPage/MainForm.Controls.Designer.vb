@@ -1,4 +1,4 @@
-Namespace App.Forms3
+Namespace App.StartPage
 Partial Class MainForm
     Inherits System.Windows.Forms.Form
 

@@ -1,4 +1,4 @@
-Namespace App.Forms3
+Namespace App.StartPage
     Partial Class MainForm
         Inherits System.Windows.Forms.Form
 
@@ -309,7 +309,7 @@ Namespace App.Forms3
             Me.CaptionLabel13.TabIndex = 1
             Me.CaptionLabel13.Text = GetCatalogItem(23260)
             'ContentPanel11
-            Me.ContentPanel11.BackgroundImage = GetResourceProvider()
+            Me.ContentPanel11.BackgroundImage = GetContentPanel11Image()
             Me.ContentPanel11.Controls.Add(Me.CaptionLabel12)
             Me.ContentPanel11.Controls.Add(Me.CaptionLabel11)
             Me.ContentPanel11.Dock = System.Windows.Forms.DockStyle.Fill
@@ -339,7 +339,7 @@ Namespace App.Forms3
             Me.CaptionLabel11.Text = GetCatalogItem(23306)
             'FooterPanel
             Me.FooterPanel.BackColor = System.Drawing.Color.Transparent
-            Me.FooterPanel.BackgroundImage = GetSourceItem()
+            Me.FooterPanel.BackgroundImage = GetFooterPanelImage()
             Me.FooterPanel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
             Me.FooterPanel.Location = New System.Drawing.Point(12, 10)
             Me.FooterPanel.Name = GetCatalogItem(12200)
@@ -347,13 +347,13 @@ Namespace App.Forms3
             Me.FooterPanel.TabIndex = 139
             'ImageButton8
             Me.ImageButton8.BackColor = System.Drawing.Color.Transparent
-            Me.ImageButton8.BackgroundImage = GetResourceOne()
-            Me.ImageButton8.PressedImage = GetResourceTwo()
+            Me.ImageButton8.BackgroundImage = GetImageButton8Image()
+            Me.ImageButton8.PressedImage = GetImageButton8PressedImage()
             Me.ImageButton8.Caption = GetCatalogItem(10736)
-            Me.ImageButton8.HoverImage = GetResourceThree()
+            Me.ImageButton8.HoverImage = GetImageButton8HoverImage()
             Me.ImageButton8.Opacity = 255
             Me.ImageButton8.TextColor = System.Drawing.Color.Black
-            Me.ImageButton8.NormalImage = GetResourceOne()
+            Me.ImageButton8.NormalImage = GetImageButton8Image()
             Me.ImageButton8.Cursor = System.Windows.Forms.Cursors.Hand
             Me.ImageButton8.Location = New System.Drawing.Point(143, 55)
             Me.ImageButton8.Name = GetCatalogItem(10576)
@@ -362,13 +362,13 @@ Namespace App.Forms3
             Me.ImageButton8.LabelHeight = 20
             'ImageButton7
             Me.ImageButton7.BackColor = System.Drawing.Color.Transparent
-            Me.ImageButton7.BackgroundImage = GetProvidedQz()
-            Me.ImageButton7.PressedImage = GetProvidedRb()
+            Me.ImageButton7.BackgroundImage = GetImageButton7Image()
+            Me.ImageButton7.PressedImage = GetImageButton7PressedImage()
             Me.ImageButton7.Caption = GetCatalogItem(10690)
-            Me.ImageButton7.HoverImage = GetProvidedRa()
+            Me.ImageButton7.HoverImage = GetImageButton7HoverImage()
             Me.ImageButton7.Opacity = 255
             Me.ImageButton7.TextColor = System.Drawing.Color.Black
-            Me.ImageButton7.NormalImage = GetProvidedQz()
+            Me.ImageButton7.NormalImage = GetImageButton7Image()
             Me.ImageButton7.Cursor = System.Windows.Forms.Cursors.Hand
             Me.ImageButton7.Location = New System.Drawing.Point(77, 55)
             Me.ImageButton7.Name = GetCatalogItem(10542)
@@ -377,13 +377,13 @@ Namespace App.Forms3
             Me.ImageButton7.LabelHeight = 20
             'ImageButton5
             Me.ImageButton5.BackColor = System.Drawing.Color.Transparent
-            Me.ImageButton5.BackgroundImage = GetProvidedQg()
-            Me.ImageButton5.PressedImage = GetProvidedQi()
+            Me.ImageButton5.BackgroundImage = GetImageButton5Image()
+            Me.ImageButton5.PressedImage = GetImageButton5PressedImage()
             Me.ImageButton5.Caption = GetCatalogItem(22830)
-            Me.ImageButton5.HoverImage = GetProvidedQh()
+            Me.ImageButton5.HoverImage = GetImageButton5HoverImage()
             Me.ImageButton5.Opacity = 255
             Me.ImageButton5.TextColor = System.Drawing.Color.Black
-            Me.ImageButton5.NormalImage = GetProvidedQg()
+            Me.ImageButton5.NormalImage = GetImageButton5Image()
             Me.ImageButton5.Cursor = System.Windows.Forms.Cursors.Hand
             Me.ImageButton5.Location = New System.Drawing.Point(77, 132)
             Me.ImageButton5.Name = GetCatalogItem(23320)
@@ -392,13 +392,13 @@ Namespace App.Forms3
             Me.ImageButton5.LabelHeight = 20
             'ImageButton4
             Me.ImageButton4.BackColor = System.Drawing.Color.Transparent
-            Me.ImageButton4.BackgroundImage = GetProvidedQc()
-            Me.ImageButton4.PressedImage = GetProvidedQe()
+            Me.ImageButton4.BackgroundImage = GetImageButton4Image()
+            Me.ImageButton4.PressedImage = GetImageButton4PressedImage()
             Me.ImageButton4.Caption = GetCatalogItem(10644)
-            Me.ImageButton4.HoverImage = GetProvidedQd()
+            Me.ImageButton4.HoverImage = GetImageButton4HoverImage()
             Me.ImageButton4.Opacity = 255
             Me.ImageButton4.TextColor = System.Drawing.Color.Black
-            Me.ImageButton4.NormalImage = GetProvidedQc()
+            Me.ImageButton4.NormalImage = GetImageButton4Image()
             Me.ImageButton4.Cursor = System.Windows.Forms.Cursors.Hand
             Me.ImageButton4.Location = New System.Drawing.Point(11, 55)
             Me.ImageButton4.Name = GetCatalogItem(23354)
@@ -407,13 +407,13 @@ Namespace App.Forms3
             Me.ImageButton4.LabelHeight = 20
             'ImageButton3
             Me.ImageButton3.BackColor = System.Drawing.Color.Transparent
-            Me.ImageButton3.BackgroundImage = GetProvidedOz()
-            Me.ImageButton3.PressedImage = GetProvidedPb()
+            Me.ImageButton3.BackgroundImage = GetImageButton3Image()
+            Me.ImageButton3.PressedImage = GetImageButton3PressedImage()
             Me.ImageButton3.Caption = GetCatalogItem(20672)
-            Me.ImageButton3.HoverImage = GetProvidedPa()
+            Me.ImageButton3.HoverImage = GetImageButton3HoverImage()
             Me.ImageButton3.Opacity = 255
             Me.ImageButton3.TextColor = System.Drawing.Color.Black
-            Me.ImageButton3.NormalImage = GetProvidedOz()
+            Me.ImageButton3.NormalImage = GetImageButton3Image()
             Me.ImageButton3.Cursor = System.Windows.Forms.Cursors.Hand
             Me.ImageButton3.Location = New System.Drawing.Point(11, 132)
             Me.ImageButton3.Name = GetCatalogItem(10744)
@@ -422,13 +422,13 @@ Namespace App.Forms3
             Me.ImageButton3.LabelHeight = 20
             'ImageButton2
             Me.ImageButton2.BackColor = System.Drawing.Color.Transparent
-            Me.ImageButton2.BackgroundImage = GetProvidedSz()
-            Me.ImageButton2.PressedImage = GetProvidedTb()
+            Me.ImageButton2.BackgroundImage = GetImageButton2Image()
+            Me.ImageButton2.PressedImage = GetImageButton2PressedImage()
             Me.ImageButton2.Caption = GetCatalogItem(23388)
-            Me.ImageButton2.HoverImage = GetProvidedTa()
+            Me.ImageButton2.HoverImage = GetImageButton2HoverImage()
             Me.ImageButton2.Opacity = 255
             Me.ImageButton2.TextColor = System.Drawing.Color.FromArgb(51, 128, 13)
-            Me.ImageButton2.NormalImage = GetProvidedSz()
+            Me.ImageButton2.NormalImage = GetImageButton2Image()
             Me.ImageButton2.Cursor = System.Windows.Forms.Cursors.Hand
             Me.ImageButton2.Location = New System.Drawing.Point(125, 19)
             Me.ImageButton2.Name = GetCatalogItem(10656)
@@ -436,20 +436,20 @@ Namespace App.Forms3
             Me.ImageButton2.TabIndex = 2
             Me.ImageButton2.LabelHeight = 20
             'ContentPanel10
-            Me.ContentPanel10.BackgroundImage = GetProvidedRx()
+            Me.ContentPanel10.BackgroundImage = GetContentPanel10Image()
             Me.ContentPanel10.Location = New System.Drawing.Point(98, 20)
             Me.ContentPanel10.Name = GetCatalogItem(23400)
             Me.ContentPanel10.Size = New System.Drawing.Size(10, 59)
             Me.ContentPanel10.TabIndex = 1
             'ImageButton1
             Me.ImageButton1.BackColor = System.Drawing.Color.Transparent
-            Me.ImageButton1.BackgroundImage = GetProvidedRs()
-            Me.ImageButton1.PressedImage = GetProvidedRu()
+            Me.ImageButton1.BackgroundImage = GetImageButton1Image()
+            Me.ImageButton1.PressedImage = GetImageButton1PressedImage()
             Me.ImageButton1.Caption = GetCatalogItem(23422)
-            Me.ImageButton1.HoverImage = GetProvidedRt()
+            Me.ImageButton1.HoverImage = GetImageButton1HoverImage()
             Me.ImageButton1.Opacity = 255
             Me.ImageButton1.TextColor = System.Drawing.Color.FromArgb(51, 128, 13)
-            Me.ImageButton1.NormalImage = GetProvidedRs()
+            Me.ImageButton1.NormalImage = GetImageButton1Image()
             Me.ImageButton1.Cursor = System.Windows.Forms.Cursors.Hand
             Me.ImageButton1.Location = New System.Drawing.Point(21, 19)
             Me.ImageButton1.Name = GetCatalogItem(10702)
@@ -458,13 +458,13 @@ Namespace App.Forms3
             Me.ImageButton1.LabelHeight = 20
             'ImageButton6
             Me.ImageButton6.BackColor = System.Drawing.Color.Transparent
-            Me.ImageButton6.BackgroundImage = GetProvidedPs()
-            Me.ImageButton6.PressedImage = GetProvidedPu()
+            Me.ImageButton6.BackgroundImage = GetImageButton6Image()
+            Me.ImageButton6.PressedImage = GetImageButton6PressedImage()
             Me.ImageButton6.Caption = ""
-            Me.ImageButton6.HoverImage = GetProvidedPt()
+            Me.ImageButton6.HoverImage = GetImageButton6HoverImage()
             Me.ImageButton6.Opacity = 255
             Me.ImageButton6.TextColor = System.Drawing.Color.White
-            Me.ImageButton6.NormalImage = GetProvidedPs()
+            Me.ImageButton6.NormalImage = GetImageButton6Image()
             Me.ImageButton6.Cursor = System.Windows.Forms.Cursors.Hand
             Me.ImageButton6.Enabled = False
             Me.ImageButton6.Location = New System.Drawing.Point(186, 8)
@@ -475,7 +475,7 @@ Namespace App.Forms3
             Me.ToolTip1.SetToolTip(Me.ImageButton6, GetCatalogItem(23468))
             'ContentPanel12
             Me.ContentPanel12.BackColor = System.Drawing.Color.Transparent
-            Me.ContentPanel12.BackgroundImage = GetProvidedPr()
+            Me.ContentPanel12.BackgroundImage = GetContentPanel12Image()
             Me.ContentPanel12.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
             Me.ContentPanel12.Dock = System.Windows.Forms.DockStyle.Left
             Me.ContentPanel12.Location = New System.Drawing.Point(0, 0)

@@ -4,7 +4,7 @@ Imports App.Widgets
 Imports App.Data
 Imports bp
 
-Namespace App.Forms3
+Namespace App.StartPage
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Friend Class MainForm
     Inherits System.Windows.Forms.Form
@@ -90,115 +90,115 @@ Partial Friend Class MainForm
         Return DirectCast(Resources.ImageResources.ResourceManager.GetObject("", Nothing), Image)
     End Function
 
-    Friend Shared Function GetResourceOne() As Image
+    Friend Shared Function GetImageButton8Image() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetResourceTwo() As Image
+    Friend Shared Function GetImageButton8PressedImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetResourceThree() As Image
+    Friend Shared Function GetImageButton8HoverImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetResourceProvider() As Image
+    Friend Shared Function GetContentPanel11Image() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetSourceItem() As Image
+    Friend Shared Function GetFooterPanelImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedOz() As Image
+    Friend Shared Function GetImageButton3Image() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedPa() As Image
+    Friend Shared Function GetImageButton3HoverImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedPb() As Image
+    Friend Shared Function GetImageButton3PressedImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedPr() As Image
+    Friend Shared Function GetContentPanel12Image() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedPs() As Image
+    Friend Shared Function GetImageButton6Image() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedPt() As Image
+    Friend Shared Function GetImageButton6HoverImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedPu() As Image
+    Friend Shared Function GetImageButton6PressedImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedQc() As Image
+    Friend Shared Function GetImageButton4Image() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedQd() As Image
+    Friend Shared Function GetImageButton4HoverImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedQe() As Image
+    Friend Shared Function GetImageButton4PressedImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedQg() As Image
+    Friend Shared Function GetImageButton5Image() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedQh() As Image
+    Friend Shared Function GetImageButton5HoverImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedQi() As Image
+    Friend Shared Function GetImageButton5PressedImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedQz() As Image
+    Friend Shared Function GetImageButton7Image() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedRa() As Image
+    Friend Shared Function GetImageButton7HoverImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedRb() As Image
+    Friend Shared Function GetImageButton7PressedImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedRs() As Image
+    Friend Shared Function GetImageButton1Image() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedRt() As Image
+    Friend Shared Function GetImageButton1HoverImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedRu() As Image
+    Friend Shared Function GetImageButton1PressedImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedRx() As Image
+    Friend Shared Function GetContentPanel10Image() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedSz() As Image
+    Friend Shared Function GetImageButton2Image() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedTa() As Image
+    Friend Shared Function GetImageButton2HoverImage() As Image
         Return GetMissingArt()
     End Function
 
-    Friend Shared Function GetProvidedTb() As Image
+    Friend Shared Function GetImageButton2PressedImage() As Image
         Return GetMissingArt()
     End Function
 

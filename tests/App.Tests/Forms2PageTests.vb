@@ -68,7 +68,7 @@ Public Class Forms2PageTests
     End Sub
 
     <Fact>
-    Public Sub APagingButtonReachesFetchProductWhichReadsTheAccessStore()
+    Public Sub APagingButtonReachesLoadProductPageWhichReadsTheAccessStore()
         Dim page = OpenPage(Today)
         Dim store = Maintenance.SetupHelpers.AccessStore
         Try

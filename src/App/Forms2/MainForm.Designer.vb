@@ -152,13 +152,13 @@ Namespace App.Forms2
             '
             Me.PngButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
             Me.PngButton.BackColor = System.Drawing.Color.White
-            Me.PngButton.BackgroundImage = GetProfileStore()
-            Me.PngButton.PressedImage = GetProfileStore()
+            Me.PngButton.BackgroundImage = GetSearchButtonImage()
+            Me.PngButton.PressedImage = GetSearchButtonImage()
             Me.PngButton.Caption = ""
-            Me.PngButton.HoverImage = GetProfileStore()
+            Me.PngButton.HoverImage = GetSearchButtonImage()
             Me.PngButton.Opacity = 255
             Me.PngButton.TintColor = System.Drawing.Color.White
-            Me.PngButton.NormalImage = GetProfileStore()
+            Me.PngButton.NormalImage = GetSearchButtonImage()
             Me.PngButton.Cursor = System.Windows.Forms.Cursors.Hand
             Me.PngButton.Location = New System.Drawing.Point(949, 13)
             Me.PngButton.Name = GetResourceString(4086)

@@ -39,7 +39,7 @@ Namespace App.Forms2
 
         Private Sub HandleRowsAdded(ByVal sender As Object, ByVal e As DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
             ' Numbers row headers from 1 but stops before the last row, which is the filler row
-            ' sized by SaveRows. With zero or one row nothing is numbered.
+            ' sized by FitFillerRow. With zero or one row nothing is numbered.
             For i As Integer = 0 To GetRowCount(GetRows(GetDataGridView(Me))) - 2
                 SetCellValue(GetHeaderCell(GetRowAt(GetRows(GetDataGridView(Me)), i)), (i + 1).ToString())
             Next
@@ -52,7 +52,7 @@ Namespace App.Forms2
             Next
         End Sub
 
-        Private Sub RefreshGrid(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.SelectionChanged
+        Private Sub ClearFillerSelection(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.SelectionChanged
             Try
                 ' Clears the selection when the selected row is the last row, which is the filler
                 ' row. Any exception, such as having no selected row, is swallowed and the
@@ -64,7 +64,7 @@ Namespace App.Forms2
             End Try
         End Sub
 
-        Private Sub SaveRows()
+        Private Sub FitFillerRow()
             Dim rowHeight As Integer
             Dim headerHeight As Integer
             Dim lastIndex As Integer
@@ -112,12 +112,12 @@ Namespace App.Forms2
             SetGridDataSource(GetDataGridView(Me), table)
         End Sub
 
-        Private Sub ShowStartupNotice(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
-            ' Sends the same string that FetchProduct treats as one page back.
-            InvokeEbd(Me, GetResourceString(20902))
+        Private Sub ShowPreviousPage(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+            ' Sends the same string that LoadProductPage treats as one page back.
+            InvokeLoadProductPage(Me, GetResourceString(20902))
         End Sub
 
-        Public Sub FetchProduct(ByVal mode As String)
+        Public Sub LoadProductPage(ByVal mode As String)
             Dim totalPages As Integer
             Dim recordCount As Integer
             Dim table As DataTable
@@ -175,26 +175,26 @@ Namespace App.Forms2
             End Try
         End Sub
 
-        Private Sub ShowStatusNotice(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
-            InvokeEbd(Me, GetResourceString(20910))
+        Private Sub ShowNextPage(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
+            InvokeLoadProductPage(Me, GetResourceString(20910))
         End Sub
 
-        Private Sub ShowCompletionNotice(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
-            InvokeEbd(Me, GetResourceString(20932))
+        Private Sub ShowEnteredPage(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
+            InvokeLoadProductPage(Me, GetResourceString(20932))
         End Sub
 
-        Private Sub BuildLookupParams(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CrystalButton1.MouseClick
+        Private Sub QueryDateRange(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CrystalButton1.MouseClick
             _lastValue = ""
             _elapsedTicks = 0
             ' Builds the date-range filter from both pickers. It is rebuilt on every click, before
             ' the busy check.
             _lastValue = ConcatAll(New String() {CStr(GetResourceString(21492)), CStr(FormatValue(GetDateTimePickerValue(GetStartDatePicker(Me)), GetResourceString(12484))), CStr(GetResourceString(14628)), CStr(FormatValue(GetDateTimePickerValue(GetEndDatePicker(Me)), GetResourceString(12484))), CStr(GetResourceString(14646))})
-            SetWorkerReportsProgress(GetSourceValue(Me), True)
-            SetWorkerSupportsCancellation(GetSourceValue(Me), True)
+            SetWorkerReportsProgress(GetBackgroundWorker(Me), True)
+            SetWorkerSupportsCancellation(GetBackgroundWorker(Me), True)
             ' A click while a load is running does not start a second run.
-            If Not IsWorkerBusy(GetSourceValue(Me)) Then
+            If Not IsWorkerBusy(GetBackgroundWorker(Me)) Then
                 SetVisible(GetProgressBar(Me), True)
-                RunWorker(GetSourceValue(Me))
+                RunWorker(GetBackgroundWorker(Me))
             End If
         End Sub
 
@@ -213,7 +213,7 @@ Namespace App.Forms2
                 SetTextBoxText(GetInputTextBox(Me), _currentPage.ToString())
                 SetLabelText(GetFooterLabel(Me), _pageIndex.ToString())
                 ' Judges emptiness by the grid's row count rather than by the table, and uses the
-                ' same button rules as FetchProduct.
+                ' same button rules as LoadProductPage.
                 If GetRowCount(GetRows(GetDataGridView(Me))) = 0 OrElse _pageIndex = 1 Then
                     SetControlEnabled(GetFirstButton(Me), False)
                     SetControlEnabled(GetSecondButton(Me), False)
@@ -233,7 +233,7 @@ Namespace App.Forms2
                 End If
             Catch ex As Exception
             End Try
-            ExecuteEba(Me)
+            InvokeFitFillerRow(Me)
             ' Sits outside the Try, so the progress bar is hidden even when setting up the buttons
             ' fails.
             SetVisible(GetProgressBar(Me), False)

@@ -15,14 +15,14 @@ Namespace App.Forms2
 Partial Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub ShowSaveDialog(sender As Object, e As MouseEventArgs) Handles CrystalButton2.MouseClick
+    Private Sub ShowDeleteDialog(sender As Object, e As MouseEventArgs) Handles CrystalButton2.MouseClick
         ' The confirm text joins resource fragments around the start and end picker values, so it
         ' changes as the pickers change.
         Dim dialog As New ConfirmForm(CStr(GetResourceString(21392)) & CStr(GetDateTimePickerValue(GetStartDatePicker(Me))) & CStr(GetResourceString(21412)) & CStr(GetDateTimePickerValue(GetEndDatePicker(Me))) & CStr(GetResourceString(21422)), CStr(GetResourceString(10880)))
         If ShowFormDialog(dialog) = DialogResult.OK Then
-            ' CheckValue runs only after the user confirms, and its result chooses which message
+            ' DeleteRange runs only after the user confirms, and its result chooses which message
             ' is shown.
-            If CheckValue(GetStartDatePicker(Me), GetEndDatePicker(Me)) Then
+            If DeleteRange(GetStartDatePicker(Me), GetEndDatePicker(Me)) Then
                 Dim info As New MessageDialog(CStr(GetResourceString(21364)), CStr(GetResourceString(3438)))
                 ShowFormDialog(info)
             Else
@@ -33,40 +33,40 @@ Partial Class MainForm
     End Sub
 
     Private Sub HandleEnterKey(sender As Object, e As KeyPressEventArgs) Handles TextBoxControl.KeyPress
-        ' ChrW(13) is the carriage return sent by Enter. The key is marked handled so the control
-        ' does not process it further.
-        If GetKeyChar(e) = ChrW(13) Then
+        ' ControlChars.Cr is the carriage return sent by Enter. The key is marked handled so the
+        ' control does not process it further.
+        If GetKeyChar(e) = ControlChars.Cr Then
             SetKeyHandled(e, True)
-            ExecuteEbn(Me)
+            InvokeSearchByKeyword(Me)
         End If
     End Sub
 
-    Private Sub HandleMouseRefresh(sender As Object, e As MouseEventArgs) Handles PngButton.MouseClick
-        ExecuteEbn(Me)
+    Private Sub HandleSearchClick(sender As Object, e As MouseEventArgs) Handles PngButton.MouseClick
+        InvokeSearchByKeyword(Me)
     End Sub
 
-    Private Sub InitializeState()
+    Private Sub SearchByKeyword()
         ' An empty keyword starts nothing and leaves the previous state untouched.
-        If CStr(GetHpqValue(GetCustomTextBox(Me))) <> "" Then
+        If CStr(GetDisplayedText(GetCustomTextBox(Me))) <> "" Then
             ' These are replaced before the busy check, so they change even when no new run
             ' starts.
             _lastValue = ""
             _elapsedTicks = 0
             ' The query text joins the keyword and both dates, each date formatted with the same
             ' resource format string.
-            _lastValue = CStr(GetResourceString(21036)) & CStr(GetHpqValue(GetCustomTextBox(Me))) & CStr(GetResourceString(21538)) & CStr(FormatValue(GetDateTimePickerValue(GetStartDatePicker(Me)), GetResourceString(12484))) & CStr(GetResourceString(14628)) & CStr(FormatValue(GetDateTimePickerValue(GetEndDatePicker(Me)), GetResourceString(12484))) & CStr(GetResourceString(14646))
+            _lastValue = CStr(GetResourceString(21036)) & CStr(GetDisplayedText(GetCustomTextBox(Me))) & CStr(GetResourceString(21538)) & CStr(FormatValue(GetDateTimePickerValue(GetStartDatePicker(Me)), GetResourceString(12484))) & CStr(GetResourceString(14628)) & CStr(FormatValue(GetDateTimePickerValue(GetEndDatePicker(Me)), GetResourceString(12484))) & CStr(GetResourceString(14646))
             ' Both flags are set on every call, before the worker is started.
-            SetWorkerReportsProgress(GetSourceValue(Me), True)
-            SetWorkerSupportsCancellation(GetSourceValue(Me), True)
+            SetWorkerReportsProgress(GetBackgroundWorker(Me), True)
+            SetWorkerSupportsCancellation(GetBackgroundWorker(Me), True)
             ' A second request while the worker is busy is dropped rather than queued.
-            If Not IsWorkerBusy(GetSourceValue(Me)) Then
+            If Not IsWorkerBusy(GetBackgroundWorker(Me)) Then
                 MyProgress1.Visible = True
-                RunWorker(GetSourceValue(Me))
+                RunWorker(GetBackgroundWorker(Me))
             End If
         End If
     End Sub
 
-    Private Sub UpdateProductPrice(sender As Object, e As EventArgs) Handles OpenProductMenuItem.Click
+    Private Sub OpenProductUrl(sender As Object, e As EventArgs) Handles OpenProductMenuItem.Click
         Dim url As String = ""
         ' The row index is held as Long but narrowed with CInt when the row is fetched.
         Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(DataGridView1))
@@ -97,9 +97,9 @@ Partial Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Same body as UpdateProductPrice, taking mouse arguments instead. Keep the two in step.
+    ''' Same body as OpenProductUrl, taking mouse arguments instead. Keep the two in step.
     ''' </summary>
-    Private Sub UpdateProductPriceOnClick(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseDoubleClick
+    Private Sub OpenProductUrlOnDoubleClick(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseDoubleClick
         Dim url As String = ""
         Dim rowIndex As Long = GetCellRowIndex(GetCurrentCell(DataGridView1))
         Try
@@ -107,7 +107,7 @@ Partial Class MainForm
         Catch ex As Exception
         End Try
         If url <> "" Then
-            ' Same licence check as UpdateProductPrice. Change the two together.
+            ' Same licence check as OpenProductUrl. Change the two together.
             If CType(SetupHelpers.Telemetry, TimeRecord).Description = CStr(GetResourceString(21124)) And CompareDates(CType(SetupHelpers.Telemetry, TimeRecord).EndTime, SetupHelpers.LastRunTime) > 0 Then
                 Try
                     StartProcess(url)
@@ -139,10 +139,7 @@ Partial Class MainForm
         RegisterInstance(e)
     End Sub
 
-    ''' <summary>
-    ''' Despite the name, this builds the form's controls by running InitializeComponent.
-    ''' </summary>
-    Friend Shared Sub ClearFormCache(e As Object)
+    Friend Shared Sub RunInitializeComponent(e As Object)
         DirectCast(e, MainForm).InitializeComponent()
     End Sub
 
@@ -233,7 +230,7 @@ Partial Class MainForm
         DirectCast(e, MainForm).Splitter2 = DirectCast(o, Splitter)
     End Sub
 
-    Friend Shared Sub InitializeToolTip(e As Object, o As Object)
+    Friend Shared Sub SetToolTip1(e As Object, o As Object)
         DirectCast(e, MainForm).ToolTip1 = DirectCast(o, ToolTip)
     End Sub
 
@@ -476,7 +473,7 @@ Partial Class MainForm
     Friend Shared Sub RegisterInstance(ByVal o As Object)
     End Sub
 
-    Friend Shared Function GetProfileStore() As Image
+    Friend Shared Function GetSearchButtonImage() As Image
         Return DirectCast(Global.Resources.ImageResources.ResourceManager.GetObject("", Nothing), Image)
     End Function
 
@@ -492,16 +489,16 @@ Partial Class MainForm
         DirectCast(e, MainForm).PopulateHeaders()
     End Sub
 
-    Friend Shared Sub InvokeEbd(e As Object, o As Object)
-        DirectCast(e, MainForm).FetchProduct(CStr(o))
+    Friend Shared Sub InvokeLoadProductPage(e As Object, o As Object)
+        DirectCast(e, MainForm).LoadProductPage(CStr(o))
     End Sub
 
-    Friend Shared Sub ExecuteEba(e As Object)
-        DirectCast(e, MainForm).SaveRows()
+    Friend Shared Sub InvokeFitFillerRow(e As Object)
+        DirectCast(e, MainForm).FitFillerRow()
     End Sub
 
-    Friend Shared Sub ExecuteEbn(e As Object)
-        DirectCast(e, MainForm).InitializeState()
+    Friend Shared Sub InvokeSearchByKeyword(e As Object)
+        DirectCast(e, MainForm).SearchByKeyword()
     End Sub
 
     ''' <summary>
@@ -516,11 +513,11 @@ Partial Class MainForm
         End With
     End Sub
 
-    Friend Shared Function CheckValue(e As Object, o As Object) As Boolean
+    Friend Shared Function DeleteRange(e As Object, o As Object) As Boolean
         Return Global.Database.OleDbDataHelper.RemoveRecord(e, o)
     End Function
 
-    Friend Shared Function GetHpqValue(e As Object) As Object
+    Friend Shared Function GetDisplayedText(e As Object) As Object
         Return DirectCast(e, HintTextBox).GetDisplayedText()
     End Function
 
@@ -568,7 +565,7 @@ Partial Class MainForm
         Return DirectCast(e, MainForm).Button3
     End Function
 
-    Friend Shared Function GetSourceValue(e As Object) As Object
+    Friend Shared Function GetBackgroundWorker(e As Object) As Object
         Return DirectCast(e, MainForm).BackgroundWorker1
     End Function
 

@@ -12,8 +12,8 @@ Namespace App.Forms2
             Dim pickedDate As DateTime
             InvokeInitialLoad(Me)
             ' Keeps the header height and template row height from the initial layout.
-            _cursorIndex = GetColumnHeadersHeight(GetDataGridView(Me))
-            _itemIndex = GetRowHeight(GetRowTemplate(GetDataGridView(Me)))
+            _headerHeight = GetColumnHeadersHeight(GetDataGridView(Me))
+            _rowHeight = GetRowHeight(GetRowTemplate(GetDataGridView(Me)))
             ApplyRowLayout(Me)
             pickedDate = ToDateValue(FormatValue(GetDateTimePickerValue(GetStartDatePicker(Me)), GetResourceString(20684)))
             ' Both pickers are built from the same formatted day, each with its own appended text.
@@ -145,7 +145,7 @@ Namespace App.Forms2
                     page = ParseInt(GetTextBoxText(GetInputTextBox(Me)))
                 End If
 
-                table = Global.Database.OleDbDataHelper.GetPagedTable(page, pageSize, totalPages, recordCount, _lastValue)
+                table = Global.Database.OleDbDataHelper.GetPagedTable(page, pageSize, totalPages, recordCount, _filterText)
 
                 ' No rows or a single page disables all three buttons. Page 1 disables only the
                 ' first, and the last page disables only the third.
@@ -184,11 +184,11 @@ Namespace App.Forms2
         End Sub
 
         Private Sub QueryDateRange(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CrystalButton1.MouseClick
-            _lastValue = ""
+            _filterText = ""
             _elapsedTicks = 0
             ' Builds the date-range filter from both pickers. It is rebuilt on every click, before
             ' the busy check.
-            _lastValue = ConcatAll(New String() {CStr(GetResourceString(21492)), CStr(FormatValue(GetDateTimePickerValue(GetStartDatePicker(Me)), GetResourceString(12484))), CStr(GetResourceString(14628)), CStr(FormatValue(GetDateTimePickerValue(GetEndDatePicker(Me)), GetResourceString(12484))), CStr(GetResourceString(14646))})
+            _filterText = ConcatAll(New String() {CStr(GetResourceString(21492)), CStr(FormatValue(GetDateTimePickerValue(GetStartDatePicker(Me)), GetResourceString(12484))), CStr(GetResourceString(14628)), CStr(FormatValue(GetDateTimePickerValue(GetEndDatePicker(Me)), GetResourceString(12484))), CStr(GetResourceString(14646))})
             SetWorkerReportsProgress(GetBackgroundWorker(Me), True)
             SetWorkerSupportsCancellation(GetBackgroundWorker(Me), True)
             ' A click while a load is running does not start a second run.
@@ -199,22 +199,22 @@ Namespace App.Forms2
         End Sub
 
         Private Sub HandleDoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-            _processedCount = 0
+            _recordCount = 0
             _currentPage = 1
-            _pageIndex = 0
-            _intervalMs = ToInt32Value(2000)
+            _pageCount = 0
+            _pageSize = ToInt32Value(2000)
             ' Runs on the worker thread and always loads page 1. Binding is passed back to the
-            ' control's thread through InvokeOnControl. _intervalMs is passed as the page size.
-            InvokeOnControl(Me, New EventHandler(AddressOf OnDataSourceEvent), New Object() {Global.Database.OleDbDataHelper.GetPagedTable(_currentPage, _intervalMs, _pageIndex, _processedCount, _lastValue), EventArgs.Empty})
+            ' control's thread through InvokeOnControl.
+            InvokeOnControl(Me, New EventHandler(AddressOf OnDataSourceEvent), New Object() {Global.Database.OleDbDataHelper.GetPagedTable(_currentPage, _pageSize, _pageCount, _recordCount, _filterText), EventArgs.Empty})
         End Sub
 
         Private Sub HandleWorkCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
             Try
                 SetTextBoxText(GetInputTextBox(Me), _currentPage.ToString())
-                SetLabelText(GetFooterLabel(Me), _pageIndex.ToString())
+                SetLabelText(GetFooterLabel(Me), _pageCount.ToString())
                 ' Judges emptiness by the grid's row count rather than by the table, and uses the
                 ' same button rules as LoadProductPage.
-                If GetRowCount(GetRows(GetDataGridView(Me))) = 0 OrElse _pageIndex = 1 Then
+                If GetRowCount(GetRows(GetDataGridView(Me))) = 0 OrElse _pageCount = 1 Then
                     SetControlEnabled(GetFirstButton(Me), False)
                     SetControlEnabled(GetSecondButton(Me), False)
                     SetControlEnabled(GetThirdButton(Me), False)
@@ -222,7 +222,7 @@ Namespace App.Forms2
                     SetControlEnabled(GetFirstButton(Me), False)
                     SetControlEnabled(GetSecondButton(Me), True)
                     SetControlEnabled(GetThirdButton(Me), True)
-                ElseIf _currentPage = _pageIndex Then
+                ElseIf _currentPage = _pageCount Then
                     SetControlEnabled(GetFirstButton(Me), True)
                     SetControlEnabled(GetSecondButton(Me), True)
                     SetControlEnabled(GetThirdButton(Me), False)

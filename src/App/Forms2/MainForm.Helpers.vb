@@ -50,11 +50,11 @@ Partial Class MainForm
         If CStr(GetDisplayedText(GetCustomTextBox(Me))) <> "" Then
             ' These are replaced before the busy check, so they change even when no new run
             ' starts.
-            _lastValue = ""
+            _filterText = ""
             _elapsedTicks = 0
             ' The query text joins the keyword and both dates, each date formatted with the same
             ' resource format string.
-            _lastValue = CStr(GetResourceString(21036)) & CStr(GetDisplayedText(GetCustomTextBox(Me))) & CStr(GetResourceString(21538)) & CStr(FormatValue(GetDateTimePickerValue(GetStartDatePicker(Me)), GetResourceString(12484))) & CStr(GetResourceString(14628)) & CStr(FormatValue(GetDateTimePickerValue(GetEndDatePicker(Me)), GetResourceString(12484))) & CStr(GetResourceString(14646))
+            _filterText = CStr(GetResourceString(21036)) & CStr(GetDisplayedText(GetCustomTextBox(Me))) & CStr(GetResourceString(21538)) & CStr(FormatValue(GetDateTimePickerValue(GetStartDatePicker(Me)), GetResourceString(12484))) & CStr(GetResourceString(14628)) & CStr(FormatValue(GetDateTimePickerValue(GetEndDatePicker(Me)), GetResourceString(12484))) & CStr(GetResourceString(14646))
             ' Both flags are set on every call, before the worker is started.
             SetWorkerReportsProgress(GetBackgroundWorker(Me), True)
             SetWorkerSupportsCancellation(GetBackgroundWorker(Me), True)
@@ -508,7 +508,7 @@ Partial Class MainForm
     Friend Shared Sub ApplyRowLayout(e As Object)
         With DirectCast(e, MainForm)
             .DataGridView1.Rows.Add()
-            .DataGridView1.Rows(0).Height = .DataGridView1.Height - ._cursorIndex
+            .DataGridView1.Rows(0).Height = .DataGridView1.Height - ._headerHeight
             .DataGridView1.Rows(0).ReadOnly = True
         End With
     End Sub

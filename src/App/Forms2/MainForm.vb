@@ -26,12 +26,12 @@ Partial Friend Class MainForm
     '不要使用代码编辑器修改它。
     Friend WithEvents OpenProductMenuItem As System.Windows.Forms.ToolStripMenuItem
 
-    Private _cursorIndex As Integer, _itemIndex As Integer
+    Private _headerHeight As Integer, _rowHeight As Integer
     ''' <summary>
-    ''' _intervalMs is in milliseconds, so 2000 is two seconds. _currentPage counts from 1, while
-    ''' _pageIndex starts at 0.
+    ''' _pageSize is in rows, so a page holds 2000 rows. _currentPage counts from 1, while
+    ''' _pageCount starts at 0.
     ''' </summary>
-    Private _lastValue As Object = "", _processedCount As Integer = 0, _currentPage As Integer = 1, _pageIndex As Integer = 0, _intervalMs As Integer = 2000, _elapsedTicks As Long
+    Private _filterText As Object = "", _recordCount As Integer = 0, _currentPage As Integer = 1, _pageCount As Integer = 0, _pageSize As Integer = 2000, _elapsedTicks As Long
 
     Sub New()
 

@@ -2,7 +2,7 @@ Imports MessageDialogs
 Imports ConfirmDialogs
 Imports Maintenance
 
-''' <summary>The product list page App.Forms.MainForm over the Access store (issue 5).</summary>
+''' <summary>The product list page App.Forms.MainForm over the Access store.</summary>
 Public Class FormsPageTests
 
     Private Shared Function OpenPage() As App.Forms.MainForm

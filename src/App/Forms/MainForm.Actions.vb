@@ -8,14 +8,14 @@ Namespace App.Forms
     Partial Friend Class MainForm
         Inherits Form
 
-        Private Sub OnAddFavoriteClick(sender As Object, e As MouseEventArgs) Handles CrystalButton2.MouseClick
+        Private Sub OnDeleteRangeClick(sender As Object, e As MouseEventArgs) Handles CrystalButton2.MouseClick
             ' The confirmation text embeds both picker dates so the user sees the exact range
             ' being acted on.
             Dim message As String = CStr(LookupResource(21392)) & CStr(DateTimePicker1.Value) & CStr(LookupResource(21412)) & CStr(DateTimePicker2.Value) & CStr(LookupResource(21422))
             Dim confirm As New ConfirmForm(message, CStr(LookupResource(10880)))
             If confirm.ShowDialog() = DialogResult.OK Then
-                ' Only the ValuesMatch result decides which outcome dialog appears.
-                If ValuesMatch(DateTimePicker1, DateTimePicker2) Then
+                ' Only the DeleteRange result decides which outcome dialog appears.
+                If DeleteRange(DateTimePicker1, DateTimePicker2) Then
                     Dim successDialog As New MessageDialog(CStr(LookupResource(21364)), CStr(LookupResource(3438)))
                     successDialog.ShowDialog()
                 Else
@@ -30,15 +30,15 @@ Namespace App.Forms
                 ' Marking the key handled keeps Enter from reaching the text box after it triggers
                 ' the refresh.
                 e.Handled = True
-                RefreshSummary()
+                SearchByKeyword()
             End If
         End Sub
 
-        Private Sub OnOpenProductClick(sender As Object, e As MouseEventArgs) Handles PngButton1.MouseClick
-            RefreshSummary()
+        Private Sub OnSearchClick(sender As Object, e As MouseEventArgs) Handles PngButton1.MouseClick
+            SearchByKeyword()
         End Sub
 
-        Private Sub RefreshSummary()
+        Private Sub SearchByKeyword()
             ' An empty keyword never starts a refresh.
             If MyTextBox1.GetDisplayedText() <> "" Then
                 _filterText = ""
@@ -57,7 +57,7 @@ Namespace App.Forms
             End If
         End Sub
 
-        Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles 打开商品网址ToolStripMenuItem.Click
+        Private Sub OnOpenProductUrlClick(sender As Object, e As EventArgs) Handles 打开商品网址ToolStripMenuItem.Click
             Dim url As String = ""
             Dim rowIndex As Long = DataGridView1.CurrentCellAddress.Y
             Try
@@ -111,7 +111,7 @@ Namespace App.Forms
             Return result
         End Function
 
-        Private Sub OnRefreshClick(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseDoubleClick
+        Private Sub OnGridDoubleClick(sender As Object, e As MouseEventArgs) Handles DataGridView1.MouseDoubleClick
             Dim url As String = ""
             Dim rowIndex As Long = DataGridView1.CurrentCellAddress.Y
             Try
@@ -136,7 +136,7 @@ Namespace App.Forms
             End If
         End Sub
 
-        Private Sub OnSubmitItem(sender As Object, e As EventArgs) Handles 添加收藏ToolStripMenuItem.Click
+        Private Sub OnAddFavoriteClick(sender As Object, e As EventArgs) Handles 添加收藏ToolStripMenuItem.Click
             Dim rowIndex As Long = DataGridView1.CurrentCellAddress.Y
             If rowIndex >= 0 Then
                 Dim info As New ProductInfo()
@@ -145,7 +145,7 @@ Namespace App.Forms
                 If info.ItemId <> "" Then
                     ' Licence test runs only after a row with a non-empty ItemId was read.
                     If DirectCast(SetupHelpers.Telemetry, TimeRecord).Description = CStr(LookupResource(21124)) And DateTime.Compare(DirectCast(SetupHelpers.Telemetry, TimeRecord).EndTime, SetupHelpers.LastRunTime) > 0 Then
-                        If IsValidEntry(info) Then
+                        If SaveRecord(info) Then
                             Dim successDialog As New MessageDialog(CStr(LookupResource(21176)), CStr(LookupResource(3438)))
                             successDialog.ShowDialog()
                         Else
@@ -165,11 +165,11 @@ Namespace App.Forms
             Return ResourceTable.ResourceStrings.jsj(e)
         End Function
 
-        Friend Shared Function ValuesMatch(e As Object, o As Object) As Boolean
+        Friend Shared Function DeleteRange(e As Object, o As Object) As Boolean
             Return Global.Reporting.ReportQueries.DeleteRecord(e, o)
         End Function
 
-        Friend Shared Function IsValidEntry(e As Object) As Boolean
+        Friend Shared Function SaveRecord(e As Object) As Boolean
             Return Global.Database.OleDbDataHelper.SaveRecord(e)
         End Function
     End Class

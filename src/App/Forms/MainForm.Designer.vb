@@ -12,8 +12,8 @@ Namespace App.Forms
             Me.MyProgress1 = New ProgressControls.ProgressControl()
             Me.DataGridView1 = New System.Windows.Forms.DataGridView()
             Me._middlePanel = New PanelControls.PanelControl()
-            Me._rightSplitter = New System.Windows.Forms.Splitter()
-            Me._rightPanel = New PanelControls.PanelControl()
+            Me._bottomSplitter = New System.Windows.Forms.Splitter()
+            Me._bottomPanel = New PanelControls.PanelControl()
             Me.Label9 = New System.Windows.Forms.Label()
             Me.Button3 = New System.Windows.Forms.Button()
             Me.Button2 = New System.Windows.Forms.Button()
@@ -25,13 +25,13 @@ Namespace App.Forms
             Me.CrystalButton1 = New Buttons.CrystalButton()
             Me.DateTimePicker2 = New System.Windows.Forms.DateTimePicker()
             Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker()
-            Me._leftSplitter = New System.Windows.Forms.Splitter()
-            Me._leftPanel = New PanelControls.PanelControl()
+            Me._topSplitter = New System.Windows.Forms.Splitter()
+            Me._topPanel = New PanelControls.PanelControl()
             Me.ContextMenuStrip1.SuspendLayout()
             CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
             Me._middlePanel.SuspendLayout()
-            Me._rightPanel.SuspendLayout()
-            Me._leftPanel.SuspendLayout()
+            Me._bottomPanel.SuspendLayout()
+            Me._topPanel.SuspendLayout()
             Me.SuspendLayout()
             '
             'ContextMenuStrip1
@@ -82,13 +82,13 @@ Namespace App.Forms
             Me._middlePanel.Size = New System.Drawing.Size(984, 474)
             Me._middlePanel.TabIndex = 9
             '
-            '_rightSplitter
+            '_bottomSplitter
             '
-            Me._rightSplitter.Dock = System.Windows.Forms.DockStyle.Bottom
-            Me._rightSplitter.Location = New System.Drawing.Point(0, 523)
-            Me._rightSplitter.Size = New System.Drawing.Size(984, 1)
-            Me._rightSplitter.TabIndex = 8
-            Me._rightSplitter.TabStop = False
+            Me._bottomSplitter.Dock = System.Windows.Forms.DockStyle.Bottom
+            Me._bottomSplitter.Location = New System.Drawing.Point(0, 523)
+            Me._bottomSplitter.Size = New System.Drawing.Size(984, 1)
+            Me._bottomSplitter.TabIndex = 8
+            Me._bottomSplitter.TabStop = False
             '
             'Label9
             '
@@ -130,17 +130,17 @@ Namespace App.Forms
             Me.Button1.Size = New System.Drawing.Size(63, 22)
             Me.Button1.TabIndex = 27
             '
-            '_rightPanel
+            '_bottomPanel
             '
-            Me._rightPanel.Controls.Add(Me.Label9)
-            Me._rightPanel.Controls.Add(Me.Button3)
-            Me._rightPanel.Controls.Add(Me.Button2)
-            Me._rightPanel.Controls.Add(Me.TextBox1)
-            Me._rightPanel.Controls.Add(Me.Button1)
-            Me._rightPanel.Dock = System.Windows.Forms.DockStyle.Bottom
-            Me._rightPanel.Location = New System.Drawing.Point(0, 524)
-            Me._rightPanel.Size = New System.Drawing.Size(984, 38)
-            Me._rightPanel.TabIndex = 7
+            Me._bottomPanel.Controls.Add(Me.Label9)
+            Me._bottomPanel.Controls.Add(Me.Button3)
+            Me._bottomPanel.Controls.Add(Me.Button2)
+            Me._bottomPanel.Controls.Add(Me.TextBox1)
+            Me._bottomPanel.Controls.Add(Me.Button1)
+            Me._bottomPanel.Dock = System.Windows.Forms.DockStyle.Bottom
+            Me._bottomPanel.Location = New System.Drawing.Point(0, 524)
+            Me._bottomPanel.Size = New System.Drawing.Size(984, 38)
+            Me._bottomPanel.TabIndex = 7
             '
             'PngButton1
             '
@@ -186,27 +186,27 @@ Namespace App.Forms
             Me.DateTimePicker1.Size = New System.Drawing.Size(104, 21)
             Me.DateTimePicker1.TabIndex = 158
             '
-            '_leftSplitter
+            '_topSplitter
             '
-            Me._leftSplitter.Dock = System.Windows.Forms.DockStyle.Top
-            Me._leftSplitter.Enabled = False
-            Me._leftSplitter.Location = New System.Drawing.Point(0, 48)
-            Me._leftSplitter.Size = New System.Drawing.Size(984, 1)
-            Me._leftSplitter.TabIndex = 6
-            Me._leftSplitter.TabStop = False
+            Me._topSplitter.Dock = System.Windows.Forms.DockStyle.Top
+            Me._topSplitter.Enabled = False
+            Me._topSplitter.Location = New System.Drawing.Point(0, 48)
+            Me._topSplitter.Size = New System.Drawing.Size(984, 1)
+            Me._topSplitter.TabIndex = 6
+            Me._topSplitter.TabStop = False
             '
-            '_leftPanel
+            '_topPanel
             '
-            Me._leftPanel.Controls.Add(Me.PngButton1)
-            Me._leftPanel.Controls.Add(Me.MyTextBox1)
-            Me._leftPanel.Controls.Add(Me.CrystalButton2)
-            Me._leftPanel.Controls.Add(Me.CrystalButton1)
-            Me._leftPanel.Controls.Add(Me.DateTimePicker2)
-            Me._leftPanel.Controls.Add(Me.DateTimePicker1)
-            Me._leftPanel.Dock = System.Windows.Forms.DockStyle.Top
-            Me._leftPanel.Location = New System.Drawing.Point(0, 0)
-            Me._leftPanel.Size = New System.Drawing.Size(984, 48)
-            Me._leftPanel.TabIndex = 5
+            Me._topPanel.Controls.Add(Me.PngButton1)
+            Me._topPanel.Controls.Add(Me.MyTextBox1)
+            Me._topPanel.Controls.Add(Me.CrystalButton2)
+            Me._topPanel.Controls.Add(Me.CrystalButton1)
+            Me._topPanel.Controls.Add(Me.DateTimePicker2)
+            Me._topPanel.Controls.Add(Me.DateTimePicker1)
+            Me._topPanel.Dock = System.Windows.Forms.DockStyle.Top
+            Me._topPanel.Location = New System.Drawing.Point(0, 0)
+            Me._topPanel.Size = New System.Drawing.Size(984, 48)
+            Me._topPanel.TabIndex = 5
             '
             'MainForm
             '
@@ -214,17 +214,17 @@ Namespace App.Forms
             Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
             Me.ClientSize = New System.Drawing.Size(984, 562)
             Me.Controls.Add(Me._middlePanel)
-            Me.Controls.Add(Me._rightSplitter)
-            Me.Controls.Add(Me._rightPanel)
-            Me.Controls.Add(Me._leftSplitter)
-            Me.Controls.Add(Me._leftPanel)
+            Me.Controls.Add(Me._bottomSplitter)
+            Me.Controls.Add(Me._bottomPanel)
+            Me.Controls.Add(Me._topSplitter)
+            Me.Controls.Add(Me._topPanel)
             Me.ContextMenuStrip1.ResumeLayout(False)
             CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
             Me._middlePanel.ResumeLayout(False)
-            Me._rightPanel.ResumeLayout(False)
-            Me._rightPanel.PerformLayout()
-            Me._leftPanel.ResumeLayout(False)
-            Me._leftPanel.PerformLayout()
+            Me._bottomPanel.ResumeLayout(False)
+            Me._bottomPanel.PerformLayout()
+            Me._topPanel.ResumeLayout(False)
+            Me._topPanel.PerformLayout()
             Me.ResumeLayout(False)
 
         End Sub

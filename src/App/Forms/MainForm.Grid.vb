@@ -14,8 +14,8 @@ Partial Class MainForm
                 ByVal e As System.EventArgs) Handles Me.Load
         Dim 日期 As Date
         SetupColumnHeaders()
-        _pageIndex = Me.DataGridView1.ColumnHeadersHeight
-        _columnCount = Me.DataGridView1.RowTemplate.Height
+        _headerHeight = Me.DataGridView1.ColumnHeadersHeight
+        _rowHeight = Me.DataGridView1.RowTemplate.Height
         InitializeView()
         日期 = CDate(Format(Me.DateTimePicker1.Value, LookupResource(20684)))
         ' Both pickers are built from the same date text 日期, each with its own suffix.
@@ -43,7 +43,7 @@ Partial Class MainForm
     Private Sub InitializeView()
         ' Before any data is bound the grid holds only the read-only filler row.
         Me.DataGridView1.Rows.Add()
-        Me.DataGridView1.Rows(0).Height = Me.DataGridView1.Height - _pageIndex
+        Me.DataGridView1.Rows(0).Height = Me.DataGridView1.Height - _headerHeight
         Me.DataGridView1.Rows(0).ReadOnly = True
     End Sub
     Private Sub HandleRowsAdded(ByVal sender As System.Object, _
@@ -65,7 +65,7 @@ Partial Class MainForm
             Me.DataGridView1.Rows(i).HeaderCell.Value = (i + 1).ToString()
         Next
     End Sub
-    Private Sub SaveCurrentRow(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView1.SelectionChanged
+    Private Sub ClearFillerSelection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView1.SelectionChanged
         Try
             ' Selecting the filler row clears the selection. With nothing selected,
             ' SelectedRows(0) throws and the Catch ignores it.
@@ -78,7 +78,7 @@ Partial Class MainForm
         End Try
 
     End Sub
-    Private Sub FillGridCells()
+    Private Sub FitFillerRow()
         Dim 行高 As Integer
         Dim 表头高 As Integer
         Dim 末行 As Integer
@@ -116,7 +116,7 @@ Partial Class MainForm
         Me.DataGridView1.DataSource = dt
     End Sub
 
-    Private Sub ShowInfoMessage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub ShowPreviousPage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         LoadProductPage(LookupResource(20902))
     End Sub
 
@@ -175,16 +175,16 @@ Partial Class MainForm
 
     End Sub
 
-    Private Sub ShowWarning(ByVal sender As System.Object, _
+    Private Sub ShowNextPage(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles Button3.Click
 
         LoadProductPage(LookupResource(20910))
     End Sub
-    Private Sub ShowNotice(ByVal sender As System.Object, _
+    Private Sub ShowEnteredPage(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles Button2.Click
         LoadProductPage(LookupResource(20932))
     End Sub
-    Private Sub HandleGridMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CrystalButton1.MouseClick
+    Private Sub QueryDateRange(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CrystalButton1.MouseClick
         _filterText = ""
         _lastRefreshTicks = 0
         _filterText = LookupResource(21302) & Format(Me.DateTimePicker1.Value, LookupResource(12484)) & LookupResource(14628) & Format(Me.DateTimePicker2.Value, LookupResource(12484)) & LookupResource(14646)
@@ -200,27 +200,27 @@ Partial Class MainForm
 
     Private Sub RunPageWorker(ByVal sender As System.Object, _
               ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        _loadState = 0
+        _recordCount = 0
         _currentPage = 1
-        _retryCount = 0
+        _pageCount = 0
         _pageSize = 2000
         ' Runs on the worker thread, so the grid is only touched through Me.Invoke on the UI
         ' thread. _pageSize must stay equal to 每页 in LoadProductPage (2000) or the two loading
         ' paths would page differently.
-        Me.Invoke(New EventHandler(AddressOf BindGridData), New Object() {Global.Reporting.ReportQueries.QueryPage(_currentPage, _pageSize, _retryCount, _loadState, _filterText), EventArgs.Empty})
+        Me.Invoke(New EventHandler(AddressOf BindGridData), New Object() {Global.Reporting.ReportQueries.QueryPage(_currentPage, _pageSize, _pageCount, _recordCount, _filterText), EventArgs.Empty})
     End Sub
     Private Sub HandleWorkerCompleted(ByVal sender As System.Object, _
   ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
         Try
 
             ' RunWorkerCompleted is raised on the UI thread, so controls can be set directly here,
-            ' after the worker has written _currentPage and _retryCount.
+            ' after the worker has written _currentPage and _pageCount.
             Me.TextBox1.Text = _currentPage.ToString()
-            Me.Label9.Text = _retryCount.ToString()
+            Me.Label9.Text = _pageCount.ToString()
 
             ' Zero rows or a single page disables all three buttons. Otherwise Button1 is off only
             ' on the first page and Button3 only on the last.
-            If Me.DataGridView1.Rows.Count = 0 OrElse _retryCount = 1 Then
+            If Me.DataGridView1.Rows.Count = 0 OrElse _pageCount = 1 Then
                 Me.Button1.Enabled = False
                 Me.Button2.Enabled = False
                 Me.Button3.Enabled = False
@@ -228,7 +228,7 @@ Partial Class MainForm
                 Me.Button1.Enabled = False
                 Me.Button2.Enabled = True
                 Me.Button3.Enabled = True
-            ElseIf _currentPage = _retryCount Then
+            ElseIf _currentPage = _pageCount Then
                 Me.Button1.Enabled = True
                 Me.Button2.Enabled = True
                 Me.Button3.Enabled = False
@@ -239,7 +239,7 @@ Partial Class MainForm
             End If
         Catch ex As Exception
         End Try
-        FillGridCells()
+        FitFillerRow()
         Me.MyProgress1.Visible = False
     End Sub
 End Class

@@ -30,11 +30,11 @@ Partial Friend Class MainForm
     ''' A WithEvents field attaches its Handles-clause handlers only when it is assigned, and
     ''' detaches them when it is reassigned or set to Nothing.
     ''' </summary>
-    Friend WithEvents _leftPanel As PanelControls.PanelControl
-    Friend WithEvents _leftSplitter As System.Windows.Forms.Splitter
+    Friend WithEvents _topPanel As PanelControls.PanelControl
+    Friend WithEvents _topSplitter As System.Windows.Forms.Splitter
     Friend WithEvents _middlePanel As PanelControls.PanelControl
-    Friend WithEvents _rightSplitter As System.Windows.Forms.Splitter
-    Friend WithEvents _rightPanel As PanelControls.PanelControl
+    Friend WithEvents _bottomSplitter As System.Windows.Forms.Splitter
+    Friend WithEvents _bottomPanel As PanelControls.PanelControl
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents _endDateLabel As System.Windows.Forms.Label
     Friend WithEvents DateTimePicker2 As System.Windows.Forms.DateTimePicker
@@ -57,12 +57,12 @@ Partial Friend Class MainForm
     Friend WithEvents _deleteMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 #Region "字段"
-    Private _pageIndex As Integer
-    Private _columnCount As Integer
+    Private _headerHeight As Integer
+    Private _rowHeight As Integer
     Private _filterText As Object = ""
-    Private _loadState As Integer = 0
+    Private _recordCount As Integer = 0
     Private _currentPage As Integer = 1
-    Private _retryCount As Integer = 0
+    Private _pageCount As Integer = 0
     Private _pageSize As Integer = 2000
     Private _lastRefreshTicks As Long = 0
 #End Region

@@ -9,10 +9,10 @@ Partial Friend Class MainForm
         Try
             ' Only on explicit disposal; from the finalizer (disposing False) other managed
             ' objects must not be touched. Nothing is done when no handle was stored.
-            If disposing AndAlso Not _resourceHandle Is Nothing Then
+            If disposing AndAlso Not _components Is Nothing Then
                 ' The field is typed Object, so this call is late-bound: whatever is stored here
                 ' must expose Dispose, or a runtime error is raised.
-                _resourceHandle.Dispose()
+                _components.Dispose()
             End If
         Finally
             ' Runs even if disposing the handle throws, so the form's own components are still
@@ -20,7 +20,7 @@ Partial Friend Class MainForm
             MyBase.Dispose(disposing)
         End Try
     End Sub
-    Private _resourceHandle As Object
+    Private _components As Object
     '注意: 以下过程是 Windows 窗体设计器所必需的
     '可以使用 Windows 窗体设计器修改它。
     '不要使用代码编辑器修改它。

@@ -4,12 +4,12 @@ Namespace App.StartPage
 
         <System.Diagnostics.DebuggerStepThrough()>
         Private Sub InitializeComponent()
-            Me._resourceHandle = New System.ComponentModel.Container()
+            Me._components = New System.ComponentModel.Container()
             Me.Divider1 = New System.Windows.Forms.Splitter()
             Me.BackgroundWorker1 = New System.ComponentModel.BackgroundWorker()
             Me.BackgroundWorker2 = New System.ComponentModel.BackgroundWorker()
-            Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me._resourceHandle)
-            Me.Timer1 = New System.Windows.Forms.Timer(Me._resourceHandle)
+            Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me._components)
+            Me.Timer1 = New System.Windows.Forms.Timer(Me._components)
             Me.BackgroundWorker3 = New System.ComponentModel.BackgroundWorker()
             Me.ContentPanel2 = New PanelControls.PanelControl()
             Me.ContentPanel4 = New PanelControls.PanelControl()

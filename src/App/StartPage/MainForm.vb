@@ -10,7 +10,7 @@ Partial Friend Class MainForm
     Inherits System.Windows.Forms.Form
 
     'Windows 窗体设计器所必需的
-    Private _resourceHandle As Object
+    Private _components As Object
 
     Friend WithEvents ImageButton6 As ImageCard
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
@@ -46,10 +46,10 @@ Partial Friend Class MainForm
         Try
             ' disposing is False when called from the finalizer, where other managed objects must
             ' not be touched.
-            If disposing AndAlso _resourceHandle IsNot Nothing Then
-                ' _resourceHandle is typed Object, so Dispose is resolved by late binding at run
+            If disposing AndAlso _components IsNot Nothing Then
+                ' _components is typed Object, so Dispose is resolved by late binding at run
                 ' time; an object with no Dispose member raises MissingMemberException here.
-                _resourceHandle.Dispose()
+                _components.Dispose()
             End If
         Finally
             ' This sits in Finally so the base form still releases its controls and handle even if

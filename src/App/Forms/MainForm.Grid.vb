@@ -48,8 +48,6 @@ Partial Class MainForm
     End Sub
     Private Sub HandleRowsAdded(ByVal sender As System.Object, _
           ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
-        Dim Column As DataGridViewTextBoxColumn
-        Column = New DataGridViewTextBoxColumn
         ' Stops at Count - 2, so the last row, used as the filler, gets no number.
         For i As Integer = 0 To Me.DataGridView1.Rows.Count - 2
 
@@ -59,8 +57,6 @@ Partial Class MainForm
     End Sub
     Private Sub HandleRowsRemoved(ByVal sender As System.Object, _
      ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles DataGridView1.RowsRemoved
-        Dim Column As DataGridViewTextBoxColumn
-        Column = New DataGridViewTextBoxColumn
         For i As Integer = 0 To Me.DataGridView1.Rows.Count - 2
             Me.DataGridView1.Rows(i).HeaderCell.Value = (i + 1).ToString()
         Next
@@ -69,8 +65,7 @@ Partial Class MainForm
         Try
             ' Selecting the filler row clears the selection. With nothing selected,
             ' SelectedRows(0) throws and the Catch ignores it.
-            Dim jd As Boolean = Me.DataGridView1.SelectedRows(0).Index = Me.DataGridView1.Rows.Count - 1
-            If jd Then
+            If Me.DataGridView1.SelectedRows(0).Index = Me.DataGridView1.Rows.Count - 1 Then
                 Me.DataGridView1.ClearSelection()
             End If
 
@@ -87,8 +82,7 @@ Partial Class MainForm
         Try
             CallByName(CallByName(Me.DataGridView1.DataSource, LookupResource(20890), CallType.Get), LookupResource(8810), CallType.Method, Nothing, "")
             末行 = Me.DataGridView1.RowCount - 1
-            Dim jd As Boolean = 末行 = 0
-            If jd Then
+            If 末行 = 0 Then
                 ' The last row is a read-only filler stretched to the grid's free height. Example:
                 ' grid height 400, header 30, five rows of 22 gives 400 - 30 - 4*22 = 282.
                 Me.DataGridView1.Rows(末行).Height = Me.DataGridView1.Height - 表头高 - (Me.DataGridView1.RowCount - 1) * 行高
@@ -100,8 +94,7 @@ Partial Class MainForm
                 Me.DataGridView1.Rows(末行 - 1).Height = 行高
                 ' When the real rows already overflow the grid, the computed height would be zero
                 ' or negative, so the filler is given a fixed height of 10 instead.
-                jd = 表头高 + (Me.DataGridView1.RowCount - 1) * 行高 > Me.DataGridView1.Height
-                If jd Then
+                If 表头高 + (Me.DataGridView1.RowCount - 1) * 行高 > Me.DataGridView1.Height Then
                     Me.DataGridView1.Rows(末行).Height = 10
                 Else
                     Me.DataGridView1.Rows(末行).Height = Me.DataGridView1.Height - 表头高 - (Me.DataGridView1.RowCount - 1) * 行高
@@ -120,7 +113,7 @@ Partial Class MainForm
         LoadProductPage(LookupResource(20902))
     End Sub
 
-    Public Sub LoadProductPage(ByVal mkey As String)
+    Public Sub LoadProductPage(ByVal mode As String)
         Dim 总页数 As Integer
         Dim 总记录数 As Integer
         Dim dt As DataTable
@@ -132,7 +125,7 @@ Partial Class MainForm
             当前页 = 1
             总页数 = 0
             每页 = 2000
-            Select Case mkey
+            Select Case mode
                 Case LookupResource(20910)
                     当前页 = CInt(Me.TextBox1.Text) + 1
                 Case LookupResource(20902)

@@ -493,8 +493,8 @@ Partial Class MainForm
         DirectCast(e, MainForm).LoadProductPage(CStr(o))
     End Sub
 
-    Friend Shared Sub InvokeFitFillerRow(e As Object)
-        DirectCast(e, MainForm).FitFillerRow()
+    Friend Shared Sub InvokeFitLastRow(e As Object)
+        DirectCast(e, MainForm).FitLastRow()
     End Sub
 
     Friend Shared Sub InvokeSearchByKeyword(e As Object)

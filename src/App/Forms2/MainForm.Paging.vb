@@ -39,7 +39,7 @@ Namespace App.Forms2
 
         Private Sub HandleRowsAdded(ByVal sender As Object, ByVal e As DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
             ' Numbers row headers from 1 but stops before the last row, which is the filler row
-            ' sized by FitFillerRow. With zero or one row nothing is numbered.
+            ' sized by FitLastRow. With zero or one row nothing is numbered.
             For i As Integer = 0 To GetRowCount(GetRows(GetDataGridView(Me))) - 2
                 SetCellValue(GetHeaderCell(GetRowAt(GetRows(GetDataGridView(Me)), i)), (i + 1).ToString())
             Next
@@ -52,7 +52,7 @@ Namespace App.Forms2
             Next
         End Sub
 
-        Private Sub ClearFillerSelection(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.SelectionChanged
+        Private Sub HandleSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DataGridView1.SelectionChanged
             Try
                 ' Clears the selection when the selected row is the last row, which is the filler
                 ' row. Any exception, such as having no selected row, is swallowed and the
@@ -64,7 +64,7 @@ Namespace App.Forms2
             End Try
         End Sub
 
-        Private Sub FitFillerRow()
+        Private Sub FitLastRow()
             Dim rowHeight As Integer
             Dim headerHeight As Integer
             Dim lastIndex As Integer
@@ -112,7 +112,7 @@ Namespace App.Forms2
             SetGridDataSource(GetDataGridView(Me), table)
         End Sub
 
-        Private Sub ShowPreviousPage(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+        Private Sub HandlePreviousPageClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
             ' Sends the same string that LoadProductPage treats as one page back.
             InvokeLoadProductPage(Me, GetResourceString(20902))
         End Sub
@@ -175,15 +175,15 @@ Namespace App.Forms2
             End Try
         End Sub
 
-        Private Sub ShowNextPage(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
+        Private Sub HandleNextPageClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click
             InvokeLoadProductPage(Me, GetResourceString(20910))
         End Sub
 
-        Private Sub ShowEnteredPage(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
+        Private Sub HandleGoToPageClick(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
             InvokeLoadProductPage(Me, GetResourceString(20932))
         End Sub
 
-        Private Sub QueryDateRange(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CrystalButton1.MouseClick
+        Private Sub HandleQueryClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CrystalButton1.MouseClick
             _filterText = ""
             _elapsedTicks = 0
             ' Builds the date-range filter from both pickers. It is rebuilt on every click, before
@@ -233,7 +233,7 @@ Namespace App.Forms2
                 End If
             Catch ex As Exception
             End Try
-            InvokeFitFillerRow(Me)
+            InvokeFitLastRow(Me)
             ' Sits outside the Try, so the progress bar is hidden even when setting up the buttons
             ' fails.
             SetVisible(GetProgressBar(Me), False)

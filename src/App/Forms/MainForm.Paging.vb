@@ -61,7 +61,7 @@ Partial Class MainForm
             Me.DataGridView1.Rows(i).HeaderCell.Value = (i + 1).ToString()
         Next
     End Sub
-    Private Sub ClearFillerSelection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView1.SelectionChanged
+    Private Sub HandleSelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DataGridView1.SelectionChanged
         Try
             ' Selecting the filler row clears the selection. With nothing selected,
             ' SelectedRows(0) throws and the Catch ignores it.
@@ -73,7 +73,7 @@ Partial Class MainForm
         End Try
 
     End Sub
-    Private Sub FitFillerRow()
+    Private Sub FitLastRow()
         Dim 行高 As Integer
         Dim 表头高 As Integer
         Dim 末行 As Integer
@@ -109,7 +109,7 @@ Partial Class MainForm
         Me.DataGridView1.DataSource = dt
     End Sub
 
-    Private Sub ShowPreviousPage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub HandlePreviousPageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         LoadProductPage(LookupResource(20902))
     End Sub
 
@@ -168,16 +168,16 @@ Partial Class MainForm
 
     End Sub
 
-    Private Sub ShowNextPage(ByVal sender As System.Object, _
+    Private Sub HandleNextPageClick(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles Button3.Click
 
         LoadProductPage(LookupResource(20910))
     End Sub
-    Private Sub ShowEnteredPage(ByVal sender As System.Object, _
+    Private Sub HandleGoToPageClick(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles Button2.Click
         LoadProductPage(LookupResource(20932))
     End Sub
-    Private Sub QueryDateRange(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CrystalButton1.MouseClick
+    Private Sub HandleQueryClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CrystalButton1.MouseClick
         _filterText = ""
         _lastRefreshTicks = 0
         _filterText = LookupResource(21302) & Format(Me.DateTimePicker1.Value, LookupResource(12484)) & LookupResource(14628) & Format(Me.DateTimePicker2.Value, LookupResource(12484)) & LookupResource(14646)
@@ -232,7 +232,7 @@ Partial Class MainForm
             End If
         Catch ex As Exception
         End Try
-        FitFillerRow()
+        FitLastRow()
         Me.MyProgress1.Visible = False
     End Sub
 End Class

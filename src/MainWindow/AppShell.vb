@@ -9,8 +9,8 @@ Namespace MainWindow
         End Sub
 
         '添加选项卡窗体各个模块变量
-        Public Forms3TabPage As Object
-        Public Forms3ViewOpened As Boolean
+        Public StartTabPage As Object
+        Public StartViewOpened As Boolean
         Public StoresValid As Boolean
 
         ''' <summary>
@@ -65,10 +65,10 @@ Namespace MainWindow
             RefreshView()
             ' The start page is opened once. Its flag keeps any later run of this code from adding
             ' a second tab.
-            If Not Forms3ViewOpened Then
+            If Not StartViewOpened Then
                 Dim startView As New App.StartPage.MainForm
-                Forms3TabPage = TabControl1.TabPages.Add(startView)
-                Forms3ViewOpened = True
+                StartTabPage = TabControl1.TabPages.Add(startView)
+                StartViewOpened = True
             End If
             BackgroundWorker1.WorkerReportsProgress = True
             BackgroundWorker1.WorkerSupportsCancellation = True

@@ -2,7 +2,7 @@ Imports System.IO
 Imports MessageDialogs
 Imports MySql.Data.MySqlClient
 
-''' <summary>The data, export and utility classes: their public calls (issue 11).</summary>
+''' <summary>The data, export and utility classes: their public calls.</summary>
 Public Class DataTests
 
     <Fact>

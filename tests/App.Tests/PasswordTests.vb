@@ -1,6 +1,6 @@
 Imports MessageDialogs
 
-''' <summary>Setting the password, the lock screen and changing the password (issue 4).</summary>
+''' <summary>Setting the password, the lock screen and changing the password.</summary>
 Public Class PasswordTests
 
     Private Shared ReadOnly Key As String = ResourceTable.ResourceStrings.GetString(5744)

@@ -44,7 +44,7 @@ Public Class ShellTests
             waited += 1
         End While
         Assert.True(s.StoresValid)
-        Assert.IsType(Of App.StartPage.MainForm)(DirectCast(s.Forms3TabPage, MdiTabControl.TabPage).Form)
+        Assert.IsType(Of App.StartPage.MainForm)(DirectCast(s.StartTabPage, MdiTabControl.TabPage).Form)
         Assert.IsType(Of App.Timing.TimeRecord)(Maintenance.SetupHelpers.Telemetry)
         Assert.Equal(Date.MaxValue, Maintenance.SetupHelpers.LastRunTime)
     End Sub
@@ -79,7 +79,7 @@ Public Class ShellTests
     <Fact>
     Public Sub EachStartPageTileOpensItsPageAndTheCardsStillOpenPagesOnceTheLastTabIsClosed()
         Dim s As MainWindow.AppShell = Shell()
-        Dim start As App.StartPage.MainForm = DirectCast(DirectCast(s.Forms3TabPage, MdiTabControl.TabPage).Form, App.StartPage.MainForm)
+        Dim start As App.StartPage.MainForm = DirectCast(DirectCast(s.StartTabPage, MdiTabControl.TabPage).Form, App.StartPage.MainForm)
         For Each pair In {Tuple.Create(Of Control, Type)(start.ImageButton7, GetType(App.Forms.MainForm)), Tuple.Create(Of Control, Type)(start.ImageButton4, GetType(App.Forms2.MainForm)), Tuple.Create(Of Control, Type)(start.ImageButton8, GetType(DataEntry.ProductForm)), Tuple.Create(Of Control, Type)(start.ImageButton5, GetType(App.DataMonitor.MainForm)), Tuple.Create(Of Control, Type)(start.ImageButton3, GetType(App.Favorites.MainForm))}
             Pick(pair.Item1)
             Assert.IsType(pair.Item2, s.TabControl1.SelectedTab.Form)
